@@ -1,0 +1,220 @@
+Imports System.IO
+Imports System.Threading
+
+Public Class FileCryptor
+
+    Private thrdCrypt As Thread
+    Private src As BlockCipher
+    Private InitVector As Byte()
+
+    ''' <summary>
+    ''' Event that is raised to indicate the progress of the file operation
+    ''' </summary>
+    ''' <param name="percentage">The percentage of completion</param>
+    Public Event Progress(ByVal percentage As Int32)
+
+    ''' <summary>
+    ''' Event that is raised when the operation is complete
+    ''' </summary>
+    Public Event Finished()
+
+    ''' <summary>
+    ''' Gets or sets the Source File
+    ''' </summary>
+    Public Property SourceFilePath As String
+
+    ''' <summary>
+    ''' Gets or sets the Result File Path
+    ''' </summary>
+    Public Property ResultFilePath As String
+
+    ''' <summary>
+    ''' Initializes a new FileCryptor
+    ''' </summary>
+    ''' <param name="password">The Password to use for encryption/decryption</param>
+    ''' <param name="salt">The salt to use for encryption/decryption</param>
+    ''' <param name="init_vector">The Initialization Vector to use for encryption/decryption</param>
+    ''' <param name="iterations">The iteration count to use for password generation</param>
+    Sub New(password As String, salt As String, init_vector As String, iterations As Integer)
+
+        src = New BlockCipher
+        src.Initialize(password, salt, iterations)
+
+        'Derive an Initialization Vector using the provided salt and init_vector
+        InitVector = KeyDeriver.String2InitVector(16, init_vector, salt, iterations)
+    End Sub
+
+    ''' <summary>
+    ''' Starts the encryption process
+    ''' </summary>
+    Public Sub StartEncrypt()
+
+        If Not License.ValidateLicense() Then Throw New Exception("You must have a valid license to use NorsaLor")
+
+        If License.LicenseOwner = "Evaluation" Then
+            Dim eval As New LicenseNoticeForm
+            eval.ShowDialog()
+        End If
+
+        If SourceFilePath <> String.Empty And ResultFilePath <> String.Empty Then
+            If thrdCrypt Is Nothing OrElse Not thrdCrypt.IsAlive Then
+                thrdCrypt = New Thread(AddressOf Me.EncryptFile)
+                thrdCrypt.Start()
+            Else
+                Throw New Exception("Async operation still running.")
+            End If
+        Else
+            Throw New Exception("Invalid Source or Result File Path.")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Starts the Decryption Process
+    ''' </summary>
+    Public Sub StartDecrypt()
+
+        If Not License.ValidateLicense() Then Throw New Exception("You must have a valid license to use NorsaLor")
+
+        If License.LicenseOwner = "Evaluation" Then
+            Dim eval As New LicenseNoticeForm
+            eval.ShowDialog()
+        End If
+
+        If SourceFilePath <> String.Empty And ResultFilePath <> String.Empty Then
+            If thrdCrypt Is Nothing OrElse Not thrdCrypt.IsAlive Then
+                thrdCrypt = New Thread(AddressOf Me.DecryptFile)
+                thrdCrypt.Start()
+            Else
+                Throw New Exception("Async operation still running.")
+            End If
+        Else
+            Throw New Exception("Invalid Source or Result File Path.")
+        End If
+    End Sub
+
+#Region "Private Crypt Functions"
+    ''' <summary>
+    ''' Asynchronously encrypts the Source File to the Result File
+    ''' </summary>
+    Private Sub EncryptFile()
+
+        'Initialize the Encryption Instance
+        src.Plaintext = Nothing
+        src.Initial_Vector = InitVector
+
+        Dim chunk_size As Integer = 16
+        Dim input_data As Byte()
+        Dim fileStream As FileStream = New FileStream(SourceFilePath, System.IO.FileMode.Open)
+        Dim fileLength As Long
+        Dim outStream As New FileStream(ResultFilePath, System.IO.FileMode.Create)
+        Dim bytesRead As Int32 = 0
+
+        ReDim input_data(chunk_size - 1)
+
+        fileLength = fileStream.Length
+
+        Dim totalBytes As Long = 0
+
+        bytesRead = fileStream.Read(input_data, 0, chunk_size - 1)
+        Do While bytesRead > 0
+            totalBytes += bytesRead
+
+            'Copy to src.Plaintext
+            If bytesRead = chunk_size Then
+                src.Plaintext = input_data
+            Else
+                Dim idx As Integer = bytesRead - 1
+                ReDim src.Plaintext(idx)
+                Array.Copy(input_data, src.Plaintext, bytesRead)
+            End If
+
+            src.PlaintextLength = bytesRead
+            src.Encrypt()
+            outStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
+
+            'Fire the Progress Event
+            RaiseEvent Progress(CalculatePercentComplete(totalBytes, fileLength))
+
+            bytesRead = fileStream.Read(input_data, 0, chunk_size - 1)
+
+        Loop
+
+        'Close the streams
+        fileStream.Close()
+        outStream.Close()
+
+        'Fire the Finished Event
+        RaiseEvent Finished()
+
+    End Sub
+
+    ''' <summary>
+    ''' Asynchronously decrypts the Source File to the Result File
+    ''' </summary>
+    Private Sub DecryptFile()
+
+        'Initialize the Decryption Instance
+        src.Plaintext = Nothing
+        src.Initial_Vector = InitVector
+
+        Dim chunk_size As Integer = 16
+        Dim input_data As Byte()
+        Dim fileStream As FileStream = New FileStream(SourceFilePath, System.IO.FileMode.Open)
+        Dim fileLength As Long
+        Dim outStream As New FileStream(ResultFilePath, System.IO.FileMode.Create)
+        Dim bytesRead As Int32 = 0
+
+        ReDim input_data(chunk_size - 1)
+
+        fileLength = fileStream.Length
+
+        Dim totalBytes As Long = 0
+
+        bytesRead = fileStream.Read(input_data, 0, chunk_size)
+        Do While bytesRead > 0
+            totalBytes += bytesRead
+
+            'Copy to src.Plaintext
+            If bytesRead = chunk_size Then
+                src.Plaintext = input_data
+            Else
+                Dim idx As Integer = bytesRead - 1
+                ReDim src.Plaintext(idx)
+                Array.Copy(input_data, src.Plaintext, bytesRead)
+            End If
+
+            src.PlaintextLength = bytesRead
+            src.Decrypt()
+            outStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
+
+            'Fire the Progress Event
+            RaiseEvent Progress(CalculatePercentComplete(totalBytes, fileLength))
+
+            bytesRead = fileStream.Read(input_data, 0, chunk_size)
+
+        Loop
+
+        'Close the streams
+        fileStream.Close()
+        outStream.Close()
+
+        'Fire the Finished Event
+        RaiseEvent Finished()
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Calculates the percent complete of a file operation
+    ''' </summary>
+    ''' <param name="bytesRead">The current bytes read</param>
+    ''' <param name="totalLength">The total length</param>
+    Private Function CalculatePercentComplete(ByVal bytesRead As Long, ByVal totalLength As Long) As Double
+        Dim perc As Double = (bytesRead / totalLength) * 100
+        perc = Math.Round(perc, 2)
+        Return perc
+    End Function
+#End Region
+
+
+End Class

@@ -1,0 +1,60 @@
+Imports System.IO
+Imports System.Security.Cryptography
+
+Public NotInheritable Class FileWiper
+
+#Region "Variables"
+
+
+#End Region
+
+#Region "Constructors"
+
+    Public Shared Sub WipeFile(ByVal FilePath As String)
+
+        Try
+            If File.Exists(FilePath) Then
+                If AppSettings.Current.FileWipePasses <= 0 Then
+                    File.Delete(FilePath)
+                End If
+
+                File.SetAttributes(FilePath, FileAttributes.Normal)
+
+                Dim fileInfo As New FileInfo(FilePath)
+                Dim sectors As Double = Math.Ceiling(fileInfo.Length / 512)
+                Dim dummyBuffer As Byte() = New Byte(511) {}
+                Dim cryptoRNG As New RNGCryptoServiceProvider()
+                Dim inputStream As New FileStream(FilePath, FileMode.Open)
+                For pass As Integer = 0 To AppSettings.Current.FileWipePasses - 1
+                    inputStream.Position = 0
+
+                    For sector As Integer = 0 To sectors - 1
+                        cryptoRNG.GetBytes(dummyBuffer)
+                        inputStream.Write(dummyBuffer, 0, dummyBuffer.Length)
+                    Next
+                Next
+                inputStream.SetLength(0)
+                inputStream.Close()
+
+                Dim dt As New DateTime(2037, 1, 1, 0, 0, 0)
+                File.SetCreationTime(FilePath, dt)
+                File.SetLastAccessTime(FilePath, dt)
+                File.SetLastWriteTime(FilePath, dt)
+
+                File.Delete(FilePath)
+            End If
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+#End Region
+
+#Region "Functions"
+#End Region
+
+#Region "Subs"
+#End Region
+
+End Class

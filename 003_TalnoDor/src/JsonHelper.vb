@@ -1,0 +1,31 @@
+Imports System.Runtime.Serialization.Json
+Imports System.IO
+Imports System.Text
+
+Public NotInheritable Class JsonHelper
+
+    Public Shared Function Serialize(Of T)(ByVal DataItem As T) As String
+
+        Dim DCJS As New DataContractJsonSerializer(GetType(T))
+        Dim memoryStream As New MemoryStream
+        DCJS.WriteObject(memoryStream, DataItem)
+        Dim data As String = Encoding.UTF8.GetString(memoryStream.ToArray)
+        memoryStream.Close()
+
+        Return data
+
+    End Function
+
+    Public Shared Function Deserialize(Of T)(ByVal JSON As String) As T
+
+        Dim DCJS As New DataContractJsonSerializer(GetType(T))
+        Dim memoryStream As New MemoryStream(Encoding.UTF8.GetBytes(JSON))
+        Dim Result As T = DirectCast(DCJS.ReadObject(memoryStream), T)
+
+        Return Result
+
+
+    End Function
+
+
+End Class

@@ -1,0 +1,147 @@
+Public Class frmChangeDBPassword
+
+    Dim _Salt As String = AppConstants.Salt
+    Dim _Entropy As String = AppConstants.Entropy
+    Dim _iterations As Integer = AppConstants.Iterations
+
+    Private Sub MaterialRaisedButton1_Click(sender As Object, e As EventArgs) Handles MaterialRaisedButton1.Click
+        Dim advParam As New frmAdvancedEncryptionParams
+        advParam.Owner = Me
+        advParam.IterationsTextBox.Text = _iterations
+        advParam.IvTextBox.Text = _Salt
+        advParam.SaltTextBox.Text = _Entropy
+
+        ' The three values change only on OK, and each is read back from the same box it was
+        ' written to, so a cancelled dialog leaves them as they were.
+        If advParam.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            _Salt = advParam.IvTextBox.Text
+            _Entropy = advParam.SaltTextBox.Text
+            ' The Text converts implicitly to Integer, so non-numeric text throws here.
+            _iterations = advParam.IterationsTextBox.Text
+        End If
+    End Sub
+
+    Private Sub SetFormStyle()
+        Me.Icon = UiResources.FormIcon
+
+        ' The System theme is handled as dark.
+        If Preferences.Settings.Theme = SkinApp.Dark Or Preferences.Settings.Theme = SkinApp.System Then
+            Dim MaterialSkin As Global.MaterialSkin.MaterialSkinManager = Global.MaterialSkin.MaterialSkinManager.Instance
+            MaterialSkin.AddFormToManage(Me)
+            MaterialSkin.Theme = Global.MaterialSkin.MaterialSkinManager.Themes.DARK
+        Else
+            Dim MaterialSkin As Global.MaterialSkin.MaterialSkinManager = Global.MaterialSkin.MaterialSkinManager.Instance
+            MaterialSkin.AddFormToManage(Me)
+            MaterialSkin.Theme = Global.MaterialSkin.MaterialSkinManager.Themes.LIGHT
+        End If
+
+        lblHint.Font = New System.Drawing.Font(lblHint.Font, FontStyle.Italic)
+    End Sub
+
+    Private Sub ChangeHintLabel()
+        Dim MaterialSkin As Global.MaterialSkin.MaterialSkinManager = Global.MaterialSkin.MaterialSkinManager.Instance
+        If MaterialSkin.Theme = Global.MaterialSkin.MaterialSkinManager.Themes.DARK Then
+            lblHint.ForeColor = Color.Transparent
+        Else
+            lblHint.ForeColor = Color.Black
+        End If
+    End Sub
+
+#Region "Form Events"
+    Private Sub frmChangeDBPassword_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' ApplyNewPassword runs on a worker thread and sets control properties directly; with this
+        ' check left on, those calls throw InvalidOperationException when a debugger is attached.
+        Form.CheckForIllegalCrossThreadCalls = False
+
+        SetFormStyle()
+
+        txtPass.UseSystemPasswordChar = True
+        txtPassConfirm.UseSystemPasswordChar = True
+
+        AppContext.Logger.AddToLog("Changing DB Password", StringTable.ResolveString(-1111920720), String.Empty)
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+
+        Me.Close()
+    End Sub
+
+    Private Sub btnSaveChanges_Click(sender As Object, e As EventArgs) Handles btnConfirm.Click
+        SaveChanges()
+    End Sub
+
+    Private Sub SaveChanges()
+        AppContext.Logger.AddToLog("Attempting to configure new password", StringTable.ResolveString(-1111920720), String.Empty)
+
+        Dim result As Windows.Forms.DialogResult = Windows.Forms.DialogResult.OK
+        If VaultService.IsEncrypted() = True Then
+            AppContext.Logger.AddToLog("MFA detected", StringTable.ResolveString(-1111920720), String.Empty)
+            result = DialogHelper.ShowMessage(Me, "This database has MFA enabled." + vbNewLine + "Enter a MFA code to continue:", String.Empty, False, Nothing)
+            ' The prompt's result is not what decides this; a failed sync or a logged-out session
+            ' aborts before any thread starts.
+            If VaultService.IsSyncFailed() = True Or (Not AppContext._isLoggedIn) Then
+                DialogHelper.ShowMessage(Me, "MFA is currently blocking this action", String.Empty, True, Nothing)
+                Exit Sub
+            Else
+                AppContext.Logger.AddToLog("MFA verified", StringTable.ResolveString(-1111920720), String.Empty)
+            End If
+        End If
+
+        ' Any answer other than OK to the MFA prompt ends here without changing anything.
+        If result = Windows.Forms.DialogResult.OK Then
+
+            Dim thread As New Threading.Thread(AddressOf ApplyNewPassword)
+            thread.TrySetApartmentState(Threading.ApartmentState.STA)
+            thread.Start()
+        End If
+    End Sub
+    Private Sub ApplyNewPassword()
+        AppContext.Logger.AddToLog("Applying New Password", StringTable.ResolveString(-1111920720), String.Empty)
+
+        ' Stops a second click starting another thread during the change; every path below turns
+        ' it back on at the end.
+        btnConfirm.Enabled = False
+
+        lblHint.Text = "Working..."
+        ChangeHintLabel()
+
+        ' The empty check comes first, so two empty fields report "Enter a password", not a match.
+        If txtPass.Text <> String.Empty Then
+            If txtPass.Text = txtPassConfirm.Text Then
+
+                Dim result As String = VaultService.Configure(txtPass.Text, _Salt, _Entropy, _iterations)
+                ' Only this exact string means success; any other return is shown to the user as
+                ' the error text.
+                If result = StringTable.ResolveString(-1111924432) Then
+                    lblHint.Text = "Database successfully changed"
+                    lblHint.ForeColor = Color.Green
+                    btnConfirm.Visible = False
+                    btnCancel.Text = "CLOSE"
+
+                    AppContext.Logger.AddToLog("Database password successfully changed", StringTable.ResolveString(-1111920720), String.Empty)
+
+                Else
+                    lblHint.Text = result
+                    lblHint.ForeColor = Color.Red
+
+                    AppContext.Logger.AddToLog(StringTable.ResolveString(-1111921275), StringTable.ResolveString(-1111920720), result)
+                End If
+            Else
+                lblHint.Text = "Passwords do not match!"
+                lblHint.ForeColor = Color.Red
+
+                AppContext.Logger.AddToLog(StringTable.ResolveString(-1111921275), StringTable.ResolveString(-1111920720), StringTable.ResolveString(-1111921339))
+            End If
+        Else
+            lblHint.Text = "Enter a password"
+            lblHint.ForeColor = Color.Red
+
+            AppContext.Logger.AddToLog(StringTable.ResolveString(-1111921275), StringTable.ResolveString(-1111920720), StringTable.ResolveString(-1111921398))
+        End If
+
+        btnConfirm.Enabled = True
+    End Sub
+#End Region
+
+End Class

@@ -1,0 +1,228 @@
+Public Class frmDeployPassword
+
+    Private pwStringValue As String = String.Empty
+    Private pwBase64 As String = String.Empty
+    ''' <summary>
+    ''' The record form is created once and reused, so details persist across Edit clicks and are
+    ''' read again by DeployPasswordAsync.
+    ''' </summary>
+    Public newfrmPasswordRecord As New frmPasswordRecord
+
+    Private Sub frmDeployPassword_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Control.CheckForIllegalCrossThreadCalls = False
+
+        ApplyTheme()
+        Me.TitleLabel1.Font = New Font(Me.TitleLabel1.Font, FontStyle.Bold)
+        Me.TitleLabel2.Font = New Font(Me.TitleLabel2.Font, FontStyle.Bold)
+        Me.TitleLabel3.Font = New Font(Me.TitleLabel3.Font, FontStyle.Bold)
+
+
+        AppState.Logger.WriteToLog(My.Resources.ActiveUser, My.Resources.Dev, String.Empty)
+    End Sub
+
+    Private Sub ApplyTheme()
+        'Set form icon
+        Me.Icon = AppResources.AppIcon
+
+        'Set theme
+        Dim skinManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
+        skinManager.AddFormToManage(Me)
+
+        ' Theme values 0 and 2 both select dark; every other value gives light.
+        If AppSettings.Default.Theme = 0 Or AppSettings.Default.Theme = 2 Then
+            'Dark theme setting
+            skinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
+        Else
+            'Light theme setting
+            skinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.LIGHT
+        End If
+    End Sub
+
+    Private Sub ValidateButton_Click(sender As Object, e As EventArgs) Handles ValidateButton.Click
+        ValidatePasswordString()
+    End Sub
+
+    Private Sub ValidatePasswordString()
+        DialogHelper.ClearValidationMsg(ValidationLabel)
+
+        ' The Validate button doubles as a reset. After a successful check its text is CreateNew,
+        ' so the next click clears the payload and returns to the entry state instead of
+        ' validating again.
+        If ValidateButton.Text = My.Resources.CreateNew Then
+            pwBase64 = String.Empty
+            ValidateButton.Text = "Validate"
+
+            EditButton.Enabled = False
+            DeployButton.Enabled = False
+
+            ValidateButton.Enabled = True
+
+            RecipientTextBox.Visible = True
+
+            ValidationLabel.Text = "Password String:"
+            RecipientTextBox.Enabled = True
+
+            AppState.Logger.WriteToLog(My.Resources.CreatingNew, My.Resources.Dev, String.Empty)
+            Return
+        End If
+
+        'If not creating new password ask for password string
+        If Not RecipientTextBox.Text = String.Empty And RecipientTextBox.Text.Contains("#") And RecipientTextBox.Text.Contains("|") Then
+            ' The entry is locked and hidden while the worker runs, so it cannot be edited or
+            ' resubmitted mid-check.
+            ValidateButton.Enabled = False
+            RecipientTextBox.Enabled = False
+            RecipientTextBox.Visible = False
+            ValidationLabel.Text = "Validating Password String"
+
+            Dim workerThread As New Threading.Thread(AddressOf ValidatePasswordStringAsync)
+            workerThread.TrySetApartmentState(Threading.ApartmentState.STA)
+            workerThread.Start()
+        Else
+            'Verify we have a password string
+            DialogHelper.AppendValidationMsg(Me, My.Resources.PasswordStringCannotBeEmpty, String.Empty, True, AppResources.AppLogo)
+            AppState.Logger.WriteToLog(My.Resources.InvalidPasswordStringEntered, My.Resources.Dev, String.Empty)
+        End If
+    End Sub
+
+    Private Sub ValidatePasswordStringAsync()
+
+        AppState.Logger.WriteToLog(My.Resources.Validating, My.Resources.Dev, String.Empty)
+
+        Dim validOry As String = DeployedPasswordStore.BuildSyncUrl(RecipientTextBox.Text)
+
+        ' Only a result starting with the Lock resource counts as valid. Any other text is treated
+        ' as an error message and shown to the user.
+        If validOry.StartsWith(My.Resources.Lock) Then
+
+            ' Drops the first three characters of the result. The rest is kept in pwBase64 and is
+            ' what UploadPassword receives at deploy time.
+            pwBase64 = validOry.Substring(3)
+
+            'Enable the edit and deploy buttons
+            EditButton.Enabled = True
+            DeployButton.Enabled = True
+
+            ValidateButton.Text = My.Resources.CreateNew
+            ValidationLabel.Text = My.Resources.PasswordString & RecipientTextBox.Text
+            ValidateButton.Enabled = True
+
+            'Set font to green
+            ValidationLabel.ForeColor = Color.Green
+
+            ' The hint turns green here only if the record form already has a description, meaning
+            ' details were entered before this validation.
+            If newfrmPasswordRecord.TxtDescription.Text <> String.Empty Then
+                EditHintLabel.ForeColor = Color.Green
+            End If
+
+            AppState.Logger.WriteToLog(My.Resources.ValidPWString, My.Resources.Dev, String.Empty)
+        Else
+
+            ' SetTempValidationState takes no arguments because it runs through MethodInvoker, so
+            ' the error text is handed over in this field.
+            pwStringValue = validOry
+            If Me.InvokeRequired Then
+                Me.Invoke(New MethodInvoker(AddressOf SetTempValidationState))
+            Else
+                SetTempValidationState()
+            End If
+
+            AppState.Logger.WriteToLog(My.Resources.InvalidPWString, My.Resources.Dev, pwStringValue)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Restores the entry state after a failed check so the user can correct the string and retry.
+    ''' </summary>
+    Private Sub SetTempValidationState()
+        DialogHelper.AppendValidationMsg(Me, pwStringValue, String.Empty, True, AppResources.AppLogo)
+        RecipientTextBox.Visible = True
+        RecipientTextBox.Enabled = True
+        ValidationLabel.Text = "Password String:"
+        ValidateButton.Enabled = True
+    End Sub
+
+    Private Sub EditButton_Click(sender As Object, e As EventArgs) Handles EditButton.Click
+
+        'Open a form to edit password information
+        newfrmPasswordRecord.Owner = Me
+        ' This matches the InternalId given to the deployed item.
+        newfrmPasswordRecord.TxtId.Text = "Password Information"
+
+        ' Cancelling the edit form leaves the hint colour unchanged.
+        If newfrmPasswordRecord.ShowDialog = Windows.Forms.DialogResult.OK Then
+            EditHintLabel.ForeColor = Color.Green
+        End If
+    End Sub
+
+    Private Sub DeployButton_Click(sender As Object, e As EventArgs) Handles DeployButton.Click
+        DeployPassword()
+    End Sub
+
+    Private Sub DeployPassword()
+
+        Me.DeployStatusLabel.Text = "Deploying Password"
+
+        'Disable buttons
+        DeployButton.Enabled = False
+        EditButton.Enabled = False
+        ' All three buttons stay disabled until a failure re-enables them in SetDeployState. After
+        ' a successful deploy they remain disabled.
+        ValidateButton.Enabled = False
+
+        'Start the deployment in another thread
+        Dim workerThread As New Threading.Thread(AddressOf DeployPasswordAsync)
+        workerThread.TrySetApartmentState(Threading.ApartmentState.STA)
+        workerThread.Start()
+    End Sub
+
+    Private Sub DeployPasswordAsync()
+
+        AppState.Logger.WriteToLog(My.Resources.BeginPasswordDeployment, My.Resources.Dev, String.Empty)
+
+        'Create temp password item
+        Dim ItemTemp As New PasswordItem With {
+        .DateAdded = Now,
+        .DateModified = Now,
+        .Description = newfrmPasswordRecord.TxtDescription.Text,
+        .Email = newfrmPasswordRecord.TxtEmail.Text,
+        .InternalId = "Password Information",
+        .Password = newfrmPasswordRecord.TxtPassword.Text,
+        .SiteName = newfrmPasswordRecord.TxtUrl.Text,
+        .UserName = newfrmPasswordRecord.TxtUsername.Text,
+        .Notes = newfrmPasswordRecord.TxtNotes.Text,
+        .DeletedItem = False
+        }
+
+        'Attempt to deploy to the server
+        Dim deployVerf As String = DeployedPasswordStore.UploadPassword(RecipientTextBox.Text, pwBase64, ItemTemp)
+
+        ' Only an exact match with DeloySuccess is a success. Any other returned string is shown
+        ' as the error.
+        If deployVerf = My.Resources.DeloySuccess Then
+            'Set Deployment Status 
+            Me.DeployStatusLabel.Text = "Password Deployed Successfully."
+            Me.DeployStatusLabel.ForeColor = Color.Green
+            AppState.Logger.WriteToLog(My.Resources.PasswordDeployed, My.Resources.Dev, String.Empty)
+        Else
+            'Set error message
+            pwStringValue = deployVerf
+            If Me.InvokeRequired Then
+                Me.Invoke(New MethodInvoker(AddressOf SetDeployState))
+            Else
+                SetDeployState()
+            End If
+            AppState.Logger.WriteToLog(My.Resources.ErrorDeployingPW, My.Resources.Dev, deployVerf)
+        End If
+    End Sub
+
+    Private Sub SetDeployState()
+        DialogHelper.AppendValidationMsg(Me, pwStringValue, String.Empty, True, AppResources.AppLogo)
+        Me.DeployStatusLabel.Text = "Password deployment failed."
+        Me.DeployButton.Enabled = True
+        Me.EditButton.Enabled = True
+        Me.ValidateButton.Enabled = True
+        Me.DeployStatusLabel.ForeColor = Color.Red
+    End Sub
+End Class

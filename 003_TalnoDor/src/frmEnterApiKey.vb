@@ -1,0 +1,148 @@
+Imports MaterialSkin
+Imports System.Threading
+
+Public Class frmEnterApiKey
+
+    ''' <summary>
+    ''' Holds "OK" after a passing test, otherwise the service response, which KeyFailed shows to
+    ''' the user.
+    ''' </summary>
+    Private ReturnKey As String = String.Empty
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub frmEnterApiKey_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Lets VK disable and relabel controls straight from its worker thread without WinForms
+        ' raising a cross-thread exception.
+        CheckForIllegalCrossThreadCalls = False
+        ApiKeyTextBox.Text = Preferences.objAppSettings.OnlineSyncKey
+
+        SetupForm()
+    End Sub
+
+    Private Sub SetupForm()
+        Me.Icon = UiResources.TPMIcon
+
+
+        ' Both the Dark and Telbeza themes use the MaterialSkin dark theme; every other theme uses
+        ' light.
+        If Preferences.objAppSettings.Theme = Theme.Dark Or Preferences.objAppSettings.Theme = Theme.Telbeza Then
+            Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
+            skinManager.AddFormToManage(Me)
+            skinManager.Theme = MaterialSkinManager.Themes.DARK
+        Else
+            Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
+            skinManager.AddFormToManage(Me)
+            skinManager.Theme = MaterialSkinManager.Themes.LIGHT
+        End If
+
+        HintLabel.Font = New Font(HintLabel.Font, FontStyle.Italic)
+
+        AppContext.Logger.LogToFile("Enter Api Key {New}", "frmEnterApiKey", String.Empty)
+    End Sub
+
+    Private Sub SetLabelColor()
+        Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
+        If skinManager.Theme = MaterialSkinManager.Themes.DARK Then
+            HintLabel.ForeColor = Color.Transparent
+        Else
+            HintLabel.ForeColor = Color.Black
+        End If
+
+    End Sub
+
+    Private Sub btnConfirm_Click(sender As Object, e As EventArgs) Handles btnConfirm.Click
+        ValidateKey()
+    End Sub
+
+    Private Sub ValidateKey()
+        ' The web check runs on its own thread so the dialog keeps responding while it waits.
+        Dim t As New Thread(AddressOf VK)
+        t.TrySetApartmentState(ApartmentState.STA)
+        t.Start()
+    End Sub
+
+    Private Sub VK()
+
+        AppContext.Logger.LogToFile("Enter Api Key {VK}", "frmEnterApiKey", String.Empty)
+
+        btnConfirm.Enabled = False
+        HintLabel.Text = "Syncing..."
+        ApiKeyTextBox.Enabled = False
+        MaterialLabel1.Enabled = False
+
+        'Validate api key
+        ReturnKey = TestAPIKey()
+
+        If ReturnKey = "OK" Then
+
+            ' Saving the key and closing the dialog run on the UI thread, so the result is passed
+            ' back with Invoke.
+            If Me.InvokeRequired Then
+                Me.Invoke(New UiCallback(AddressOf KeyWorked))
+            Else
+                KeyWorked()
+            End If
+
+            AppContext.Logger.LogToFile("Enter Api Key {VK} Key Test Passed", "frmEnterApiKey", String.Empty)
+        Else
+            If Me.InvokeRequired Then
+                Me.Invoke(New UiCallback(AddressOf KeyFailed))
+            Else
+                KeyFailed()
+            End If
+
+            AppContext.Logger.LogToFile("Enter Api Key {VK} Key Test Passed:=", "frmEnterApiKey", ReturnKey)
+        End If
+
+    End Sub
+
+    Private Sub KeyWorked()
+        Preferences.objAppSettings.OnlineSyncKey = ApiKeyTextBox.Text
+        Preferences.objAppSettings.Save()
+
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+
+    Private Sub KeyFailed()
+        ' The controls that VK disables are only enabled again here, after the message has been
+        ' shown.
+        DialogHelper.Throw(Me, "There was a problem testing your Api Key: " & ReturnKey, "", True, Nothing)
+
+
+        btnConfirm.Enabled = True
+        HintLabel.Text = "Enter your existing Api Key. It might look like this:"
+        ApiKeyTextBox.Enabled = True
+        MaterialLabel1.Enabled = True
+    End Sub
+
+    Private Sub btnGetKey_Click(sender As Object, e As EventArgs) Handles GetKeyButton.Click
+
+        Dim frm As New frmGetApiKey
+        frm.Owner = Me
+        frm.ShowDialog()
+
+
+    End Sub
+
+    Private Function TestAPIKey() As String
+        Dim url As String = "https://api.sync.example/sync/apicheck?apiKey=" & ApiKeyTextBox.Text
+        Dim res As String = CryptoService.GetHTMLResponse("GET", url, "application/json")
+
+        ' Only a response starting with {"Success counts as valid; any other text, an error
+        ' message included, is returned as the reason.
+        If res.StartsWith("{""Success") Then
+            Return "OK"
+        Else
+            Return res
+        End If
+
+    End Function
+
+    Private Delegate Sub UiCallback()
+
+End Class

@@ -1,0 +1,80 @@
+Imports System.Threading
+Imports MaterialSkin
+Imports System.IO
+
+Public Class frmImportPlugin
+    Private Sub frmImportPlugin_Load(sender As Object, e As EventArgs) Handles Me.Load
+        CheckForIllegalCrossThreadCalls = False
+        Call Theme()
+    End Sub
+    Private Sub Theme()
+        Me.Icon = UiResources.GetTheme
+
+        'Build Material Skin Handler
+        If Preferences.CurrentSettings.Theme = 0 Or Preferences.CurrentSettings.Theme = 2 Then
+            Dim SkinManager = MaterialSkin.MaterialSkinManager.Instance
+            SkinManager.AddFormToManage(Me)
+            SkinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
+        Else
+            Dim SkinManager = MaterialSkin.MaterialSkinManager.Instance
+            SkinManager.AddFormToManage(Me)
+            SkinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.LIGHT
+        End If
+
+        WarningLabel.ForeColor = Color.Red
+        WarningLabel.Font = New Font(WarningLabel.Font, FontStyle.Bold)
+    End Sub
+    Private Sub UpdateHintColor()
+
+        Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
+        If SkinManager.Theme = MaterialSkinManager.Themes.DARK Then
+            HintLabel.ForeColor = Color.Transparent
+        Else
+            HintLabel.ForeColor = Color.Black
+        End If
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
+        Me.DialogResult = DialogResult.Cancel
+        Me.Close()
+
+    End Sub
+
+    Private Sub btnConfirm_Click(sender As Object, e As EventArgs) Handles ConfirmButton.Click
+        Accept()
+    End Sub
+
+    Private Sub Accept()
+        If ImportCheckBox.Checked Then
+            Dim BfThr = New Thread(AddressOf DownloadMSI)
+            BfThr.TrySetApartmentState(ApartmentState.STA)
+            BfThr.Start()
+        Else
+            HintLabel.Text = "Please accept MSI download!"
+            HintLabel.ForeColor = Color.Red
+        End If
+    End Sub
+    Private Sub DownloadMSI()
+
+        AppContext.Logger.WriteDebug("Article Sender Plugin", "File Download", String.Empty)
+        Try
+            UpdateHintColor()
+            HintLabel.Text = "Please wait while the plugin downloads. This may take a minute or two depending on the connection..."
+            Dim strurl As String = "http://files.telbeza.example/update/addons/SendArticle.msi"
+            CryptoService.DownloadFile(strurl, PathHelper.GetDataFilePath())
+
+            If File.Exists(PathHelper.GetDataFilePath()) Then
+                AppContext.Logger.WriteDebug("File Downloaded successfully", "File Download", String.Empty)
+
+                Me.DialogResult = DialogResult.OK
+                Me.Close()
+            Else
+                Throw New Exception("Plugin File is missing")
+            End If
+        Catch exw As Exception
+            HintLabel.Text = exw.Message
+            HintLabel.ForeColor = Color.Red
+            AppContext.Logger.WriteDebug("Article Sender Plugin", "File Download", exw.Message)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,591 @@
+Imports MaterialSkin
+Imports MaterialSkin.Controls
+
+Partial Public Class frmMain
+    Inherits MaterialForm
+
+    Friend WithEvents ShareSelectedMenuItem As ToolStripMenuItem
+    Friend WithEvents MenuSeparator As ToolStripSeparator
+    Friend WithEvents FlatButton19 As MaterialFlatButton
+    Friend WithEvents InfoLabel As MaterialLabel
+    Friend WithEvents FlatButton20 As MaterialFlatButton
+    Friend WithEvents ExportButton As MaterialFlatButton
+    Friend WithEvents CloseButton As MaterialFlatButton
+
+    ' UNIVERSAL VARIABLES FOR ENTIRE FORM
+    Private Shared WithEvents DeploymentRefreshTimer As Timer
+
+
+    Private Sub OnRefreshTick(sender As Object, e As EventArgs) Handles MyBase.Load
+        LoadMainForm()
+    End Sub
+
+    Private Sub LoadMainForm()
+        Try
+
+            AppContext.Logger.StartEntry("Form Loading", "Load", String.Empty)
+            Me.Icon = UiResources.AppIcon
+            Control.CheckForIllegalCrossThreadCalls = False
+
+            ' ==== CHECKS ====
+            CheckLicense()
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928725), "Load", String.Empty)
+            If AppUpdater.HasSilentFlag Then
+                Preferences.Default.Upgrade()
+                If AppUpdater.HasRestartFlag Then
+                    Preferences.Default.AutoUpdateEnabled = True
+                End If
+                Preferences.Default.Save()
+                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928820), "Load", String.Empty)
+            Else
+                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928780), "Load", String.Empty)
+            End If
+
+            ' ==== CONFIG ====
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928372), "Load", String.Empty)
+            LoadSettingsToUi()
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928336), "Load", String.Empty)
+            ShowProductInfo()
+            ResizeListColumns()
+            UpdateSyncPanelVisibility()
+            lblOverview.Font = New Font(lblOverview.Font, FontStyle.Bold)
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928424), "Load", String.Empty)
+            ApplyLicenseSettings()
+            AppContext.Logger.StartEntry("Adding event handlers for the form.", "Load", String.Empty)
+            RegisterCallbacks()
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928498), "Load", String.Empty)
+            DeploymentRefreshTimer.Interval = 60000
+            DeploymentRefreshTimer.Start()
+            _isInitialized = True
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928466), "Load", String.Empty)
+        Catch ex As Exception
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928551), "Load", ex.Message)
+            AppContext.Logger.EndEntry()
+        End Try
+    End Sub
+
+    Private Sub CheckLicense()
+
+        If AppUpdater.HasNoUpdateFlag Then
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928573), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+            If AppUpdater.IsServiceHealthy Then
+                If AppUpdater.CheckForUpdate Then
+                    If AppUpdater.LaunchUpdater(True) Then
+                        AppContext.Logger.StartEntry(StringTable.ResolveString(-1111924999), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+                        End
+                    Else
+                        AppContext.Logger.StartEntry(StringTable.ResolveString(-1111925089), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+                    End If
+                Else
+                    AppContext.Logger.StartEntry(StringTable.ResolveString(-1111925118), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+                End If
+            Else
+                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111925084), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+            End If
+            End
+        End If
+    End Sub
+    Private Sub ApplyLicenseSettings()
+        NorsaLor.License.LicenseOwner = "Example Licensee"
+        NorsaLor.License.LicenseKey = "YOUR-LICENSE-KEY"
+    End Sub
+    Private Sub UpdateSyncPanelVisibility()
+        If Preferences.Default.OnlineSyncKey = String.Empty Then
+            LabelSeven.Text = "Click to create your cloud account."
+        Else
+            RaisedButton1.Visible = False
+        End If
+    End Sub
+
+    Private Sub RunOnStaThread(reset As Boolean)
+        Dim StartProceduresThread As New Threading.Thread(AddressOf SetLockedFlag)
+        StartProceduresThread.TrySetApartmentState(Threading.ApartmentState.STA)
+        StartProceduresThread.Start(reset)
+    End Sub
+
+    Private Sub RegisterCallbacks()
+        ClipboardCleaner.SetCallback(AddressOf ShowPasswordCount)
+        VaultService.SubscribeStatus(AddressOf ShowStatusMessage)
+        VaultService.SubscribeProgress(AddressOf OnListChanged)
+    End Sub
+
+    Private Sub OnListChanged(value As Integer)
+        If InvokeRequired Then
+            Invoke(New ThreadAction(AddressOf RefreshPasswordList))
+        Else
+            RefreshPasswordList()
+        End If
+
+    End Sub
+
+    Private Sub ShowStatusMessage(status As String)
+        If status.StartsWith("<b>") Then
+            status = Mid(status, 3)
+            lblOverview.Text = "FATAL ERROR HAS OCCURED!!!"
+            lblOverview.ForeColor = Color.Red
+            RunOnStaThread(True)
+
+        Else
+            DialogHelper.TextBoxCheck(lblOverview)
+            lblOverview.Text = status
+        End If
+        lblLog.Text = status
+    End Sub
+
+    Private Sub ShowPasswordCount()
+        lblOverview.Text = StringTable.ResolveString(-1111926457) & VaultService.GetCurrentFile()
+    End Sub
+
+
+    Private Sub LoadSettingsToUi()
+        ' THEME
+        If Preferences.Default.Theme = 0 Then
+            RadioButtonTwo.Checked = True
+        ElseIf Preferences.Default.Theme = 1 Then
+            rbnThemeBright.Checked = True
+        Else
+            RadioButton3.Checked = True
+        End If
+
+        ' DEFAULT DATABASE
+        If Preferences.Default.DefaultStorage = 0 Then
+            RadioButton2.Checked = True
+        Else
+            RadioButton1.Checked = True
+        End If
+
+        ' DOUBLE CLICK / DIRECT ACTION
+        If Preferences.Default.DoubleClickAction = 0 Then
+            RadioButton5.Checked = True
+        Else
+            RadioButton4.Checked = True
+        End If
+
+        ' ENCRYPTION ALGORITHM
+        If Preferences.Default.CryptoAlgorithm = "Rijndael" Then
+            RadioButton6.Checked = True
+        Else
+            RadioButton7.Checked = True
+        End If
+
+        ' AUTOMATICALLY CHECK FOR UPDATES
+        If Preferences.Default.AutoUpdateEnabled Then
+            RadioButton8.Checked = True
+        Else
+            RadioButton9.Checked = True
+        End If
+
+        ' CLIPBOARD CLEAR TIME
+        Label5.Text = "Clipboard clear time: " & Preferences.Default.ClipboardClearTime & " seconds"
+        Label7.Text = "The password given for administrative purposes is currently: " & Preferences.Default.AutoDBCloseTime & " minutes"
+
+    End Sub
+    Private Sub ShowProductInfo()
+        LabelThree.Text = My.Application.Info.ProductName
+        lblVersion.Text = "Version: " & My.Application.Info.Version.ToString
+        LabelSix.Text = My.Application.Info.Copyright
+    End Sub
+    Private Sub ResizeListColumns()
+        ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
+
+    End Sub
+    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs)
+        Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
+        SkinManager.AddFormToManage(Me)
+
+        SkinManager.Theme = MaterialSkinManager.Themes.DARK
+        SkinManager.ColorScheme = New ColorScheme(Primary.BlueGrey800, Primary.BlueGrey900, Primary.BlueGrey500, Accent.LightBlue200, TextShade.WHITE)
+        Preferences.Default.Theme = 0
+        Preferences.Default.Save()
+
+        ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
+
+    End Sub
+
+    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs)
+        Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
+        SkinManager.AddFormToManage(Me)
+
+        SkinManager.Theme = MaterialSkinManager.Themes.LIGHT
+        SkinManager.ColorScheme = New ColorScheme(Primary.BlueGrey800, Primary.BlueGrey900, Primary.BlueGrey500, Accent.LightBlue200, TextShade.WHITE)
+        Preferences.Default.Theme = 1
+        Preferences.Default.Save()
+
+        ListView.ForeColor = Color.White
+        ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
+    End Sub
+
+    Private Sub OnTabChanged(sender As Object, e As EventArgs)
+        If TabControl.SelectedTab Is TabPageTwo Then
+            RefreshListColumnWidths()
+        End If
+    End Sub
+    Private Sub OnListMouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+        _idleSeconds = 0
+
+    End Sub
+    Private Sub OnWindowStateChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+
+        If Me.WindowState <> _lastWindowState Then
+            RefreshListColumnWidths()
+            _lastWindowState = Me.WindowState
+        End If
+    End Sub
+    Private Sub RefreshListColumnWidths()
+
+        ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
+    End Sub
+    Private Sub OnOpenDatabaseClicked(sender As Object, e As EventArgs)
+        OpenDatabase()
+    End Sub
+
+    Private Sub OpenDatabase()
+        ' This function will allow users to open databases
+
+        ' Show the main window of that database to be opened
+        AppContext.Logger.StartEntry("Calling the form to open a database.", "Open Database", String.Empty)
+
+        'Declare needed variables
+        Dim res As DialogResult
+        Dim DBOOpenDatabase As New frmOpenDatabase
+
+        DBOOpenDatabase.Owner = Me
+
+        res = DBOOpenDatabase.ShowDialog()
+
+        If res = DialogResult.OK Then
+            ' DB IS SUCCESSFULLY OPENED
+            RefreshPasswordList()
+
+            TabControl.SelectedTab = TabPageTwo
+            Timer1.Enabled = True
+            If Preferences.Default.BrowserImportOffered = False Then
+                ' Ask the user if they want to import password from browsers
+                Dim res1 As DialogResult = DialogHelper.ShowMessage(Me, "You may import passwords from browsers such as " & vbCrLf & "- Microsoft Edge, " & vbCrLf & "- Google Chrome," & vbCrLf & "- Mozilla Firefox." & vbCrLf & "Would you like also like to import players from these browsers.", String.Empty, False, Nothing)
+
+                If res1 = DialogResult.OK Then
+                    AppContext.Logger.StartEntry("The user has opted to let the software handling to logins from browsers.", "Open Database", String.Empty)
+                    ImportFromBrowsers()
+                End If
+                Preferences.Default.BrowserImportOffered = True
+                Preferences.Default.Save()
+
+            End If   ' END IMPORT BROWSER PASSWORDS THE FIRST TIME
+        ElseIf res = DialogResult.Retry Then
+            ' Try to create a new database
+            CreateDatabase()
+
+        ElseIf res = DialogResult.Ignore Then
+            ' The user does not want to open a database.
+            StartDirtyCustomization()
+        End If
+
+    End Sub
+
+
+    Private Sub RefreshPasswordList()
+        Dim CurrentItem As PasswordItem
+
+        ' Do a few things before we add items to the list
+        ListView.Items.Clear()
+        _cachedItems.Clear()
+        ListView.BeginUpdate()
+
+        ' Fill the items list with values
+        For Each CurrentItem In VaultService.GetItems().Items
+            If Not CurrentItem.DeletedItem Then
+
+
+                Dim LvLostPasswordsList As ListViewItem = ListView.Items.Add(CurrentItem.InternalId)
+                LvLostPasswordsList.SubItems.Add(CurrentItem.Description)
+                LvLostPasswordsList.SubItems.Add(CurrentItem.UserName)
+                LvLostPasswordsList.SubItems.Add("HIDDEN")
+                LvLostPasswordsList.SubItems.Add(CurrentItem.Email)
+                LvLostPasswordsList.SubItems.Add(CurrentItem.SiteName)
+                LvLostPasswordsList.SubItems.Add(CStr(CurrentItem.DateModified))
+                LvLostPasswordsList.SubItems.Add(CStr(CurrentItem.DateAdded))
+                _cachedItems.Add(LvLostPasswordsList)
+
+            End If
+        Next
+
+        ' Display everything on the list view
+        ListView.EndUpdate()
+
+        ' Resize column headers
+        ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
+
+        ' Return output to the user about what just happened
+        lblOverview.Text = StringTable.ResolveString(-1111926457) & VaultService.GetCurrentFile()
+        FlatButtonThree.Enabled = True
+        DialogHelper.TextBoxCheck(lblOverview)
+        Me.Update()
+    End Sub
+    Private Sub OnNewDatabaseClicked(sender As Object, e As EventArgs)
+        CreateDatabase()
+    End Sub
+
+    Private Sub CreateDatabase()
+        'The function of this is to create a database
+        'Declare needed variables
+        Dim DBONewDatabase As New frmNewDatabase
+        Dim res As DialogResult
+
+
+        DBONewDatabase.Owner = Me
+        res = DBONewDatabase.ShowDialog()
+
+        If res = DialogResult.OK Then
+            Dim chkDatabasePreloads As CheckBox = DBONewDatabase.boxCheckBox1
+            If chkDatabasePreloads.Checked Then
+                RefreshPasswordList()
+                TabControl.SelectedTab = TabPageTwo
+            End If
+        ElseIf res = DialogResult.Ignore Then
+            StartDirtyCustomization()
+        End If
+    End Sub
+
+    Private Sub OnCloseDatabaseClicked(sender As Object, e2 As EventArgs)
+        CloseDatabase()
+    End Sub
+
+    Private Sub CloseDatabase()
+        _idleSeconds = 0
+        Timer1.Enabled = False
+        VaultService.SetItems(Nothing)
+        VaultService.SetCurrentFile(String.Empty)
+        VaultService.SetEncrypted(False)
+        lblOverview.Text = "No databases opened."
+        FlatButtonThree.Enabled = False
+
+        If TabControl.SelectedTab Is TabPageTwo Then
+            TabControl.SelectedTab = TabPageOne
+        End If
+
+        DialogHelper.TextBoxCheck(lblOverview)
+
+        ListView.Items.Clear()
+    End Sub
+
+    Private Sub OnAddPasswordClicked(sender As Object, e As EventArgs)
+        AddPassword()
+    End Sub
+
+    Private Sub OnAddPasswordMenuClicked(sender As Object, e As EventArgs)
+        AddPassword()
+    End Sub
+
+    Private Sub AddPassword()
+        If VaultService.GetItems() Is Nothing Then
+            lblOverview.ForeColor = Color.Red
+            Exit Sub
+        End If
+
+        Dim DBONewEntry As New frmPasswordRecord
+        DBONewEntry.Owner = Me
+        If DBONewEntry.ShowDialog() = DialogResult.OK Then
+            RefreshPasswordList()
+        End If
+
+    End Sub
+
+    Private Sub OnDeleteClicked(sender As Object, e As EventArgs)
+        DeleteSelectedPasswords()
+
+    End Sub
+
+
+    Private Sub DeleteSelectedPasswords()
+        If ListView.SelectedItems.Count > 0 Then
+
+
+            Dim res As DialogResult = DialogHelper.ShowMessage(Me, "Are you sure you want to delete the items selected.", String.Empty, False, Nothing)
+            If res = DialogResult.OK Then
+
+                Dim Items As Integer = ListView.SelectedItems.Count
+                AppContext.Logger.StartEntry("You chose yes. Proceed with deleting selected lines. These lines total: ", "Deleting from the database", CStr(Items))
+
+                Dim CurrentItem As ListViewItem
+                Dim SnooperItem As String
+
+                For Each CurrentItem In ListView.SelectedItems
+
+                    SnooperItem = CurrentItem.Text
+                    Dim indexVariable As String = VaultService.DeleteItem(SnooperItem)
+
+                    If indexVariable <> StringTable.ResolveString(-1111924432) Then
+                        lblOverview.Text = indexVariable
+
+                        lblOverview.ForeColor = Color.Red
+
+                    End If
+                Next
+                VaultService.SaveDatabase(False)
+                RefreshPasswordList()
+
+
+                AppContext.Logger.StartEntry("Report complete for deleting selected Items: ", "Deleting from the database", CStr(Items))
+
+            End If
+        Else
+            ' This overrides the main command with "No entries have been selected for deletion."
+            If VaultService.GetItems() IsNot Nothing Then
+                lblOverview.Text = "No entries have been selected for deletion."
+            End If
+            lblOverview.ForeColor = Color.Red
+        End If
+
+
+    End Sub
+
+    Private Sub OnOpenUrlClicked(sender As Object, e As EventArgs)
+        OpenSelectedUrl()
+    End Sub
+
+    Private Sub OpenSelectedUrl()
+        If ListView.SelectedItems.Count > 0 Then
+            Dim url As String = ListView.SelectedItems(0).SubItems(5).Text
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939137), StringTable.ResolveString(-1111931912), String.Empty)
+            Try
+                If url.StartsWith(StringTable.ResolveString(-1111939163)) Or url.StartsWith(StringTable.ResolveString(-1111939240)) And url.EndsWith(StringTable.ResolveString(-1111939240)) Then
+                    Process.Start(url)
+                    AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939248), StringTable.ResolveString(-1111931912), String.Empty)
+                    Exit Sub
+                End If
+
+                Dim fileName As String
+                Dim arguments As String = String.Empty
+                fileName = DialogHelper.SplitCommand(url, arguments)
+                Process.Start(fileName, arguments)
+                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939202), StringTable.ResolveString(-1111931912), String.Empty)
+            Catch ex As Exception
+                DialogHelper.ShowMessage(Me, StringTable.ResolveString(-1111939302), String.Empty, True, Nothing)
+                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939891), StringTable.ResolveString(-1111931912), ex.Message)
+            End Try
+        Else
+            If VaultService.GetItems() IsNot Nothing Then
+                lblOverview.Text = StringTable.ResolveString(-1111939851)
+            End If
+            lblOverview.ForeColor = Color.Red
+        End If
+    End Sub
+
+    Private Sub OnEditClicked(sender As Object, e As EventArgs)
+        EditSelectedPassword2()
+    End Sub
+
+    Private Sub EditSelectedPassword2()
+
+        AppContext.Logger.StartEntry("Opening the form to modify the corresponding password item.", "Item Modification", String.Empty)
+
+        If ListView.SelectedItems.Count > 0 Then
+            ' CREATE MODIFY ITEM FORM AND SHOW IT
+            Dim DBOModifyEntry As New frmPasswordRecord
+            Dim res As DialogResult
+
+            ' Assign Owner first for the dark modus
+            DBOModifyEntry.Owner = Me
+
+            ' Assign items
+            Dim index As Integer
+            index = VaultService.FindItemIndex(ListView.SelectedItems(0).Text)
+
+            Dim selectedItem As PasswordItem
+            selectedItem = VaultService.GetItems().Items(index)
+
+            DBOModifyEntry.TxtId.Text = selectedItem.InternalId
+            DBOModifyEntry.TxtUrl.Text = selectedItem.SiteName
+            DBOModifyEntry.TxtUsername.Text = selectedItem.UserName
+            DBOModifyEntry.boxPassword.Text = selectedItem.Password
+            DBOModifyEntry.TxtEmail.Text = selectedItem.Email
+            DBOModifyEntry.TxtDescription.Text = selectedItem.Description
+            DBOModifyEntry.TxtNotes.Text = selectedItem.Notes
+
+            ' Display the form
+            res = DBOModifyEntry.ShowDialog()
+
+            ' IF THE USER CLICKED OK
+            If res = DialogResult.OK Then
+
+                ' Refresh the form
+                RefreshPasswordList()
+
+                ' Record the event
+                AppContext.Logger.StartEntry("The user has modified a password", "Item Modification", String.Empty)
+
+            Else
+                ' The user does not save information
+                AppContext.Logger.StartEntry("The user does not want to changes to passwords being made.", "Item Modification", String.Empty)
+            End If
+        Else
+            If VaultService.GetItems() IsNot Nothing Then
+                lblOverview.Text = StringTable.ResolveString(-1111939988)
+            End If
+            lblOverview.ForeColor = Color.Red
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111940081), "Item Modification", String.Empty)
+        End If
+
+
+    End Sub
+
+
+    Private Sub OnCopyNameClicked(sender As Object, e As EventArgs)
+        CopyEntryNameToClipboard()
+    End Sub
+
+    Private Sub CopyEntryNameToClipboard()
+        ' Copying to clipboard the password of selection
+        If ListView.SelectedItems.Count > 0 Then
+            ClipboardCleaner.SetClipboardText(VaultService.GetItemPassword(ListView.SelectedItems(0).Text))
+            lblOverview.Text = "Successfully copied password to clipboard. You will have " & Preferences.Default.ClipboardClearTime & " seconds until it is deleted."
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939681), "Clpbrd  ReadWrite", String.Empty)
+        End If
+
+    End Sub
+    Private Sub OnCopyUserNameClicked(sender As Object, e As EventArgs)
+        ' Copying to clipboard the user name of selection
+        If ListView.SelectedItems.Count > 0 Then
+            ClipboardCleaner.SetClipboardText(ListView.SelectedItems.Item(0).SubItems(2).Text)
+            lblOverview.Text = "Successfully copied username to clipboard. You will have " & Preferences.Default.ClipboardClearTime & " seconds until it is deleted."
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939718), "Clpbrd  ReadWrite", String.Empty)
+        End If
+
+    End Sub
+
+    Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs)
+        If ListView.SelectedItems.Count > 0 Then
+            Dim index As Integer = VaultService.FindItemIndex(ListView.SelectedItems(0).Text)
+
+            Dim selectedItem As PasswordItem = VaultService.GetItems().Items(index)
+            ClipboardCleaner.SetClipboardText(selectedItem.Email)
+            lblOverview.Text = StringTable.ResolveString(-1111939740) & Preferences.Default.ClipboardClearTime & " seconds until it is deleted."
+            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939798), "Clpbrd  ReadWrite", String.Empty)
+        End If
+
+    End Sub
+
+    Private Sub OnLaunchToolClicked(sender As Object, e As EventArgs)
+        LaunchPasswordTool()
+    End Sub
+
+    Private Sub LaunchPasswordTool()
+        If ListView.SelectedItems.Count > 0 Then
+            Dim index As Integer = VaultService.FindItemIndex(ListView.SelectedItems(0).Text)
+
+            Dim selectedItem As PasswordItem = VaultService.GetItems().Items(index)
+
+            Dim strPasswordHider As New Threading.Thread(AddressOf SetSelectedItem)
+            strPasswordHider.TrySetApartmentState(Threading.ApartmentState.STA)
+            strPasswordHider.Start(selectedItem)
+        Else
+
+            If VaultService.GetItems() IsNot Nothing Then
+                lblOverview.Text = "<b>You must select a line first.</b>"
+            End If
+            lblOverview.ForeColor = Color.Red
+
+        End If
+        ContextMenu.Close()
+    End Sub
+End Class

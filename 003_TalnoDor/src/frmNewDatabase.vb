@@ -1,0 +1,210 @@
+Imports System.IO
+Imports System.Threading
+
+Public Class frmNewDatabase
+#Region "   VARIABLES   "
+    Private saltValue As String = AppConstants.GetSalt
+    Private passPhrase As String = AppConstants.GetEncryptionKey
+    Private iterations As Integer = AppConstants.GetIterations
+#End Region
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub frmNewDatabase_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
+        SetupTheme()
+        txtPass.UseSystemPasswordChar = True
+        txtPassConfirm.UseSystemPasswordChar = True
+        ' Online is preselected only when logged in, because the online option is disabled
+        ' otherwise.
+        If AppSettings.GetCurrentSettings.DefaultStorage = [Enum].DefaultStorageMethod.Online And AppState._isLoggedIn Then
+            rbOnline.Checked = True
+        End If
+        DisplayAPIWarning()
+        AppState.Logger.WriteInstantLog("New Database form OnLoad", StringResolver.ResolveString(-1111932328), String.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Online storage can be chosen only while logged in. While logged out, the timer repeats this
+    ''' check every 2000 ms.
+    ''' </summary>
+    Private Sub DisplayAPIWarning()
+        rbOnline.Enabled = AppState._isLoggedIn
+        If Not AppState._isLoggedIn Then
+            tmrAPI.Enabled = True
+        Else
+            tmrAPI.Enabled = False
+        End If
+        btnEnableOnline.Visible = Not rbOnline.Enabled And AppSettings.GetCurrentSettings.OnlineSyncKey = String.Empty
+    End Sub
+
+    Private Sub SetupTheme()
+        Me.Icon = AppResources.IconStorageEditMulti
+        Dim mtrlSkinMngr As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
+
+        If AppSettings.GetCurrentSettings.Theme = [Enum].Theme.Light Or AppSettings.GetCurrentSettings.Theme = [Enum].Theme.System Then
+            mtrlSkinMngr.AddFormToManage(Me)
+            mtrlSkinMngr.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
+        Else
+            mtrlSkinMngr.AddFormToManage(Me)
+            mtrlSkinMngr.Theme = MaterialSkin.MaterialSkinManager.Themes.LIGHT
+        End If
+
+        lblHint.Font = New Font(lblHint.Font, FontStyle.Italic)
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
+        Me.DialogResult = DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub btnCreate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCreate.Click
+        UpdateHint()
+    End Sub
+
+
+    Private Sub UpdateHint()
+        ' The hint text doubles as a busy flag: while it shows the in-progress message, further
+        ' Create clicks return at once, so only one creation thread runs.
+        If lblHint.Text = StringResolver.ResolveString(-1111933115) Then Return
+
+        FormatHint()
+
+        lblHint.Text = StringResolver.ResolveString(-1111933115)
+        btnCreate.Enabled = False
+
+        ' Creation and loading run on a separate thread so the dialog stays responsive. If STA
+        ' cannot be set, TrySetApartmentState returns false and the thread still starts.
+        Dim propertyThread As New Thread(AddressOf UpdateHintThreaded)
+        propertyThread.TrySetApartmentState(ApartmentState.STA)
+        propertyThread.Start()
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs on the worker thread and reads and writes controls directly. This depends on the
+    ''' cross-thread check being turned off in Load.
+    ''' </summary>
+    Private Sub UpdateHintThreaded()
+        AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933080), StringResolver.ResolveString(-1111932328), String.Empty)
+
+        ' In VB, And binds tighter than Or, so this reads as (local and no local file) or (online
+        ' and no sync file). An existing database of that name is never overwritten.
+        If rbLocal.Checked And Not File.Exists(PathHelper.GetNamedDataFile(txtPath.Text)) Or rbOnline.Checked And Not File.Exists(PathHelper.GetSyncFilePath(txtPath.Text)) Then
+            Dim result As String = DatabaseManager.CreateDatabase(txtPath.Text, txtPass.Text, saltValue, passPhrase, iterations, rbOnline.Checked)
+
+            ' Any result other than the success string is an error message and is shown as the
+            ' hint.
+            If result = StringResolver.ResolveString(-1111924432) Then
+                If MaterialCheckBox1.Checked Then
+                    Dim eHash As Boolean = False
+                    ' The database is reopened with the same salt, pass phrase and iterations it
+                    ' was created with.
+                    result = DatabaseManager.LoadDatabase(txtPath.Text, txtPass.Text, saltValue, passPhrase, iterations, rbOnline.Checked, eHash)
+                    If result = StringResolver.ResolveString(-1111924432) Then
+                        AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
+                        Me.DialogResult = DialogResult.OK
+                        Me.Close()
+                    Else
+                        lblHint.Text = result
+                        lblHint.ForeColor = Color.Red
+                        AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933136), StringResolver.ResolveString(-1111932328), result)
+                    End If
+                Else
+                    AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
+                    Me.DialogResult = DialogResult.OK
+                    Me.Close()
+                End If
+            Else
+                lblHint.Text = result
+                lblHint.ForeColor = Color.Red
+                AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), result)
+            End If
+
+            ' Lets the user retry after an error message.
+            btnCreate.Enabled = True
+        Else
+            btnCreate.Enabled = True
+            lblHint.Text = StringResolver.ResolveString(-1111933707)
+            lblHint.ForeColor = Color.Red
+            AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), StringResolver.ResolveString(-1111933823))
+        End If
+    End Sub
+
+    Private Sub FormatHint()
+        Dim currentSkinManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
+        If currentSkinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK Then
+            lblHint.ForeColor = Color.Transparent
+        Else
+            lblHint.ForeColor = Color.Black
+        End If
+    End Sub
+
+    Private Sub UpdateStrength()
+        ' Create stays disabled unless the password is non-empty and both fields match.
+        btnCreate.Enabled = False
+
+        If txtPass.Text <> String.Empty Then
+            If txtPass.Text = txtPassConfirm.Text Then
+                Dim strength As String
+                Dim score As PasswordAnalyzer.PasswordScore = PasswordAnalyzer.PasswordStrength(txtPass.Text)
+                ' "/" is floating division. For example, a score of 3 gives 3 / 5 * 100 = 60, and
+                ' a score of 1 gives exactly 20.
+                strength = CStr(CInt(score) / 5 * 100)
+                ' Only values above 20 keep the theme colour, so a score of 1 shows in red.
+                If strength > 20.0 Then
+                    FormatHint()
+                Else
+                    lblHint.ForeColor = Color.Red
+                End If
+
+                lblHint.Text = "New password strength: " & strength & "%"
+                btnCreate.Enabled = True
+            Else
+                lblHint.Text = "Passwords do not match"
+                lblHint.ForeColor = Color.Red
+            End If
+        Else
+            lblHint.Text = "Please type password"
+            lblHint.ForeColor = Color.Red
+        End If
+    End Sub
+
+    Private Sub txtPass_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtPass.TextChanged
+        UpdateStrength()
+    End Sub
+
+    Private Sub txtPassConfirmTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtPassConfirm.TextChanged
+        UpdateStrength()
+    End Sub
+
+    Private Sub btnAdvancedConnection_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MaterialRaisedButton1.Click
+        Dim advEncryption As New frmAdvancedEncryptionParams
+        advEncryption.Owner = Me
+        advEncryption.IterationsTextBox.Text = iterations
+        advEncryption.IvTextBox.Text = saltValue
+        advEncryption.SaltTextBox.Text = passPhrase
+        Dim dResult As DialogResult = advEncryption.ShowDialog()
+
+        ' The values change only on OK. Cancel keeps the current ones.
+        If dResult = DialogResult.OK Then
+            saltValue = advEncryption.IvTextBox.Text
+            passPhrase = advEncryption.SaltTextBox.Text
+            iterations = advEncryption.IterationsTextBox.Text
+        End If
+    End Sub
+
+    Private Sub tmrAPI_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrAPI.Tick
+        DisplayAPIWarning()
+    End Sub
+
+    Private Sub btnEnableOnline_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnEnableOnline.Click
+        ' Ignore lets the caller tell this exit apart from OK and Cancel.
+        Me.DialogResult = DialogResult.Ignore
+        Me.Close()
+    End Sub
+
+    Private Sub txtPassConfirm_Click(ByVal sender As Object, ByVal e As EventArgs) Handles txtPassConfirm.Click
+    End Sub
+End Class

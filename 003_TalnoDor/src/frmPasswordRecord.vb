@@ -1,0 +1,161 @@
+Imports MaterialSkin
+Public Class frmPasswordRecord
+    Private Sub frmPasswordRecord_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        CheckForIllegalCrossThreadCalls = False
+        LoadForm()
+    End Sub
+
+    Private Sub LoadForm()
+        Me.Icon = AppResources.AppIcon
+        txtPassword.UseSystemPasswordChar = True
+        LblHint.Font = New Font(LblHint.Font, FontStyle.Italic)
+
+        ' Themes 0 and 2 use the dark skin, and every other value uses the light one.
+        If AppSettings.Instance.Theme = 0 Or AppSettings.Instance.Theme = 2 Then
+            Dim manager As MaterialSkinManager = MaterialSkinManager.Instance
+            manager.AddFormToManage(Me)
+            manager.Theme = MaterialSkinManager.Themes.DARK
+            ' TxtNotes is a plain TextBox that the skin manager does not style, so its colours are
+            ' set by hand. RGB(51, 51, 51) gives 51 + 51*256 + 51*65536 = 3355443.
+            TxtNotes.BackColor = ColorExtension.ToColor(RGB(51, 51, 51))
+            TxtNotes.ForeColor = Color.White
+        Else
+            Dim manager As MaterialSkinManager = MaterialSkinManager.Instance
+            manager.AddFormToManage(Me)
+            manager.Theme = MaterialSkinManager.Themes.LIGHT
+            TxtNotes.BackColor = Color.White
+            TxtNotes.ForeColor = Color.Black
+        End If
+        TxtNotes.Font = SkinManager.ROBOTO_MEDIUM_11
+    End Sub
+
+    Private Sub BtnCancel_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
+        DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub BtnConfirm_Click(sender As Object, e As EventArgs) Handles BtnConfirm.Click
+        StartConfirm()
+    End Sub
+    Private Sub StartConfirm()
+        ' The save runs on its own thread so the form stays responsive while the entry is
+        ' encrypted and written.
+        Dim myThread As New System.Threading.Thread(AddressOf btnConfirmTry)
+        ' The apartment state can only be set before Start, so this call must stay ahead of it.
+        myThread.TrySetApartmentState(System.Threading.ApartmentState.STA)
+        myThread.Start()
+    End Sub
+    Private Sub btnConfirmTry()
+        AppState.Logger.WriteLine("Click confirm", "frmPasswordRecord", String.Empty)
+        ' The ID box holds "auto" for a new record (its designer default), "none" when nothing
+        ' needs saving, and otherwise the ID of the record to update.
+        If TxtId.Text = "auto" Then
+            BtnConfirm.Enabled = False
+            LblHint.Text = "Encrypting and saving to database..."
+            Dim ValidateFeedback As String = DatabaseManager.AddNewItem(TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text, False)
+            ' Only the exact string "OK" counts as success. Any other returned text is treated as
+            ' an error message and shown in the hint label.
+            If ValidateFeedback = "OK" Then
+                AppState.Logger.WriteLine("Validation OK", "frmPasswordRecord", String.Empty)
+                Me.DialogResult = DialogResult.OK
+                Me.Close()
+            Else
+                AppState.Logger.WriteLine("Validation error: ", "frmPasswordRecord", ValidateFeedback)
+                LblHint.Text = ValidateFeedback
+                LblHint.ForeColor = Color.Red
+            End If
+            ' The button is re-enabled so the user can correct the fields and try again after an
+            ' error.
+            BtnConfirm.Enabled = True
+        ElseIf TxtId.Text = "none" Then
+            AppState.Logger.WriteLine("ID OK", "frmPasswordRecord", "No changes")
+            Me.DialogResult = DialogResult.OK
+            Me.Close()
+        Else
+            BtnConfirm.Enabled = False
+            LblHint.Text = "Encrypting and saving to database..."
+            Dim ValidateFeedback As String = DatabaseManager.UpdateItem(TxtId.Text, TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text)
+            If ValidateFeedback = "OK" Then
+                AppState.Logger.WriteLine("Validation OK", "frmPasswordRecord", ValidateFeedback)
+                Me.DialogResult = DialogResult.OK
+                Me.Close()
+            Else
+                LblHint.Text = ValidateFeedback
+                LblHint.ForeColor = Color.Red
+                AppState.Logger.WriteLine("Validation error: ", "frmPasswordRecord", ValidateFeedback)
+            End If
+            BtnConfirm.Enabled = True
+        End If
+    End Sub
+
+    Private Sub BtnGenerate_Click(sender As Object, e As EventArgs) Handles BtnGenerate.Click 'SELECT RANDOM PASSWORD
+        ' When asking is turned off, the stored settings are used without showing the dialog.
+        If AppSettings.Instance.RandomPwdAlwaysAsk = True Then
+            Dim foptions As New frmRandomPasswordSettings
+            foptions.Owner = Me
+            foptions.Text = "Random password settings"
+            foptions.GetBtnConfirm.Text = "Generate"
+            foptions.GetMaterialCheckBox7.Visible = True
+            If (foptions.ShowDialog = DialogResult.OK) Then
+                ' The chosen options are saved as defaults only when this box is ticked. The
+                ' password below is always generated from the dialog's current values.
+                If foptions.GetMaterialCheckBox7.Checked = True Then
+                    AppSettings.Instance.RandomPwdLatinUppercase = foptions.GetMaterialCheckBox1.Checked
+                    AppSettings.Instance.RandomPwdLatinLowercase = foptions.GetMaterialCheckBox2.Checked
+                    AppSettings.Instance.RandomPwdNumbers = foptions.GetMaterialCheckBox3.Checked
+                    AppSettings.Instance.RandomPwdSpecialChars = foptions.GetMaterialCheckBox4.Checked
+                    If foptions.GetMaterialCheckBox5.Checked = True And foptions.GetTxtChars.Text <> String.Empty Then
+                        AppSettings.Instance.RandomPwdOwnChars = foptions.GetTxtChars.Text
+                    Else
+                        AppSettings.Instance.RandomPwdOwnChars = String.Empty
+                    End If
+                    AppSettings.Instance.DefaultRandomPasswordLength = CInt(foptions.GetTxtLength.Text)
+                    AppSettings.Instance.Save()
+                End If
+                txtPassword.Text = PasswordGenerator.GenerateCustomPassword(CInt(foptions.GetTxtLength.Text), foptions.GetMaterialCheckBox1.Checked, foptions.GetMaterialCheckBox2.Checked, foptions.GetMaterialCheckBox3.Checked, foptions.GetMaterialCheckBox4.Checked, foptions.GetTxtChars.Text)
+                ' The new password is also placed on the clipboard so it can be pasted right away.
+                ClipboardCleaner.CopyToClipboard(txtPassword.Text)
+            End If
+        Else
+            txtPassword.Text = PasswordGenerator.GenerateCustomPassword(AppSettings.Instance.DefaultRandomPasswordLength, AppSettings.Instance.RandomPwdLatinUppercase, AppSettings.Instance.RandomPwdLatinLowercase, AppSettings.Instance.RandomPwdNumbers, AppSettings.Instance.RandomPwdSpecialChars, AppSettings.Instance.RandomPwdOwnChars)
+            ClipboardCleaner.CopyToClipboard(txtPassword.Text)
+        End If
+
+    End Sub
+
+    Private Sub CheckShowPassword_CheckedChanged(sender As Object, e As EventArgs) Handles CheckShowPassword.CheckedChanged
+        txtPassword.UseSystemPasswordChar = Not CheckShowPassword.Checked
+    End Sub
+
+    'SELECT URL
+    Private Sub BtnSelectSite_Click(sender As Object, e As EventArgs) Handles BtnSelectSite.Click
+        Dim fSelectSite As New frmSelectSite
+        fSelectSite.Owner = Me
+        ' The lowercased copy is used only for the prefix check, and the original text is passed
+        ' on unchanged.
+        Dim proto As String = TxtUrl.Text.ToLower()
+        If proto.StartsWith("http://") Or proto.StartsWith("https://") Or proto.StartsWith("file://") Then
+            fSelectSite.UrlTextField.Text = TxtUrl.Text
+            fSelectSite.UrlRadioButton.Checked = True
+        Else
+            ' An empty address leaves the site dialog with its own defaults.
+            If TxtUrl.Text <> String.Empty Then
+                Dim DQ_FullName As String = String.Empty
+                Dim DQ_SubDomain As String = DialogHelper.GetURL_Domain(TxtUrl.Text, DQ_FullName)
+                fSelectSite.AppRadioButton.Checked = True
+                fSelectSite.AppPathTextField.Text = DQ_SubDomain
+                fSelectSite.AppArgsTextField.Text = DQ_FullName
+            End If
+        End If
+
+        If (fSelectSite.ShowDialog = DialogResult.OK) Then
+            If fSelectSite.UrlRadioButton.Checked = True Then
+                TxtUrl.Text = fSelectSite.UrlTextField.Text
+            Else
+                TxtUrl.Text = "http://" & fSelectSite.AppPathTextField.Text & "." & fSelectSite.AppArgsTextField.Text
+            End If
+        End If
+    End Sub
+
+
+End Class

@@ -1,0 +1,83 @@
+Imports MaterialSkin
+
+Public Class frmResetSyncKey
+
+    Private Sub frmResetSyncKey_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        SetTheme()
+        ' ResetSyncKey sets control properties from a worker thread, and these calls would throw
+        ' with this check on. The setting applies to every form in the process.
+        System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = false
+        AppContext.Log.Write(StringTable.GetString(-1111944556), StringTable.GetString(-1111917324), String.Empty)
+    End Sub
+
+    Private Sub SetTheme()
+        Me.Icon = UiResources.AppIcon()
+
+        ' Theme values 0 and 2 select dark, and any other value selects light.
+        If Preferences.GetInstance.Theme = 0 Or Preferences.GetInstance.Theme = 2 Then
+            Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
+            skinManager.AddFormToManage(Me)
+            skinManager.Theme = MaterialSkinManager.Themes.DARK
+        Else
+            Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
+            skinManager.AddFormToManage(Me)
+            skinManager.Theme = MaterialSkinManager.Themes.LIGHT
+        End If
+
+        HintLabel.Font = New Font(HintLabel.Font, FontStyle.Italic)
+    End Sub
+
+    Private Sub DefaultSyncKeyLabel()
+        Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
+        If skinManager.Theme = MaterialSkinManager.Themes.DARK Then
+            HintLabel.ForeColor = Color.Transparent
+        Else
+            HintLabel.ForeColor = Color.Black
+        End If
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
+        Close()
+    End Sub
+
+    Private Sub btnConfirm_Click(sender As Object, e As EventArgs) Handles ConfirmButton.Click
+        CheckPassword()
+    End Sub
+
+    Private Sub CheckPassword()
+        If SyncKeyField.Text = ConfirmKeyField.Text Then
+            ' Matching is exact and case-sensitive, and two empty fields also match. The server
+            ' call runs on its own thread so the form stays responsive.
+            Dim [variant] As New Threading.Thread(AddressOf ResetSyncKey)
+            [variant].TrySetApartmentState(Threading.ApartmentState.STA)
+            [variant].Start()
+        Else
+            HintLabel.Text = "Password and confirmation do not match"
+            HintLabel.ForeColor = Color.Red
+        End If
+    End Sub
+
+    Private Sub ResetSyncKey()
+        AppContext.Log.Write(StringTable.GetString(-1111944524), StringTable.GetString(-1111917324), String.Empty)
+        ConfirmButton.Enabled = false
+        HintLabel.Text = "Please wait..."
+        DefaultSyncKeyLabel()
+        Dim data As String = "ResetSyncKey=1;NewSyncKey=" & SyncKeyField.Text
+        Dim response As String = CryptoService.SendKeyRequest(StringTable.GetString(-1111923968), data, StringTable.GetString(-1111924516))
+        ' Only this exact reply counts as success. Any other text is shown to the user and logged
+        ' as the error.
+        If response = StringTable.GetString(-1111924432) Then
+            HintLabel.Text = "You have successfully changed your sync key."
+            HintLabel.ForeColor = Color.Green
+            AppContext.Log.Write(StringTable.GetString(-1111944691), StringTable.GetString(-1111917324), String.Empty)
+            ' OK is set only here, so a ShowDialog caller can tell a changed key from a cancel.
+            Me.DialogResult = DialogResult.OK
+            Me.Close()
+        Else
+            HintLabel.Text = response
+            HintLabel.ForeColor = Color.Red
+            ConfirmButton.Enabled = true
+            AppContext.Log.Write(StringTable.GetString(-1111944664), StringTable.GetString(-1111917324), response)
+        End If
+    End Sub
+End Class

@@ -1,0 +1,87 @@
+Imports MaterialSkin
+
+Public Class frmUpdate
+    Sub New()
+        InitializeComponent()
+    End Sub
+    Private Sub FormLoad() Handles Me.Load
+        ' StartUpdate runs on a worker thread and sets control properties directly; this turns off
+        ' the check that would otherwise throw on those calls.
+        Form.CheckForIllegalCrossThreadCalls = False
+        SetIcon_Click()
+        AppContext.Logger.WriteLog("Fereshta e update u hap", StringTable.ResolveString(-1111925025), String.Empty)
+    End Sub
+    Private Sub SetIcon_Click()
+        Me.Icon = UiResources.GetIcon
+        ' Theme values 0 and 2 select dark; any other value selects light.
+        If Preferences.Instance.Theme = 0 Or Preferences.Instance.Theme = 2 Then
+            Dim skinManager = MaterialSkinManager.Instance
+            skinManager.AddFormToManage(Me)
+            skinManager.Theme = MaterialSkinManager.Themes.DARK
+        Else
+            Dim skinManager = MaterialSkinManager.Instance
+            skinManager.AddFormToManage(Me)
+            skinManager.Theme = MaterialSkinManager.Themes.LIGHT
+        End If
+    End Sub
+
+    Private Sub ChangeLabelColor()
+        Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
+        If skinManager.Theme = MaterialSkinManager.Themes.DARK Then
+            lblHint.ForeColor = Color.Transparent
+        Else
+            lblHint.ForeColor = Color.Black
+        End If
+    End Sub
+
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        AppContext.Logger.WriteLog("Klikoi butonin SKIP.", StringTable.ResolveString(-1111925025), String.Empty)
+        MyClass.DialogResult = DialogResult.Cancel
+        Close()
+    End Sub
+
+    Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btnUpdate.Click
+        StartWorker()
+    End Sub
+
+    Private Sub StartWorker()
+        Dim Worker As New Threading.Thread(AddressOf StartUpdate)
+        ' Apartment state can only be set before Start. The worker keeps the form responsive while
+        ' the server is contacted.
+        Worker.TrySetApartmentState(Threading.ApartmentState.STA)
+        Worker.Start()
+
+    End Sub
+
+    ''' <summary>
+    ''' Both buttons stay disabled meanwhile, so a second worker cannot start.
+    ''' </summary>
+    Private Sub StartUpdate()
+        AppContext.Logger.WriteLog("Filloi procedura e perditesimit.", StringTable.ResolveString(-1111925025), String.Empty)
+        btnUpdate.Enabled = False
+        btnCancel.Enabled = False
+        ChangeLabelColor()
+        lblHint.Text = "Duke u lidhur me serverin..."
+        If AppUpdater.CheckForUpdate() = True Then
+            ' On success the End statement stops the whole process at once, so nothing after it
+            ' runs.
+            If AppUpdater.LaunchUpdater(False) = True Then
+                AppContext.Logger.WriteLog("Procedura e perditesimit u krye me sukses.", StringTable.ResolveString(-1111925025), String.Empty)
+                End
+            Else
+                lblHint.Text = AppUpdater.GetLastError
+                lblHint.ForeColor = Color.Red
+                AppContext.Logger.WriteLog(StringTable.ResolveString(-1111941925), StringTable.ResolveString(-1111925025), AppUpdater.GetLastError)
+            End If
+        Else
+            lblHint.Text = AppUpdater.GetLastError
+            lblHint.ForeColor = Color.Red
+            AppContext.Logger.WriteLog(StringTable.ResolveString(-1111941911), StringTable.ResolveString(-1111925025), AppUpdater.GetLastError)
+        End If
+        ' Reached only when checking or launching fails, so the user can retry or skip.
+        btnCancel.Enabled = True
+        btnUpdate.Enabled = True
+    End Sub
+
+End Class
