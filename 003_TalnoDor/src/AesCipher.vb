@@ -3,9 +3,9 @@ Imports System.Security.Cryptography
 Imports System.Text
 
 Public NotInheritable Class AesCipher
-    Dim Passphrase As String = AppConstants.bz()
-    Dim SaltSizeInBytes As Integer = AppConstants.aop()
-    Dim SaltInBytes As String = AppConstants.ca()
+    Dim Passphrase As String = AppConstants.Salt
+    Dim SaltSizeInBytes As Integer = AppConstants.Iterations
+    Dim SaltInBytes As String = AppConstants.LargeSalt
     Dim Salt As Byte()
     Dim IV As Byte()
     Public Sub New()

@@ -45,7 +45,7 @@ Public NotInheritable Class AppUpdater
         If deploy = StringResolver.ResolveString(-1111924432) Then
             Return True
         Else
-            AppState._status.AddEntry(StringResolver.ResolveString(-1111889786), "EVK", deploy)
+            AppState._status.Log(StringResolver.ResolveString(-1111889786), "EVK", deploy)
             SetLastError(deploy)
             Return False
         End If
@@ -57,7 +57,7 @@ Public NotInheritable Class AppUpdater
         Dim args As String = "CheckSelf" & """" & Application.ExecutablePath & """" & " " & "/AutoUpdate"
         Dim cmd As String = PathHelper.GetUserFolder & StringResolver.ResolveString(-1111889706)
 
-        If AppSettings.Current.AutoUpdateEnabled Then
+        If My.Settings.AutoUpdateEnabled Then
             args &= " /INSTALL"
         End If
 
@@ -69,7 +69,7 @@ Public NotInheritable Class AppUpdater
             Process.Start(cmd, args)
             Return True
         Catch ex As Exception
-            AppState._status.AddEntry(StringResolver.ResolveString(-1111889804), "EVK", ex.Message)
+            AppState._status.Log(StringResolver.ResolveString(-1111889804), "EVK", ex.Message)
             SetLastError(ex.Message)
             Return False
         End Try
@@ -80,14 +80,14 @@ Public NotInheritable Class AppUpdater
 
         Try
             Dim name As String = StringResolver.ResolveString(-1111889821)
-            Dim str As String = CryptoService.MakeRequest(StringResolver.ResolveString(-1111923968), name, String.Empty)
+            Dim str As String = CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & name, String.Empty)
 
             Dim strength As Integer = CInt(str)
 
             Return strength
 
         Catch ex As Exception
-            AppState._status.AddEntry(StringResolver.ResolveString(-1111889908), "EVK", ex.Message)
+            AppState._status.Log(StringResolver.ResolveString(-1111889908), "EVK", ex.Message)
             SetLastError(ex.Message)
             Return -1
         End Try

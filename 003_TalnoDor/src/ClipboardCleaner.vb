@@ -10,4 +10,32 @@ Public NotInheritable Class ClipboardCleaner
 
     Public Delegate Sub ClipboardClearCallback()
 
+    ''' <summary>
+    ''' Sets the method called when the clipboard has been cleared.
+    ''' </summary>
+    Public Shared Sub SetCallback(ByVal callback As ClipboardClearCallback)
+        FlipFinished = callback
+    End Sub
+
+    ''' <summary>
+    ''' Puts text on the clipboard and clears it after My.Settings.ClipboardClearTime seconds.
+    ''' </summary>
+    Public Shared Sub SetClipboardText(ByVal text As String)
+        Clipboard = text
+        System.Windows.Forms.Clipboard.SetText(text)
+        IntArrayCount = 0
+        tmrClearClipboard.Interval = 1000
+        tmrClearClipboard.Start()
+    End Sub
+
+    Private Shared Sub tmrClearClipboard_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrClearClipboard.Tick
+        IntArrayCount += 1
+        If IntArrayCount < My.Settings.ClipboardClearTime Then Exit Sub
+        tmrClearClipboard.Stop()
+        ' Only the text put there is cleared; anything copied since stays.
+        If System.Windows.Forms.Clipboard.GetText() = Clipboard Then System.Windows.Forms.Clipboard.Clear()
+        Clipboard = String.Empty
+        If FlipFinished IsNot Nothing Then FlipFinished()
+    End Sub
+
 End Class

@@ -18,9 +18,9 @@ Public NotInheritable Class DatabaseManager
     Private Shared _encrypted As Boolean = False
     Private Shared _syncFailed As Boolean = False
     Private Shared _key1 As String = String.Empty
-    Private Shared _key2 As String = AppConstants.DefaultKey2
-    Private Shared _key3 As String = AppConstants.DefaultKey3
-    Private Shared _key4 As Integer = AppConstants.DefaultKey4
+    Private Shared _key2 As String = AppConstants.LargeSalt
+    Private Shared _key3 As String = AppConstants.Salt
+    Private Shared _key4 As Integer = AppConstants.Iterations
 
 #End Region
 
@@ -103,7 +103,7 @@ Public NotInheritable Class DatabaseManager
     ''' saving merged changes does not start a new sync, which would abort the one running.
     ''' </summary>
     Public Shared Sub SaveDatabase(ByVal skipSyncCheck As Boolean)
-        AppState.Logger.Log(StringResolver.ResolveString(-1111891217), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891321) & IsEncrypted().ToString)
+        AppState._status.Log(StringResolver.ResolveString(-1111891217), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891321) & IsEncrypted().ToString)
 
         Dim fName As String = PathHelper.GetNamedDataFile(GetCurrentFile())
         If IsEncrypted() Then
@@ -118,7 +118,7 @@ Public NotInheritable Class DatabaseManager
             RestartSyncThread()
         End If
 
-        AppState.Logger.Log(StringResolver.ResolveString(-1111891274), StringResolver.ResolveString(-1111891303), String.Empty)
+        AppState._status.Log(StringResolver.ResolveString(-1111891274), StringResolver.ResolveString(-1111891303), String.Empty)
 
     End Sub
 
@@ -128,12 +128,12 @@ Public NotInheritable Class DatabaseManager
     ''' </summary>
     Public Shared Sub RestartSyncThread()
 
-        AppState.Logger.Log(StringResolver.ResolveString(-1111891295), StringResolver.ResolveString(-1111891303), String.Empty)
+        AppState._status.Log(StringResolver.ResolveString(-1111891295), StringResolver.ResolveString(-1111891303), String.Empty)
 
         'stop this thread if alive
         If _syncThread.IsAlive Then
             _syncThread.Abort()
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891381), StringResolver.ResolveString(-1111891303), String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111891381), StringResolver.ResolveString(-1111891303), String.Empty)
         End If
 
         'start thread
@@ -185,12 +185,12 @@ Public NotInheritable Class DatabaseManager
 
                     ShowMustSyncFirst(GetCurrentFile())
                     SetSyncFailed(True)
-                    AppState.Logger.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111890956))
+                    AppState._status.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111890956))
                     Exit Sub
                 End If
 
                 SetNewDatabase(False)
-                AppState.Logger.Log(StringResolver.ResolveString(-1111891046), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891068))
+                AppState._status.Log(StringResolver.ResolveString(-1111891046), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891068))
 
             End If
 
@@ -206,7 +206,7 @@ Public NotInheritable Class DatabaseManager
             fileName = PathHelper.GetSyncFilePath(GetCurrentFile())
             fileContents = File.ReadAllText(fileName)
 
-            postData = StringResolver.ResolveString(-1111924409) & AppSettings.Current.OnlineSyncKey & StringResolver.ResolveString(-1111923853) & GetCurrentFile() & StringResolver.ResolveString(-1111924377) & fileContents & StringResolver.ResolveString(-1111924455) & DialogHelper.FormatDate(Now)
+            postData = StringResolver.ResolveString(-1111924409) & My.Settings.OnlineSyncKey & StringResolver.ResolveString(-1111923853) & GetCurrentFile() & StringResolver.ResolveString(-1111924377) & fileContents & StringResolver.ResolveString(-1111924455) & DialogHelper.FormatDate(Now)
             result = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), postData, StringResolver.ResolveString(-1111924469))
 
             ' Clearing the flag lets the next LoadDatabase take the server copy over the local
@@ -215,19 +215,19 @@ Public NotInheritable Class DatabaseManager
                 AppState._isLoggedIn = True
                 ClearMustSync(GetCurrentFile())
                 RaiseEvent StatusChanged(StringResolver.ResolveString(-1111891037) & Now.ToString)
-                AppState.Logger.Log(StringResolver.ResolveString(-1111891073), StringResolver.ResolveString(-1111891303), String.Empty)
+                AppState._status.Log(StringResolver.ResolveString(-1111891073), StringResolver.ResolveString(-1111891303), String.Empty)
             Else
                 RaiseEvent StatusChanged(StringResolver.ResolveString(-1111926394) & result)
                 ShowMustSyncFirst(GetCurrentFile())
                 SetSyncFailed(True)
-                AppState.Logger.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), result)
+                AppState._status.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), result)
             End If
 
         ElseIf GetCurrentFile() <> String.Empty Then
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891095))
+            AppState._status.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891095))
             RaiseEvent StatusChanged(StringResolver.ResolveString(-1111891176))
         Else
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891295), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891751))
+            AppState._status.Log(StringResolver.ResolveString(-1111891295), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891751))
             RaiseEvent StatusChanged(StringResolver.ResolveString(-1111891765))
         End If
 
@@ -239,7 +239,7 @@ Public NotInheritable Class DatabaseManager
     ''' </summary>
     Private Shared Function DownloadItems(ByVal dbName As String) As PasswordItems
 
-        Dim postData As String = StringResolver.ResolveString(-1111891816) & AppSettings.Current.OnlineSyncKey & StringResolver.ResolveString(-1111923853) & dbName
+        Dim postData As String = StringResolver.ResolveString(-1111891816) & My.Settings.OnlineSyncKey & StringResolver.ResolveString(-1111923853) & dbName
         Dim response As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), postData, StringResolver.ResolveString(-1111924516))
 
         If response.StartsWith(StringResolver.ResolveString(-1111924530)) Then
@@ -256,9 +256,9 @@ Public NotInheritable Class DatabaseManager
                 Return dbItems
             End If
 
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891781), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891882))
+            AppState._status.Log(StringResolver.ResolveString(-1111891781), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111891882))
         Else
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891781), StringResolver.ResolveString(-1111891303), response)
+            AppState._status.Log(StringResolver.ResolveString(-1111891781), StringResolver.ResolveString(-1111891303), response)
         End If
 
         Return Nothing
@@ -284,12 +284,12 @@ Public NotInheritable Class DatabaseManager
                 ' Delete and restore both set DeletedItem and bump DateModified, so they merge
                 ' like edits.
                 If localItem.DateModified < remoteItem.DateModified Then
-                    GetItems().Items(index).SiteName = remoteItem.SiteName
-                    GetItems().Items(index).UserName = remoteItem.UserName
-                    GetItems().Items(index).Password = remoteItem.Password
-                    GetItems().Items(index).Email = remoteItem.Email
-                    GetItems().Items(index).Description = remoteItem.Description
-                    GetItems().Items(index).DateModified = remoteItem.DateModified
+                    GetItems().Items(index).SiteName(remoteItem.SiteName)
+                    GetItems().Items(index).UserName(remoteItem.UserName)
+                    GetItems().Items(index).Password(remoteItem.Password)
+                    GetItems().Items(index).Email(remoteItem.Email)
+                    GetItems().Items(index).Description(remoteItem.Description)
+                    GetItems().Items(index).DateModified(remoteItem.DateModified)
                     GetItems().Items(index).DeletedItem = remoteItem.DeletedItem
                     GetItems().Items(index).Notes = remoteItem.Notes
                     changes += 1
@@ -383,7 +383,7 @@ Public NotInheritable Class DatabaseManager
 
             Return StringResolver.ResolveString(-1111924432)
         Catch exx As Exception
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891865), StringResolver.ResolveString(-1111891303), exx.Message)
+            AppState._status.Log(StringResolver.ResolveString(-1111891865), StringResolver.ResolveString(-1111891303), exx.Message)
             Return exx.Message
         End Try
 
@@ -413,11 +413,11 @@ Public NotInheritable Class DatabaseManager
             db.SerializeAndEncrypt(Of PasswordItems)(dbItems, fn)
 
             If encrypted Then
-                postData = StringResolver.ResolveString(-1111924409) & AppSettings.Current.OnlineSyncKey & StringResolver.ResolveString(-1111923853) & dbName & StringResolver.ResolveString(-1111924377) & File.ReadAllText(fn) & StringResolver.ResolveString(-1111924455) & DialogHelper.FormatDate(Now)
+                postData = StringResolver.ResolveString(-1111924409) & My.Settings.OnlineSyncKey & StringResolver.ResolveString(-1111923853) & dbName & StringResolver.ResolveString(-1111924377) & File.ReadAllText(fn) & StringResolver.ResolveString(-1111924455) & DialogHelper.FormatDate(Now)
                 result = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), postData, StringResolver.ResolveString(-1111924469))
 
                 If result <> StringResolver.ResolveString(-1111924432) Then
-                    AppState.Logger.Log(StringResolver.ResolveString(-1111891523), StringResolver.ResolveString(-1111891303), result)
+                    AppState._status.Log(StringResolver.ResolveString(-1111891523), StringResolver.ResolveString(-1111891303), result)
                     File.Delete(fn)
                 End If
 
@@ -426,7 +426,7 @@ Public NotInheritable Class DatabaseManager
 
             Return StringResolver.ResolveString(-1111924432)
         Catch exx As Exception
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891624), StringResolver.ResolveString(-1111891303), exx.Message)
+            AppState._status.Log(StringResolver.ResolveString(-1111891624), StringResolver.ResolveString(-1111891303), exx.Message)
             Return exx.Message
         End Try
 
@@ -447,7 +447,7 @@ Public NotInheritable Class DatabaseManager
             If encrypted Then
                 fn = PathHelper.GetSyncFilePath(dbName)
 
-                Dim postData As String = StringResolver.ResolveString(-1111891816) & AppSettings.Current.OnlineSyncKey & StringResolver.ResolveString(-1111923853) & dbName
+                Dim postData As String = StringResolver.ResolveString(-1111891816) & My.Settings.OnlineSyncKey & StringResolver.ResolveString(-1111923853) & dbName
                 Dim response As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), postData, StringResolver.ResolveString(-1111924516))
 
                 If response.StartsWith(StringResolver.ResolveString(-1111924530)) Then
@@ -535,7 +535,7 @@ Public NotInheritable Class DatabaseManager
     ''' </summary>
     Public Shared Function FetchRemoteDatabases(ByRef status As String) As List(Of DatabaseListItem)
 
-        Dim postData As String = StringResolver.ResolveString(-1111888204) & AppSettings.Current.OnlineSyncKey
+        Dim postData As String = StringResolver.ResolveString(-1111888204) & My.Settings.OnlineSyncKey
         Dim res As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), postData, StringResolver.ResolveString(-1111924516))
         If res.StartsWith(StringResolver.ResolveString(-1111924530)) Then
             Dim results As List(Of DatabaseListItem)
@@ -606,18 +606,18 @@ Public NotInheritable Class DatabaseManager
             Dim newItem As New PasswordItem
 
             'unique ID
-            newItem.InternalId = GenerateUniqueId()
+            newItem.InternalId(GenerateUniqueId())
 
-            newItem.UserName = itemUsername
-            newItem.Password = itemPassword
-            newItem.Email = itemEmail
-            newItem.SiteName = itemService
-            newItem.Description = itemDescription
+            newItem.UserName(itemUsername)
+            newItem.Password(itemPassword)
+            newItem.Email(itemEmail)
+            newItem.SiteName(itemService)
+            newItem.Description(itemDescription)
             newItem.Notes = myNotes
 
             'Timestamp
-            newItem.DateAdded = Now
-            newItem.DateModified = newItem.DateAdded
+            newItem.DateAdded(Now)
+            newItem.DateModified(newItem.DateAdded)
 
             GetItems().Items.Add(newItem)
 
@@ -627,7 +627,7 @@ Public NotInheritable Class DatabaseManager
 
             Return StringResolver.ResolveString(-1111924432)
         Catch exx As Exception
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891965), StringResolver.ResolveString(-1111891303), exx.Message)
+            AppState._status.Log(StringResolver.ResolveString(-1111891965), StringResolver.ResolveString(-1111891303), exx.Message)
             Return exx.Message
         End Try
 
@@ -641,7 +641,7 @@ Public NotInheritable Class DatabaseManager
 
         Try
             'unique ID
-            newItem.InternalId = GenerateUniqueId()
+            newItem.InternalId(GenerateUniqueId())
 
             GetItems().Items.Add(newItem)
 
@@ -651,7 +651,7 @@ Public NotInheritable Class DatabaseManager
 
             Return StringResolver.ResolveString(-1111924432)
         Catch exx As Exception
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891965), StringResolver.ResolveString(-1111891303), exx.Message)
+            AppState._status.Log(StringResolver.ResolveString(-1111891965), StringResolver.ResolveString(-1111891303), exx.Message)
             Return exx.Message
         End Try
     End Function
@@ -670,21 +670,21 @@ Public NotInheritable Class DatabaseManager
                 Throw New Exception(StringResolver.ResolveString(-1111891927))
             End If
 
-            GetItems().Items(i).SiteName = itemService
-            GetItems().Items(i).UserName = itemUsername
-            GetItems().Items(i).Password = itemPassword
-            GetItems().Items(i).Email = itemEmail
-            GetItems().Items(i).Description = itemDescription
+            GetItems().Items(i).SiteName(itemService)
+            GetItems().Items(i).UserName(itemUsername)
+            GetItems().Items(i).Password(itemPassword)
+            GetItems().Items(i).Email(itemEmail)
+            GetItems().Items(i).Description(itemDescription)
             GetItems().Items(i).Notes = myNotes
 
             'Timestamp
-            GetItems().Items(i).DateModified = Now
+            GetItems().Items(i).DateModified(Now)
 
             SaveDatabase(False)
 
             Return StringResolver.ResolveString(-1111924432)
         Catch exx As Exception
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891503), StringResolver.ResolveString(-1111891303), exx.Message)
+            AppState._status.Log(StringResolver.ResolveString(-1111891503), StringResolver.ResolveString(-1111891303), exx.Message)
             Return exx.Message
         End Try
 
@@ -711,14 +711,14 @@ Public NotInheritable Class DatabaseManager
             'Move item to trash
             If IsEncrypted() Then
                 GetItems().Items(pwID).DeletedItem = True
-                GetItems().Items(pwID).DateModified = Now
+                GetItems().Items(pwID).DateModified(Now)
             Else
                 GetItems().Items.RemoveAt(pwID)
             End If
 
             Return StringResolver.ResolveString(-1111924432)
         Catch exx As Exception
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891463), StringResolver.ResolveString(-1111891303), exx.Message)
+            AppState._status.Log(StringResolver.ResolveString(-1111891463), StringResolver.ResolveString(-1111891303), exx.Message)
             Return exx.Message
         End Try
 
@@ -740,11 +740,11 @@ Public NotInheritable Class DatabaseManager
 
             'Move item from trash
             GetItems().Items(pwID).DeletedItem = False
-            GetItems().Items(pwID).DateModified = Now
+            GetItems().Items(pwID).DateModified(Now)
 
             Return StringResolver.ResolveString(-1111924432)
         Catch exx As Exception
-            AppState.Logger.Log(StringResolver.ResolveString(-1111891553), StringResolver.ResolveString(-1111891303), exx.Message)
+            AppState._status.Log(StringResolver.ResolveString(-1111891553), StringResolver.ResolveString(-1111891303), exx.Message)
             Return exx.Message
         End Try
 
@@ -799,7 +799,7 @@ Public NotInheritable Class DatabaseManager
             'Check that the ID has not been taken yet
             For Each item As PasswordItem In GetItems().Items
                 If item.InternalId = newID Then
-                    AppState.Logger.Log(StringResolver.ResolveString(-1111888300), StringResolver.ResolveString(-1111891303), String.Empty)
+                    AppState._status.Log(StringResolver.ResolveString(-1111888300), StringResolver.ResolveString(-1111891303), String.Empty)
                     Continue Do
                 End If
             Next
@@ -818,8 +818,8 @@ Public NotInheritable Class DatabaseManager
     ''' </summary>
     Private Shared Sub ShowMustSyncFirst(ByVal dbName As String)
         dbName = dbName.ToLower
-        AppSettings.Current.MustSyncFirst = AppSettings.Current.MustSyncFirst & dbName & StringResolver.ResolveString(-1111888272)
-        AppSettings.Current.Save()
+        My.Settings.MustSyncFirst = My.Settings.MustSyncFirst & dbName & StringResolver.ResolveString(-1111888272)
+        My.Settings.Save()
     End Sub
 
     ''' <summary>
@@ -827,15 +827,15 @@ Public NotInheritable Class DatabaseManager
     ''' </summary>
     Private Shared Sub ClearMustSync(ByVal dbName As String)
         dbName = dbName.ToLower & StringResolver.ResolveString(-1111888272)
-        AppSettings.Current.MustSyncFirst = AppSettings.Current.MustSyncFirst.Replace(dbName, String.Empty)
-        AppSettings.Current.Save()
+        My.Settings.MustSyncFirst = My.Settings.MustSyncFirst.Replace(dbName, String.Empty)
+        My.Settings.Save()
     End Sub
 
     ''' <summary>
     ''' Case-insensitive test against the whole flag list.
     ''' </summary>
     Private Shared Function GetSyncIsNecessary(ByVal dbName As String) As Boolean
-        Dim ca As String = AppSettings.Current.MustSyncFirst.ToLower
+        Dim ca As String = My.Settings.MustSyncFirst.ToLower
         dbName = dbName.ToLower
         Return ca.Contains(dbName)
     End Function

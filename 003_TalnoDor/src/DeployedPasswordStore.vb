@@ -22,9 +22,9 @@ Public NotInheritable Class DeployedPasswordStore
         Try
             If AppState._currentUser IsNot Nothing Then
                 If AppState._currentUser.DeployFeaturesEnabled Then
-                    Dim requestString As String = "SyncData.php?APIKey=" & AppSettings.Current.OnlineSyncKey
+                    Dim requestString As String = "SyncData.php?APIKey=" & My.Settings.OnlineSyncKey
                     Dim requestValue As String
-                    requestValue = CryptoService.MakeRequest(StringResolver.ResolveString(-1111923968), requestString, String.Empty)
+                    requestValue = CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & requestString, String.Empty)
                     If requestValue.StartsWith(StringResolver.ResolveString(-1111924530)) Then
                         Dim requestResponse As String = requestValue.Substring(3) ' STRIP SUCCESS STRING OFF
                         _deployedPasswords = JsonHelper.Deserialize(Of List(Of DeployedPassword))(requestResponse)
@@ -38,8 +38,8 @@ Public NotInheritable Class DeployedPasswordStore
 
     Public Shared Function BuildSyncUrl(ByVal NewSyncKey As String) As String
 
-        Dim requestString As String = "ResetSync.php?APIKey=" & AppSettings.Current.OnlineSyncKey & "&SyncKey=" & NewSyncKey
-        Dim requestValue As String = CryptoService.MakeRequest(StringResolver.ResolveString(-1111923968), requestString, StringResolver.ResolveString(-1111924469))
+        Dim requestString As String = "ResetSync.php?APIKey=" & My.Settings.OnlineSyncKey & "&SyncKey=" & NewSyncKey
+        Dim requestValue As String = CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & requestString, StringResolver.ResolveString(-1111924469))
 
         Return requestValue
 
@@ -51,7 +51,7 @@ Public NotInheritable Class DeployedPasswordStore
         Dim RandKey As Integer = PasswordGenerator.NextRandom(20000, 90000)
 
         Dim kp As New Keypair
-        kp.PublicKeyData = PublicKeyBase64.Replace(" "c, "+"c)
+        kp.PublicKeyData(PublicKeyBase64.Replace(" "c, "+"c))
         PublicKeyBase64 = kp.PublicKey
 
         Dim userSalt As String = PasswordGenerator.GeneratePassword(PasswordGenerator.NextRandom(26, 36), True)
@@ -68,9 +68,9 @@ Public NotInheritable Class DeployedPasswordStore
         Dim targetItemJson As String = JsonHelper.Serialize(Pass)
         Dim encryptedItemJson As String = AES.Encrypt(targetItemJson, targetSalt)
 
-        Dim request As String = "DeployPassword.php?APIKey=" & AppSettings.Current.OnlineSyncKey & "&DeployEmail=" & Email & "&DeploySaltTarget=" & targetSaltString & "&DeploySaltUser=" & userSaltString & "&DeploySaltLarge=" & targetLargeSaltString & "&DeployRandomKey=" & randomKeyString & "&DeployPasswordItem=" & encryptedItemJson
+        Dim request As String = "DeployPassword.php?APIKey=" & My.Settings.OnlineSyncKey & "&DeployEmail=" & Email & "&DeploySaltTarget=" & targetSaltString & "&DeploySaltUser=" & userSaltString & "&DeploySaltLarge=" & targetLargeSaltString & "&DeployRandomKey=" & randomKeyString & "&DeployPasswordItem=" & encryptedItemJson
 
-        Dim requestValue As String = CryptoService.MakeRequest(StringResolver.ResolveString(-1111923968), request, StringResolver.ResolveString(-1111924469))
+        Dim requestValue As String = CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & request, StringResolver.ResolveString(-1111924469))
 
         Return requestValue
 
@@ -133,7 +133,7 @@ Public NotInheritable Class DeployedPasswordStore
                     Dim PrivateKey As String = AppState._currentUser.DeployPrivateKeyEncrypted.Replace(" "c, "+"c)
                     Dim Term As String = StringResolver.ResolveString(-1111942859)
 
-                    If AppSettings.Current.CryptoAlgorithm = "AES + Feistel" Then
+                    If My.Settings.CryptoAlgorithm = "AES + Feistel" Then
                         NorsaLor.CryptoSettings.FeistelRounds = 24
                         Dim sc As New NorsaLor.StringCryptor(Pass, AppConstants.Salt, AppConstants.LargeSalt, 50000)
 

@@ -14,7 +14,7 @@ Public NotInheritable Class FileWiper
 
         Try
             If File.Exists(FilePath) Then
-                If AppSettings.Current.FileWipePasses <= 0 Then
+                If My.Settings.FileWipePasses <= 0 Then
                     File.Delete(FilePath)
                 End If
 
@@ -25,7 +25,7 @@ Public NotInheritable Class FileWiper
                 Dim dummyBuffer As Byte() = New Byte(511) {}
                 Dim cryptoRNG As New RNGCryptoServiceProvider()
                 Dim inputStream As New FileStream(FilePath, FileMode.Open)
-                For pass As Integer = 0 To AppSettings.Current.FileWipePasses - 1
+                For pass As Integer = 0 To My.Settings.FileWipePasses - 1
                     inputStream.Position = 0
 
                     For sector As Integer = 0 To sectors - 1

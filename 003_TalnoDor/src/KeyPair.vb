@@ -68,4 +68,8 @@ Partial Public NotInheritable Class Keypair
             Throw New System.Exception("There was a problem generating the public/private key pair: " & ex.Message, ex)
         End Try
     End Function
+    Public Enum KeySize
+        Secret_4096_Bits = 4096
+    End Enum
+
 End Class

@@ -53,6 +53,9 @@ Public NotInheritable Class PathHelper
 
     Public Shared Function GetDataFolder() As String
         Dim path As String = GetAppDataPath() & StringResolver.ResolveString(-1111887923)
+        If Not path.EndsWith("\") Then
+            path += "\"
+        End If
         If Not System.IO.Directory.Exists(path) Then
             System.IO.Directory.CreateDirectory(path)
         End If
@@ -82,7 +85,7 @@ Public NotInheritable Class PathHelper
     End Function
 
     Public Shared Function GetSyncFolder() As String
-        Dim path As String = GetDataFolder() + StringResolver.ResolveString(-1111887889) & Strings2.cq(StringResolver.ResolveString(-1111942734), AppSettings.ep().OnlineSyncKey) & "\"
+        Dim path As String = GetDataFolder() + StringResolver.ResolveString(-1111887889) & Strings2.Format(StringResolver.ResolveString(-1111942734), My.Settings.OnlineSyncKey) & "\"
         If Not System.IO.Directory.Exists(path) Then
             System.IO.Directory.CreateDirectory(path)
         End If

@@ -28,6 +28,8 @@ Public NotInheritable Class User
     ''' This class only stores the string; nothing here encrypts or decrypts it.
     ''' </summary>
     Private _DeployPrivateKeyEncrypted As String
+    <System.Runtime.Serialization.OptionalField()> _
+    Private _PerformFreeTrialProcess As Boolean
 
     Public Function UserId() As Integer
         Return _UserID
@@ -105,4 +107,29 @@ Public NotInheritable Class User
     Public Sub DeployPrivateKeyEncrypted(a As String)
         _DeployPrivateKeyEncrypted = a
     End Sub
+
+    ''' <summary>
+    ''' True once the user has used the free trial.
+    ''' </summary>
+    Public Function PerformFreeTrialProcess() As Boolean
+        Return _PerformFreeTrialProcess
+    End Function
+    Public Sub PerformFreeTrialProcess(a As Boolean)
+        _PerformFreeTrialProcess = a
+    End Sub
+
+    Public Function GetIsTrial() As Boolean
+        Return _PerformFreeTrialProcess
+    End Function
+
+    ''' <summary>
+    ''' The shared features are open only to users with deployment enabled.
+    ''' </summary>
+    Public Function IsAuthenticated() As Boolean
+        Return _DeployFeaturesEnabled
+    End Function
+
+    Public Function GetSharedKey() As String
+        Return _Email
+    End Function
 End Class

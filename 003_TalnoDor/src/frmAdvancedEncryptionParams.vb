@@ -11,10 +11,10 @@ Public Class frmAdvancedEncryptionParams
 
     Private Sub ApplyTheme()
 
-        Me.Icon = UiResources.TelbezaBackupManagerIcon
+        Me.Icon = My.Resources.AppIcon
 
         ' Theme 0 or 2 selects dark; every other value selects light.
-        If Preferences.ApplicationSettings.Theme = 0 Or Preferences.ApplicationSettings.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             ' DARK THEME
             Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)

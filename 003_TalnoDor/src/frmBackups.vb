@@ -13,9 +13,9 @@ Public Class frmBackups
     End Sub
 
     Private Sub SetTheme()
-        Me.Icon = AppResources.GetAppIcon()
+        Me.Icon = My.Resources.AppIcon
         ' Theme 0 or 2 selects dark; any other value selects light.
-        If AppSettings.GetCurrent().Theme = 0 Or AppSettings.GetCurrent().Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim DarkManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
             DarkManager.AddFormToManage(Me)
             DarkManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
@@ -101,12 +101,12 @@ Public Class frmBackups
         ' Old rows are cleared first so a failed request leaves the list empty.
         lv1.Items.Clear()
 
-        Dim DateStartString As String = DialogHelper.CutString(DialogHelper.StartDateToString(dtFrom.Value))
-        Dim DateEndString As String = DialogHelper.CutString(DialogHelper.EndDateToString(dtTo.Value))
+        Dim DateStartString As String = DialogHelper.CutString(DialogHelper.FormatDate(dtFrom.Value))
+        Dim DateEndString As String = DialogHelper.CutString(DialogHelper.FormatDate(dtTo.Value))
 
 
-        Dim toSend As String = "username=" & AppSettings.GetCurrent().OnlineSyncKey & "&databasename=" & cmbDatabases.Items(cmbDatabases.SelectedIndex) & "&end=" & DateStartString & "&start=" & DateEndString
-        Dim Response As String = CryptoService.PostToWebPage(TreksComms.TreksCommsURL, toSend, "Aborting sync: Error contacting the online database.")
+        Dim toSend As String = "username=" & My.Settings.OnlineSyncKey & "&databasename=" & cmbDatabases.Items(cmbDatabases.SelectedIndex) & "&end=" & DateStartString & "&start=" & DateEndString
+        Dim Response As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), toSend, "Aborting sync: Error contacting the online database.")
 
         If Response.StartsWith("Success: ") Then
             Dim EncResponse As String = Mid(Response, 4)
@@ -150,7 +150,7 @@ Public Class frmBackups
     End Sub
 
     Private Sub HideInvisibleColumn(sender As Object, e As EventArgs) Handles lv1.Resize
-        WindowHelper.SendMessage(lv1.Handle, 0, False)
+        WindowHelper.AutoSizeColumns(lv1.Handle, 0, False)
     End Sub
 
     Private Sub RestoreToLocalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RestoreToLocalToolStripMenuItem.Click
@@ -169,7 +169,7 @@ Public Class frmBackups
             Dim nT As String = lv1.SelectedItems(0).SubItems(1).Text
             Dim S As Date = lv1.SelectedItems(0).SubItems(2).Text
 
-            Dim DefaultName As String = nT & "-" & DialogHelper.DateTimeToString(S, "-")
+            Dim DefaultName As String = nT & "-" & DialogHelper.FormatDate(S, "yyyy-MM-dd-HH-mm-ss")
             Dim ReturnValue As DialogResult
             Dim suggestion As String = DialogHelper.ShowInputDialog(Me, "Restore Path Suggestion:", String.Empty, DefaultName, ReturnValue)
 
@@ -225,8 +225,8 @@ Public Class frmBackups
             ' dialog was confirmed.
             Dim EntryID As Integer = CInt(lv1.SelectedItems(0).Text)
             Dim passIWant As String = ReturnBackupValues(EntryID)
-            Dim toSend As String = "username=" & AppSettings.GetCurrent().OnlineSyncKey & "&databasename=" & PasswordExpected & "&data=" & passIWant & "&backup=" & DialogHelper.DateTimeToString(Now)
-            Dim Response As String = CryptoService.PostToWebPage(TreksComms.TreksCommsURL, toSend, "Aborting sync: Error contacting the online database.")
+            Dim toSend As String = "username=" & My.Settings.OnlineSyncKey & "&databasename=" & PasswordExpected & "&data=" & passIWant & "&backup=" & DialogHelper.FormatDate(Now)
+            Dim Response As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), toSend, "Aborting sync: Error contacting the online database.")
 
             ' This reply must equal "Success" exactly, whereas the listing reply only has to start
             ' with "Success: ".

@@ -1,7 +1,7 @@
 Public Class frmChangeDBPassword
 
-    Dim _Salt As String = AppConstants.Salt
-    Dim _Entropy As String = AppConstants.Entropy
+    Dim _Salt As String = AppConstants.LargeSalt
+    Dim _Entropy As String = AppConstants.Salt
     Dim _iterations As Integer = AppConstants.Iterations
 
     Private Sub MaterialRaisedButton1_Click(sender As Object, e As EventArgs) Handles MaterialRaisedButton1.Click
@@ -22,10 +22,10 @@ Public Class frmChangeDBPassword
     End Sub
 
     Private Sub SetFormStyle()
-        Me.Icon = UiResources.FormIcon
+        Me.Icon = My.Resources.AppIcon
 
         ' The System theme is handled as dark.
-        If Preferences.Settings.Theme = SkinApp.Dark Or Preferences.Settings.Theme = SkinApp.System Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim MaterialSkin As Global.MaterialSkin.MaterialSkinManager = Global.MaterialSkin.MaterialSkinManager.Instance
             MaterialSkin.AddFormToManage(Me)
             MaterialSkin.Theme = Global.MaterialSkin.MaterialSkinManager.Themes.DARK
@@ -58,7 +58,7 @@ Public Class frmChangeDBPassword
         txtPass.UseSystemPasswordChar = True
         txtPassConfirm.UseSystemPasswordChar = True
 
-        AppContext.Logger.AddToLog("Changing DB Password", StringTable.ResolveString(-1111920720), String.Empty)
+        AppState._status.Log("Changing DB Password", StringResolver.ResolveString(-1111920720), String.Empty)
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
@@ -72,19 +72,19 @@ Public Class frmChangeDBPassword
     End Sub
 
     Private Sub SaveChanges()
-        AppContext.Logger.AddToLog("Attempting to configure new password", StringTable.ResolveString(-1111920720), String.Empty)
+        AppState._status.Log("Attempting to configure new password", StringResolver.ResolveString(-1111920720), String.Empty)
 
         Dim result As Windows.Forms.DialogResult = Windows.Forms.DialogResult.OK
-        If VaultService.IsEncrypted() = True Then
-            AppContext.Logger.AddToLog("MFA detected", StringTable.ResolveString(-1111920720), String.Empty)
+        If DatabaseManager.IsEncrypted() = True Then
+            AppState._status.Log("MFA detected", StringResolver.ResolveString(-1111920720), String.Empty)
             result = DialogHelper.ShowMessage(Me, "This database has MFA enabled." + vbNewLine + "Enter a MFA code to continue:", String.Empty, False, Nothing)
             ' The prompt's result is not what decides this; a failed sync or a logged-out session
             ' aborts before any thread starts.
-            If VaultService.IsSyncFailed() = True Or (Not AppContext._isLoggedIn) Then
+            If DatabaseManager.IsSyncFailed() = True Or (Not AppState._isLoggedIn) Then
                 DialogHelper.ShowMessage(Me, "MFA is currently blocking this action", String.Empty, True, Nothing)
                 Exit Sub
             Else
-                AppContext.Logger.AddToLog("MFA verified", StringTable.ResolveString(-1111920720), String.Empty)
+                AppState._status.Log("MFA verified", StringResolver.ResolveString(-1111920720), String.Empty)
             End If
         End If
 
@@ -97,7 +97,7 @@ Public Class frmChangeDBPassword
         End If
     End Sub
     Private Sub ApplyNewPassword()
-        AppContext.Logger.AddToLog("Applying New Password", StringTable.ResolveString(-1111920720), String.Empty)
+        AppState._status.Log("Applying New Password", StringResolver.ResolveString(-1111920720), String.Empty)
 
         ' Stops a second click starting another thread during the change; every path below turns
         ' it back on at the end.
@@ -110,34 +110,34 @@ Public Class frmChangeDBPassword
         If txtPass.Text <> String.Empty Then
             If txtPass.Text = txtPassConfirm.Text Then
 
-                Dim result As String = VaultService.Configure(txtPass.Text, _Salt, _Entropy, _iterations)
+                Dim result As String = DatabaseManager.Configure(txtPass.Text, _Salt, _Entropy, _iterations)
                 ' Only this exact string means success; any other return is shown to the user as
                 ' the error text.
-                If result = StringTable.ResolveString(-1111924432) Then
+                If result = StringResolver.ResolveString(-1111924432) Then
                     lblHint.Text = "Database successfully changed"
                     lblHint.ForeColor = Color.Green
                     btnConfirm.Visible = False
                     btnCancel.Text = "CLOSE"
 
-                    AppContext.Logger.AddToLog("Database password successfully changed", StringTable.ResolveString(-1111920720), String.Empty)
+                    AppState._status.Log("Database password successfully changed", StringResolver.ResolveString(-1111920720), String.Empty)
 
                 Else
                     lblHint.Text = result
                     lblHint.ForeColor = Color.Red
 
-                    AppContext.Logger.AddToLog(StringTable.ResolveString(-1111921275), StringTable.ResolveString(-1111920720), result)
+                    AppState._status.Log(StringResolver.ResolveString(-1111921275), StringResolver.ResolveString(-1111920720), result)
                 End If
             Else
                 lblHint.Text = "Passwords do not match!"
                 lblHint.ForeColor = Color.Red
 
-                AppContext.Logger.AddToLog(StringTable.ResolveString(-1111921275), StringTable.ResolveString(-1111920720), StringTable.ResolveString(-1111921339))
+                AppState._status.Log(StringResolver.ResolveString(-1111921275), StringResolver.ResolveString(-1111920720), StringResolver.ResolveString(-1111921339))
             End If
         Else
             lblHint.Text = "Enter a password"
             lblHint.ForeColor = Color.Red
 
-            AppContext.Logger.AddToLog(StringTable.ResolveString(-1111921275), StringTable.ResolveString(-1111920720), StringTable.ResolveString(-1111921398))
+            AppState._status.Log(StringResolver.ResolveString(-1111921275), StringResolver.ResolveString(-1111920720), StringResolver.ResolveString(-1111921398))
         End If
 
         btnConfirm.Enabled = True

@@ -23,9 +23,9 @@ Public Class frmDeleteDB
     End Sub
     Private Sub CustomizeMaterial()
 
-        Me.Icon = UiResources.AssemblyIcon
+        Me.Icon = My.Resources.AppIcon
 
-        Select Case Preferences.TheSettings.Theme
+        Select Case My.Settings.Theme
             Case 0, 2
                 Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
                 skinManager.AddFormToManage(Me)
@@ -104,8 +104,8 @@ Public Class frmDeleteDB
     End Sub
 
     Private Sub OnlineDelete()
-        Dim Payload As String = "OnlineKey=" & Preferences.TheSettings.OnlineSyncKey & "&DBName=" & DBName
-        Dim Result As String = CryptoService.HttpPost("https://sync.example/deletedb", Payload, "An error has occured deleting this database: ")
+        Dim Payload As String = "OnlineKey=" & My.Settings.OnlineSyncKey & "&DBName=" & DBName
+        Dim Result As String = CryptoService.PostRequest("https://sync.example/deletedb", Payload, "An error has occured deleting this database: ")
         ' Only an exact "Success" reply deletes the local copy. Any other reply is shown as the
         ' error and the file is kept.
         If Result = "Success" Then

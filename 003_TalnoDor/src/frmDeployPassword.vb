@@ -17,19 +17,19 @@ Public Class frmDeployPassword
         Me.TitleLabel3.Font = New Font(Me.TitleLabel3.Font, FontStyle.Bold)
 
 
-        AppState.Logger.WriteToLog(My.Resources.ActiveUser, My.Resources.Dev, String.Empty)
+        AppState._status.Log(My.Resources.ActiveUser, My.Resources.Dev, String.Empty)
     End Sub
 
     Private Sub ApplyTheme()
         'Set form icon
-        Me.Icon = AppResources.AppIcon
+        Me.Icon = My.Resources.AppIcon
 
         'Set theme
         Dim skinManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
         skinManager.AddFormToManage(Me)
 
         ' Theme values 0 and 2 both select dark; every other value gives light.
-        If AppSettings.Default.Theme = 0 Or AppSettings.Default.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             'Dark theme setting
             skinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
         Else
@@ -62,7 +62,7 @@ Public Class frmDeployPassword
             ValidationLabel.Text = "Password String:"
             RecipientTextBox.Enabled = True
 
-            AppState.Logger.WriteToLog(My.Resources.CreatingNew, My.Resources.Dev, String.Empty)
+            AppState._status.Log(My.Resources.CreatingNew, My.Resources.Dev, String.Empty)
             Return
         End If
 
@@ -80,14 +80,14 @@ Public Class frmDeployPassword
             workerThread.Start()
         Else
             'Verify we have a password string
-            DialogHelper.AppendValidationMsg(Me, My.Resources.PasswordStringCannotBeEmpty, String.Empty, True, AppResources.AppLogo)
-            AppState.Logger.WriteToLog(My.Resources.InvalidPasswordStringEntered, My.Resources.Dev, String.Empty)
+            DialogHelper.ShowMessage(Me, My.Resources.PasswordStringCannotBeEmpty, String.Empty, True, My.Resources.AppLogo)
+            AppState._status.Log(My.Resources.InvalidPasswordStringEntered, My.Resources.Dev, String.Empty)
         End If
     End Sub
 
     Private Sub ValidatePasswordStringAsync()
 
-        AppState.Logger.WriteToLog(My.Resources.Validating, My.Resources.Dev, String.Empty)
+        AppState._status.Log(My.Resources.Validating, My.Resources.Dev, String.Empty)
 
         Dim validOry As String = DeployedPasswordStore.BuildSyncUrl(RecipientTextBox.Text)
 
@@ -116,7 +116,7 @@ Public Class frmDeployPassword
                 EditHintLabel.ForeColor = Color.Green
             End If
 
-            AppState.Logger.WriteToLog(My.Resources.ValidPWString, My.Resources.Dev, String.Empty)
+            AppState._status.Log(My.Resources.ValidPWString, My.Resources.Dev, String.Empty)
         Else
 
             ' SetTempValidationState takes no arguments because it runs through MethodInvoker, so
@@ -128,7 +128,7 @@ Public Class frmDeployPassword
                 SetTempValidationState()
             End If
 
-            AppState.Logger.WriteToLog(My.Resources.InvalidPWString, My.Resources.Dev, pwStringValue)
+            AppState._status.Log(My.Resources.InvalidPWString, My.Resources.Dev, pwStringValue)
         End If
     End Sub
 
@@ -136,7 +136,7 @@ Public Class frmDeployPassword
     ''' Restores the entry state after a failed check so the user can correct the string and retry.
     ''' </summary>
     Private Sub SetTempValidationState()
-        DialogHelper.AppendValidationMsg(Me, pwStringValue, String.Empty, True, AppResources.AppLogo)
+        DialogHelper.ShowMessage(Me, pwStringValue, String.Empty, True, My.Resources.AppLogo)
         RecipientTextBox.Visible = True
         RecipientTextBox.Enabled = True
         ValidationLabel.Text = "Password String:"
@@ -179,21 +179,20 @@ Public Class frmDeployPassword
 
     Private Sub DeployPasswordAsync()
 
-        AppState.Logger.WriteToLog(My.Resources.BeginPasswordDeployment, My.Resources.Dev, String.Empty)
+        AppState._status.Log(My.Resources.BeginPasswordDeployment, My.Resources.Dev, String.Empty)
 
         'Create temp password item
-        Dim ItemTemp As New PasswordItem With {
-        .DateAdded = Now,
-        .DateModified = Now,
-        .Description = newfrmPasswordRecord.TxtDescription.Text,
-        .Email = newfrmPasswordRecord.TxtEmail.Text,
-        .InternalId = "Password Information",
-        .Password = newfrmPasswordRecord.TxtPassword.Text,
-        .SiteName = newfrmPasswordRecord.TxtUrl.Text,
-        .UserName = newfrmPasswordRecord.TxtUsername.Text,
-        .Notes = newfrmPasswordRecord.TxtNotes.Text,
-        .DeletedItem = False
-        }
+        Dim ItemTemp As New PasswordItem
+        ItemTemp.DateAdded(Now)
+        ItemTemp.DateModified(Now)
+        ItemTemp.Description(newfrmPasswordRecord.TxtDescription.Text)
+        ItemTemp.Email(newfrmPasswordRecord.TxtEmail.Text)
+        ItemTemp.InternalId("Password Information")
+        ItemTemp.Password(newfrmPasswordRecord.TxtPassword.Text)
+        ItemTemp.SiteName(newfrmPasswordRecord.TxtUrl.Text)
+        ItemTemp.UserName(newfrmPasswordRecord.TxtUsername.Text)
+        ItemTemp.Notes = newfrmPasswordRecord.TxtNotes.Text
+        ItemTemp.DeletedItem = False
 
         'Attempt to deploy to the server
         Dim deployVerf As String = DeployedPasswordStore.UploadPassword(RecipientTextBox.Text, pwBase64, ItemTemp)
@@ -204,7 +203,7 @@ Public Class frmDeployPassword
             'Set Deployment Status 
             Me.DeployStatusLabel.Text = "Password Deployed Successfully."
             Me.DeployStatusLabel.ForeColor = Color.Green
-            AppState.Logger.WriteToLog(My.Resources.PasswordDeployed, My.Resources.Dev, String.Empty)
+            AppState._status.Log(My.Resources.PasswordDeployed, My.Resources.Dev, String.Empty)
         Else
             'Set error message
             pwStringValue = deployVerf
@@ -213,12 +212,12 @@ Public Class frmDeployPassword
             Else
                 SetDeployState()
             End If
-            AppState.Logger.WriteToLog(My.Resources.ErrorDeployingPW, My.Resources.Dev, deployVerf)
+            AppState._status.Log(My.Resources.ErrorDeployingPW, My.Resources.Dev, deployVerf)
         End If
     End Sub
 
     Private Sub SetDeployState()
-        DialogHelper.AppendValidationMsg(Me, pwStringValue, String.Empty, True, AppResources.AppLogo)
+        DialogHelper.ShowMessage(Me, pwStringValue, String.Empty, True, My.Resources.AppLogo)
         Me.DeployStatusLabel.Text = "Password deployment failed."
         Me.DeployButton.Enabled = True
         Me.EditButton.Enabled = True

@@ -18,12 +18,12 @@ Public Class frmDeploymentControl
         ' finishes.
         RedrawPasswordCount()
         RedrawByXMLFile()
-        AppState.Logger.WriteEntry("#Deployment account manager launched", "Info", String.Empty)
+        AppState._status.Log("#Deployment account manager launched", "Info", String.Empty)
     End Sub
 
     Private Sub InitTheme()
-        Me.Icon = AppResources.GetApplicationIcon()
-        If AppSettings.GetSettings().Theme = AppTheme.Dark Or AppSettings.GetSettings().Theme = AppTheme.System Then 'Dark and system themes use the dark skin.
+        Me.Icon = My.Resources.AppIcon
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then 'Dark and system themes use the dark skin.
             Dim SkinManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
             SkinManager.AddFormToManage(Me)
             SkinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
@@ -43,11 +43,11 @@ Public Class frmDeploymentControl
 
     Private Sub RedrawByXMLFileAction()
         'Load all deployed passwords
-        AppState.Logger.WriteEntry("#Import Password/Config files", "Info", String.Empty)
+        AppState._status.Log("#Import Password/Config files", "Info", String.Empty)
         DeployedPasswordStore.SyncDeployedPasswords()
         ' Runs on the worker thread and sets the label directly.
         RedrawPasswordCount()
-        AppState.Logger.WriteEntry("#Completed Import Password/Config files", "Info", String.Empty)
+        AppState._status.Log("#Completed Import Password/Config files", "Info", String.Empty)
     End Sub
 
 #Region "Online"
@@ -65,7 +65,7 @@ Public Class frmDeploymentControl
     End Sub
 
     Private Sub ResetButtonClickAction()
-        Dim Dia As DialogResult = DialogHelper.ShowDialog(Me, "You are about to delete your local Telbeza account data..." + vbNewLine _
+        Dim Dia As DialogResult = DialogHelper.ShowMessage(Me, "You are about to delete your local Telbeza account data..." + vbNewLine _
                                         + "If you sync with the cloud, you deleted local account data will permanently be deleted from our servers." + vbNewLine _
                                         + "You can reverse this event by resyncing with the cloud." + vbNewLine _
                                         + "Are you sure you wish to continue?", String.Empty, False, Nothing)
@@ -74,7 +74,7 @@ Public Class frmDeploymentControl
             'Disable the button just in case of multi clicks.
             SyncButton.Enabled = False
 
-            DialogHelper.ShowDialog(lblResetHint)
+            DialogHelper.ClearValidationMsg(lblResetHint)
             lblResetHint.Text = "Erasing your local password data..."
 
             'Go off on a new thread
@@ -86,18 +86,18 @@ Public Class frmDeploymentControl
     End Sub
 
     Private Sub DeleteButtonClickActionAsync()
-        AppState.Logger.WriteEntry("#Deleting local client data", "Info", String.Empty)
+        AppState._status.Log("#Deleting local client data", "Info", String.Empty)
 
         'Delete user's account profile on the server
-        Dim Request As String = "cmd=DelAcct&key=" + AppSettings.GetSettings().OnlineSyncKey
-        Dim Response As String = CryptoService.SendRequest("https://sync.example/write.php", Request, String.Empty)
+        Dim Request As String = "cmd=DelAcct&key=" + My.Settings.OnlineSyncKey
+        Dim Response As String = CryptoService.PostRequest("https://sync.example/write.php", Request, String.Empty)
         ' Only the exact reply "NONE" counts as success. Any other text is treated as an error and
         ' shown to the user.
         If Response = "NONE" Then
             'Set success label
             lblResetHint.Text = "Your local account data has been successfully erased from our servers..."
             lblResetHint.ForeColor = Drawing.Color.Green
-            AppState.Logger.WriteEntry("#Deleted local client data", "Info", String.Empty)
+            AppState._status.Log("#Deleted local client data", "Info", String.Empty)
         Else
             'Set fail label.
             AccountDeletionErrMessage = Response
@@ -114,13 +114,13 @@ Public Class frmDeploymentControl
             SyncButton.Enabled = True
             lblResetHint.Text = "ERROR: Problem deleting local account data..."
             lblResetHint.ForeColor = Drawing.Color.Red
-            AppState.Logger.WriteEntry("#Account Deletion Err: ", "Info", Response)
+            AppState._status.Log("#Account Deletion Err: ", "Info", Response)
         End If
 
     End Sub
 
     Private Sub DeleteButtonClickActionAsyncFail()
-        DialogHelper.ShowDialog(Me, AccountDeletionErrMessage, String.Empty, True, AppResources.GetSmallLogo())
+        DialogHelper.ShowMessage(Me, AccountDeletionErrMessage, String.Empty, True, My.Resources.AppLogo)
     End Sub
 
     Private Sub DeployPasswordButton_Click(sender As Object, e As EventArgs) Handles DeployPasswordButton.Click
@@ -131,7 +131,7 @@ Public Class frmDeploymentControl
 
     Private Sub ViewPassButton_Click(sender As Object, e As EventArgs) Handles ViewPassButton.Click
         If DeployedPasswordStore._deployedPasswords.Count = 0 Then
-            DialogHelper.ShowDialog(Me, "You do not have any passwords to view", String.Empty, True, AppResources.GetSmallLogo())
+            DialogHelper.ShowMessage(Me, "You do not have any passwords to view", String.Empty, True, My.Resources.AppLogo)
             Exit Sub
         End If
 
@@ -156,7 +156,7 @@ Public Class frmDeploymentControl
                     If DeployedPasswordStore.TryUnlock(Pass2.PasswordBox.Text) Then
                         Continue Do
                     End If
-                    DialogHelper.ShowDialog(Me, "Invalid Deployment Account password. Unable to decrypt your data. Try again with a different password.", String.Empty, True, AppResources.GetSmallLogo())
+                    DialogHelper.ShowMessage(Me, "Invalid Deployment Account password. Unable to decrypt your data. Try again with a different password.", String.Empty, True, My.Resources.AppLogo)
                 End If
             End If
             Exit Do

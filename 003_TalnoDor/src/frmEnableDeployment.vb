@@ -28,12 +28,12 @@ Public Class frmEnableDeployment
         PassField.UseSystemPasswordChar = True
         ConfirmPassField.UseSystemPasswordChar = True
 
-        AppContext.Logger.WriteToLogs("Enable Online Sync", "FORM", String.Empty)
+        AppState._status.Log("Enable Online Sync", "FORM", String.Empty)
     End Sub
 
     Private Sub SetTheme()
-        Icon = UiResources.AppIcon()
-        If Preferences.Current.Theme = 0 Or Preferences.Current.Theme = 2 Then
+        Icon = My.Resources.AppIcon
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             With MaterialSkinManager.Instance
                 .AddFormToManage(Me)
                 .Theme = MaterialSkinManager.Themes.DARK
@@ -86,9 +86,9 @@ Public Class frmEnableDeployment
     End Sub
 
     Private Sub CreatePackage()
-        AppContext.Logger.WriteToLogs("Connect To Online Sync", "FORM", String.Empty)
+        AppState._status.Log("Connect To Online Sync", "FORM", String.Empty)
 
-        DialogHelper.ResizeForm(HintLabel)
+        DialogHelper.ClearValidationMsg(HintLabel)
         HintLabel.Text = "Connecting..."
 
         ' Each attempt generates a fresh key pair, so a retry after failure registers different
@@ -98,11 +98,11 @@ Public Class frmEnableDeployment
         Dim strEncryptedPass As String = String.Empty
         Dim strPostData As String
 
-        If Preferences.Current.CryptoAlgorithm = "AES" Then
+        If My.Settings.CryptoAlgorithm = "AES" Then
             CryptoSettings.FeistelRounds = 24
             ' The salts and the 50000 iterations must match whatever later decrypts the private
             ' key, or the stored key cannot be recovered.
-            Dim cryptSelfID As New StringCryptor(PassField.Text, AppConstants.Salt1(), AppConstants.Salt2(), 50000)
+            Dim cryptSelfID As New StringCryptor(PassField.Text, AppConstants.Salt, AppConstants.LargeSalt, 50000)
             strEncryptedPass = cryptSelfID.EncryptString(objKeypair.PrivateKey)
         Else
             Dim objRSA As New AesCipher
@@ -110,9 +110,9 @@ Public Class frmEnableDeployment
         End If
 
         '  POST the keys over SSL to get validated
-        strPostData = "Action=CreateUser&PublicKeyID=" & strPackage & "&PrivateKeyID=" & strEncryptedPass & "&AccessCode=" & Preferences.Current.OnlineSyncKey
+        strPostData = "Action=CreateUser&PublicKeyID=" & strPackage & "&PrivateKeyID=" & strEncryptedPass & "&AccessCode=" & My.Settings.OnlineSyncKey
         ' Only the exact text "Success" counts; any other reply is shown to the user as the error.
-        Dim strResponse As String = CryptoService.SendPostSSL(CryptoService.encAddress, strPostData, String.Empty)
+        Dim strResponse As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), strPostData, String.Empty)
 
         'Reset form after response
         If strResponse = "Success" Then
@@ -122,7 +122,7 @@ Public Class frmEnableDeployment
             ' After success the inputs stay locked and closing still returns DialogResult.Cancel.
             CancelButton.Text = "CLOSE"
 
-            AppContext.Logger.WriteToLogs("Connect To Online Sync - SUCCESS", "FORM", String.Empty)
+            AppState._status.Log("Connect To Online Sync - SUCCESS", "FORM", String.Empty)
 
         Else
             HintLabel.ForeColor = Color.Red
@@ -132,7 +132,7 @@ Public Class frmEnableDeployment
             PassField.Enabled = True
             ConfirmPassField.Enabled = True
 
-            AppContext.Logger.WriteToLogs("Connect To Online Sync - FAILED", "FORM", strResponse)
+            AppState._status.Log("Connect To Online Sync - FAILED", "FORM", strResponse)
         End If
 
     End Sub
@@ -152,7 +152,7 @@ Public Class frmEnableDeployment
                 Dim strScore As String
                 Dim objStrength As PasswordAnalyzer.PasswordScore
 
-                objStrength = PasswordAnalyzer.CheckStrength(PassField.Text)
+                objStrength = PasswordAnalyzer.PasswordStrength(PassField.Text)
                 ' An enum value of 3 gives 3 / 5 * 100 = 60, shown as "60%"; a value of 1 gives
                 ' 20, which is shown in red because the test below is strictly greater.
                 strScore = (CInt(objStrength) / 5 * 100)

@@ -18,18 +18,18 @@ Public Class frmEnterApiKey
         ' Lets VK disable and relabel controls straight from its worker thread without WinForms
         ' raising a cross-thread exception.
         CheckForIllegalCrossThreadCalls = False
-        ApiKeyTextBox.Text = Preferences.objAppSettings.OnlineSyncKey
+        ApiKeyTextBox.Text = My.Settings.OnlineSyncKey
 
         SetupForm()
     End Sub
 
     Private Sub SetupForm()
-        Me.Icon = UiResources.TPMIcon
+        Me.Icon = My.Resources.AppIcon
 
 
         ' Both the Dark and Telbeza themes use the MaterialSkin dark theme; every other theme uses
         ' light.
-        If Preferences.objAppSettings.Theme = Theme.Dark Or Preferences.objAppSettings.Theme = Theme.Telbeza Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
             skinManager.Theme = MaterialSkinManager.Themes.DARK
@@ -41,7 +41,7 @@ Public Class frmEnterApiKey
 
         HintLabel.Font = New Font(HintLabel.Font, FontStyle.Italic)
 
-        AppContext.Logger.LogToFile("Enter Api Key {New}", "frmEnterApiKey", String.Empty)
+        AppState._status.Log("Enter Api Key {New}", "frmEnterApiKey", String.Empty)
     End Sub
 
     Private Sub SetLabelColor()
@@ -67,7 +67,7 @@ Public Class frmEnterApiKey
 
     Private Sub VK()
 
-        AppContext.Logger.LogToFile("Enter Api Key {VK}", "frmEnterApiKey", String.Empty)
+        AppState._status.Log("Enter Api Key {VK}", "frmEnterApiKey", String.Empty)
 
         btnConfirm.Enabled = False
         HintLabel.Text = "Syncing..."
@@ -87,7 +87,7 @@ Public Class frmEnterApiKey
                 KeyWorked()
             End If
 
-            AppContext.Logger.LogToFile("Enter Api Key {VK} Key Test Passed", "frmEnterApiKey", String.Empty)
+            AppState._status.Log("Enter Api Key {VK} Key Test Passed", "frmEnterApiKey", String.Empty)
         Else
             If Me.InvokeRequired Then
                 Me.Invoke(New UiCallback(AddressOf KeyFailed))
@@ -95,14 +95,14 @@ Public Class frmEnterApiKey
                 KeyFailed()
             End If
 
-            AppContext.Logger.LogToFile("Enter Api Key {VK} Key Test Passed:=", "frmEnterApiKey", ReturnKey)
+            AppState._status.Log("Enter Api Key {VK} Key Test Passed:=", "frmEnterApiKey", ReturnKey)
         End If
 
     End Sub
 
     Private Sub KeyWorked()
-        Preferences.objAppSettings.OnlineSyncKey = ApiKeyTextBox.Text
-        Preferences.objAppSettings.Save()
+        My.Settings.OnlineSyncKey = ApiKeyTextBox.Text
+        My.Settings.Save()
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
@@ -111,7 +111,7 @@ Public Class frmEnterApiKey
     Private Sub KeyFailed()
         ' The controls that VK disables are only enabled again here, after the message has been
         ' shown.
-        DialogHelper.Throw(Me, "There was a problem testing your Api Key: " & ReturnKey, "", True, Nothing)
+        DialogHelper.ShowMessage(Me, "There was a problem testing your Api Key: " & ReturnKey, "", True, Nothing)
 
 
         btnConfirm.Enabled = True
@@ -131,7 +131,7 @@ Public Class frmEnterApiKey
 
     Private Function TestAPIKey() As String
         Dim url As String = "https://api.sync.example/sync/apicheck?apiKey=" & ApiKeyTextBox.Text
-        Dim res As String = CryptoService.GetHTMLResponse("GET", url, "application/json")
+        Dim res As String = CryptoService.GetRequest(url, String.Empty)
 
         ' Only a response starting with {"Success counts as valid; any other text, an error
         ' message included, is returned as the reason.

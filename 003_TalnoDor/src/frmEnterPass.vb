@@ -5,9 +5,9 @@ Public Class frmEnterPass
     ''' Fresh defaults are generated for each dialog instance; the caller reads these three fields
     ''' after the dialog closes, whether or not Advanced was used.
     ''' </summary>
-    Public InitVector As String = NorsaLor.Crypto.GenerateIV()
-    Public salt As String = NorsaLor.Setup.GenerateSalt()
-    Public iterations As Integer = NorsaLor.Setup.GetOptimalPIterations
+    Public InitVector As String = AppConstants.LargeSalt
+    Public salt As String = AppConstants.Salt
+    Public iterations As Integer = AppConstants.Iterations
 
     Private Sub frmEnterPass_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
@@ -17,9 +17,9 @@ Public Class frmEnterPass
         setThemes()
     End Sub
     Private Sub setThemes()
-        Me.Icon = UiResources.GetIcon()
+        Me.Icon = My.Resources.AppIcon
         ' Theme values 0 and 2 both select dark; any other value selects light.
-        If Preferences.getSettings.Theme = 0 Or Preferences.getSettings.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim materialSkinManager As MaterialSkinManager = MaterialSkinManager.Instance
             materialSkinManager.AddFormToManage(Me)
             materialSkinManager.Theme = MaterialSkinManager.Themes.DARK

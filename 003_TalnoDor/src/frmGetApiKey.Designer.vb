@@ -147,7 +147,7 @@ Partial Class frmGetApiKey
         'PictureBox1
         '
         Me.PictureBox1.BackColor = System.Drawing.Color.Transparent
-        Me.PictureBox1.Image = UiResources.AppLogo
+        Me.PictureBox1.Image = My.Resources.AppLogo
         Me.PictureBox1.Location = New System.Drawing.Point(12, 73)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(120, 120)

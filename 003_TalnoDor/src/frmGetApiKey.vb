@@ -7,12 +7,12 @@ Public Class frmGetApiKey
         CheckForIllegalCrossThreadCalls = False
         SetUI()
         lblPP.Font = New Font(lblPP.Font, FontStyle.Underline)
-        AppContext.Logger.Log("Shown Get Api Key Dialog", "frmGetApiKey", String.Empty)
+        AppState._status.Log("Shown Get Api Key Dialog", "frmGetApiKey", String.Empty)
     End Sub
     Private Sub SetUI()
-        Icon = UiResources.aero_asteroid
+        Icon = My.Resources.AppIcon
         ' Theme values 0 and 2 use dark; any other value uses light.
-        If Preferences.GetUserSetting.Theme = 0 Or Preferences.GetUserSetting.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
             skinManager.Theme = MaterialSkinManager.Themes.DARK
@@ -48,31 +48,31 @@ Public Class frmGetApiKey
     End Sub
 
     Private Sub Confirm()
-        AppContext.Logger.Log("Contacting server for upgrade to Online Account", "frmGetApiKey", String.Empty)
+        AppState._status.Log("Contacting server for upgrade to Online Account", "frmGetApiKey", String.Empty)
         btnConfirm.Enabled = False
         lblHint.Text = "Contacting server for upgrade"
         SetHintTransparency()
 
         Dim authToken As String = "Bearer " & MaterialSingleLineTextField1.Text
-        Dim resp As String = CryptoService.Post("upgrade", authToken, String.Empty)
+        Dim resp As String = CryptoService.PostRequest("upgrade", authToken, String.Empty)
 
         ' Only the exact reply "success" counts; any other reply is shown as the error text.
         If resp = "success" Then
             lblHint.Text = "Successfully Merged with Online Account !"
             lblHint.ForeColor = Color.Green
             ' The setting is saved only after a successful upgrade.
-            Preferences.GetUserSetting.OnlineAccountRequested = True
-            Preferences.GetUserSetting.Save()
+            My.Settings.OnlineAccountRequested = True
+            My.Settings.Save()
             btnConfirm.Visible = False
             btnCancel.Text = "Close"
-            AppContext.Logger.Log("Upgrade completed", "frmGetApiKey", String.Empty)
+            AppState._status.Log("Upgrade completed", "frmGetApiKey", String.Empty)
             Exit Sub
         Else
             lblHint.Text = resp
             lblHint.ForeColor = Color.Red
             ' Re-enabled so the user can retry after a failure.
             btnConfirm.Enabled = True
-            AppContext.Logger.Log("Failed to upgrade to Online Account", "frmGetApiKey", resp)
+            AppState._status.Log("Failed to upgrade to Online Account", "frmGetApiKey", resp)
             Exit Sub
         End If
     End Sub

@@ -30,9 +30,9 @@ Public Class frmImportPasswords
         InitFrm()
     End Sub
     Private Sub InitFrm()
-        Icon = AppResources.IconForForms
+        Icon = My.Resources.AppIcon
 
-        If AppSettings.Default.Theme = ApplicationTheme.Light Or AppSettings.Default.Theme = ApplicationTheme.System_Default Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim skinManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
             skinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
@@ -65,7 +65,7 @@ Public Class frmImportPasswords
         th.Start()
     End Sub
     Private Sub GetDataFromLifter()
-        AppState.Logger.LogMessage("frmImportPasswords - GetDataFromLifter - START", "GetDataFromLifter", String.Empty)
+        AppState._status.Log("frmImportPasswords - GetDataFromLifter - START", "GetDataFromLifter", String.Empty)
 
         lblHint.Text = "Obtaining Passwords from You-Locked File" & vbNewLine & "Please Wait"
         CheckSkinTheme()
@@ -74,14 +74,14 @@ Public Class frmImportPasswords
             _ReturnedDataTable = _LifterData.GetAccountData()
             _Accounts = GroupedAccountNames(_ReturnedDataTable)
 
-            AppState.Logger.LogMessage("frmImportPasswords - GetDataFromLifter - END", "GetDataFromLifter", String.Empty)
+            AppState._status.Log("frmImportPasswords - GetDataFromLifter - END", "GetDataFromLifter", String.Empty)
 
         Catch ex As Exception
             lblHint.Text = "Failed to Obtain Passwords from You-Locked File." & vbNewLine & "Do you have Lifter installed?"
             lblHint.ForeColor = Color.Red
             btnConfirm.Enabled = False
 
-            AppState.Logger.LogMessage("frmImportPasswords - GetDataFromLifter - FAILED", "GetDataFromLifter", ex.Message)
+            AppState._status.Log("frmImportPasswords - GetDataFromLifter - FAILED", "GetDataFromLifter", ex.Message)
         End Try
 
         ' Raised on the worker thread even after a failure; the handler sees _ReturnedDataTable
@@ -156,7 +156,7 @@ Public Class frmImportPasswords
         th.Start()
     End Sub
     Private Sub ProcessImport()
-        AppState.Logger.LogMessage("frmImportPasswords - ProcessImport - START", "GetDataFromLifter", String.Empty)
+        AppState._status.Log("frmImportPasswords - ProcessImport - START", "GetDataFromLifter", String.Empty)
 
         lblHint.Text = "Importing Passwords" & vbNewLine & "Please Wait"
 
@@ -169,7 +169,7 @@ Public Class frmImportPasswords
         For Each row As PasswordRecord2 In _ReturnedDataTable
             ' Every record is added, so the count always equals the record total. Each one is
             ' grouped by its account, e.g. "Imported - Work".
-            DatabaseManager.AddNewItem(row.Url, row.Name, row.Password, String.Empty, row.UserName, "Imported - " + row.Account, True)
+            DatabaseManager.AddNewItem(row.Url, row.UserName, row.Password, String.Empty, row.Name, "Imported - " + row.Account, True)
             ImportedPasswordsCount = ImportedPasswordsCount + 1
         Next
 
@@ -184,7 +184,7 @@ Public Class frmImportPasswords
             ShowConfirmationDialog()
         End If
 
-        AppState.Logger.LogMessage("frmImportPasswords - ProcessImport - END", "GetDataFromLifter", CStr(ImportedPasswordsCount))
+        AppState._status.Log("frmImportPasswords - ProcessImport - END", "GetDataFromLifter", CStr(ImportedPasswordsCount))
 
         DialogResult = Windows.Forms.DialogResult.OK
 
@@ -193,9 +193,9 @@ Public Class frmImportPasswords
     Private Sub ShowConfirmationDialog()
         ' Zero and one both take the singular wording, e.g. "1 Password Imported".
         If ImportedPasswordsCount > 1 Then
-            DialogHelper.TriggerFrmMessageBox(Me, CStr(ImportedPasswordsCount) + " Passwords Imported", String.Empty, True, Nothing)
+            DialogHelper.ShowMessage(Me, CStr(ImportedPasswordsCount) + " Passwords Imported", String.Empty, True, Nothing)
         Else
-            DialogHelper.TriggerFrmMessageBox(Me, CStr(ImportedPasswordsCount) + " Password Imported", String.Empty, True, Nothing)
+            DialogHelper.ShowMessage(Me, CStr(ImportedPasswordsCount) + " Password Imported", String.Empty, True, Nothing)
         End If
     End Sub
     Private Delegate Sub ImportCallback()

@@ -48,7 +48,7 @@ Partial Class frmImportPlugin
         'LogoBox
         '
         Me.LogoBox.BackColor = System.Drawing.Color.Transparent
-        Me.LogoBox.Image = UiResources.icon_xp_os__edge_20785
+        Me.LogoBox.Image = My.Resources.icon_xp_os__edge_20785
         Me.LogoBox.Location = New System.Drawing.Point(11, 74)
         Me.LogoBox.Name = "PictureBox1"
         Me.LogoBox.Size = New System.Drawing.Size(100, 100)

@@ -8,10 +8,10 @@ Public Class frmImportPlugin
         Call Theme()
     End Sub
     Private Sub Theme()
-        Me.Icon = UiResources.GetTheme
+        Me.Icon = My.Resources.AppIcon
 
         'Build Material Skin Handler
-        If Preferences.CurrentSettings.Theme = 0 Or Preferences.CurrentSettings.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim SkinManager = MaterialSkin.MaterialSkinManager.Instance
             SkinManager.AddFormToManage(Me)
             SkinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
@@ -56,7 +56,7 @@ Public Class frmImportPlugin
     End Sub
     Private Sub DownloadMSI()
 
-        AppContext.Logger.WriteDebug("Article Sender Plugin", "File Download", String.Empty)
+        AppState._status.Log("Article Sender Plugin", "File Download", String.Empty)
         Try
             UpdateHintColor()
             HintLabel.Text = "Please wait while the plugin downloads. This may take a minute or two depending on the connection..."
@@ -64,7 +64,7 @@ Public Class frmImportPlugin
             CryptoService.DownloadFile(strurl, PathHelper.GetDataFilePath())
 
             If File.Exists(PathHelper.GetDataFilePath()) Then
-                AppContext.Logger.WriteDebug("File Downloaded successfully", "File Download", String.Empty)
+                AppState._status.Log("File Downloaded successfully", "File Download", String.Empty)
 
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
@@ -74,7 +74,7 @@ Public Class frmImportPlugin
         Catch exw As Exception
             HintLabel.Text = exw.Message
             HintLabel.ForeColor = Color.Red
-            AppContext.Logger.WriteDebug("Article Sender Plugin", "File Download", exw.Message)
+            AppState._status.Log("Article Sender Plugin", "File Download", exw.Message)
         End Try
     End Sub
 End Class

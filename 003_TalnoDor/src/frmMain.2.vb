@@ -23,64 +23,63 @@ Partial Public Class frmMain
     Private Sub LoadMainForm()
         Try
 
-            AppContext.Logger.StartEntry("Form Loading", "Load", String.Empty)
-            Me.Icon = UiResources.AppIcon
+            AppState._status.Log("Form Loading", "Load", String.Empty)
+            Me.Icon = My.Resources.AppIcon
             Control.CheckForIllegalCrossThreadCalls = False
 
             ' ==== CHECKS ====
             CheckLicense()
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928725), "Load", String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111928725), "Load", String.Empty)
             If AppUpdater.HasSilentFlag Then
-                Preferences.Default.Upgrade()
+                My.Settings.Upgrade()
                 If AppUpdater.HasRestartFlag Then
-                    Preferences.Default.AutoUpdateEnabled = True
+                    My.Settings.AutoUpdateEnabled = True
                 End If
-                Preferences.Default.Save()
-                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928820), "Load", String.Empty)
+                My.Settings.Save()
+                AppState._status.Log(StringResolver.ResolveString(-1111928820), "Load", String.Empty)
             Else
-                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928780), "Load", String.Empty)
+                AppState._status.Log(StringResolver.ResolveString(-1111928780), "Load", String.Empty)
             End If
 
             ' ==== CONFIG ====
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928372), "Load", String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111928372), "Load", String.Empty)
             LoadSettingsToUi()
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928336), "Load", String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111928336), "Load", String.Empty)
             ShowProductInfo()
             ResizeListColumns()
             UpdateSyncPanelVisibility()
             lblOverview.Font = New Font(lblOverview.Font, FontStyle.Bold)
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928424), "Load", String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111928424), "Load", String.Empty)
             ApplyLicenseSettings()
-            AppContext.Logger.StartEntry("Adding event handlers for the form.", "Load", String.Empty)
+            AppState._status.Log("Adding event handlers for the form.", "Load", String.Empty)
             RegisterCallbacks()
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928498), "Load", String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111928498), "Load", String.Empty)
             DeploymentRefreshTimer.Interval = 60000
             DeploymentRefreshTimer.Start()
             _isInitialized = True
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928466), "Load", String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111928466), "Load", String.Empty)
         Catch ex As Exception
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928551), "Load", ex.Message)
-            AppContext.Logger.EndEntry()
+            AppState._status.Log(StringResolver.ResolveString(-1111928551), "Load", ex.Message)
         End Try
     End Sub
 
     Private Sub CheckLicense()
 
         If AppUpdater.HasNoUpdateFlag Then
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111928573), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+            AppState._status.Log(StringResolver.ResolveString(-1111928573), StringResolver.ResolveString(-1111925025), StringResolver.ResolveString(-1111925039))
             If AppUpdater.IsServiceHealthy Then
                 If AppUpdater.CheckForUpdate Then
                     If AppUpdater.LaunchUpdater(True) Then
-                        AppContext.Logger.StartEntry(StringTable.ResolveString(-1111924999), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+                        AppState._status.Log(StringResolver.ResolveString(-1111924999), StringResolver.ResolveString(-1111925025), StringResolver.ResolveString(-1111925039))
                         End
                     Else
-                        AppContext.Logger.StartEntry(StringTable.ResolveString(-1111925089), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+                        AppState._status.Log(StringResolver.ResolveString(-1111925089), StringResolver.ResolveString(-1111925025), StringResolver.ResolveString(-1111925039))
                     End If
                 Else
-                    AppContext.Logger.StartEntry(StringTable.ResolveString(-1111925118), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+                    AppState._status.Log(StringResolver.ResolveString(-1111925118), StringResolver.ResolveString(-1111925025), StringResolver.ResolveString(-1111925039))
                 End If
             Else
-                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111925084), StringTable.ResolveString(-1111925025), StringTable.ResolveString(-1111925039))
+                AppState._status.Log(StringResolver.ResolveString(-1111925084), StringResolver.ResolveString(-1111925025), StringResolver.ResolveString(-1111925039))
             End If
             End
         End If
@@ -90,7 +89,7 @@ Partial Public Class frmMain
         NorsaLor.License.LicenseKey = "YOUR-LICENSE-KEY"
     End Sub
     Private Sub UpdateSyncPanelVisibility()
-        If Preferences.Default.OnlineSyncKey = String.Empty Then
+        If My.Settings.OnlineSyncKey = String.Empty Then
             LabelSeven.Text = "Click to create your cloud account."
         Else
             RaisedButton1.Visible = False
@@ -105,8 +104,8 @@ Partial Public Class frmMain
 
     Private Sub RegisterCallbacks()
         ClipboardCleaner.SetCallback(AddressOf ShowPasswordCount)
-        VaultService.SubscribeStatus(AddressOf ShowStatusMessage)
-        VaultService.SubscribeProgress(AddressOf OnListChanged)
+        AddHandler DatabaseManager.StatusChanged, AddressOf ShowStatusMessage
+        AddHandler DatabaseManager.ProgressChanged, AddressOf OnListChanged
     End Sub
 
     Private Sub OnListChanged(value As Integer)
@@ -126,58 +125,58 @@ Partial Public Class frmMain
             RunOnStaThread(True)
 
         Else
-            DialogHelper.TextBoxCheck(lblOverview)
+            DialogHelper.ClearValidationMsg(lblOverview)
             lblOverview.Text = status
         End If
         lblLog.Text = status
     End Sub
 
     Private Sub ShowPasswordCount()
-        lblOverview.Text = StringTable.ResolveString(-1111926457) & VaultService.GetCurrentFile()
+        lblOverview.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
     End Sub
 
 
     Private Sub LoadSettingsToUi()
         ' THEME
-        If Preferences.Default.Theme = 0 Then
+        If My.Settings.Theme = 0 Then
             RadioButtonTwo.Checked = True
-        ElseIf Preferences.Default.Theme = 1 Then
+        ElseIf My.Settings.Theme = 1 Then
             rbnThemeBright.Checked = True
         Else
             RadioButton3.Checked = True
         End If
 
         ' DEFAULT DATABASE
-        If Preferences.Default.DefaultStorage = 0 Then
+        If My.Settings.DefaultStorage = 0 Then
             RadioButton2.Checked = True
         Else
             RadioButton1.Checked = True
         End If
 
         ' DOUBLE CLICK / DIRECT ACTION
-        If Preferences.Default.DoubleClickAction = 0 Then
+        If My.Settings.DoubleClickAction = 0 Then
             RadioButton5.Checked = True
         Else
             RadioButton4.Checked = True
         End If
 
         ' ENCRYPTION ALGORITHM
-        If Preferences.Default.CryptoAlgorithm = "Rijndael" Then
+        If My.Settings.CryptoAlgorithm = "Rijndael" Then
             RadioButton6.Checked = True
         Else
             RadioButton7.Checked = True
         End If
 
         ' AUTOMATICALLY CHECK FOR UPDATES
-        If Preferences.Default.AutoUpdateEnabled Then
+        If My.Settings.AutoUpdateEnabled Then
             RadioButton8.Checked = True
         Else
             RadioButton9.Checked = True
         End If
 
         ' CLIPBOARD CLEAR TIME
-        Label5.Text = "Clipboard clear time: " & Preferences.Default.ClipboardClearTime & " seconds"
-        Label7.Text = "The password given for administrative purposes is currently: " & Preferences.Default.AutoDBCloseTime & " minutes"
+        Label5.Text = "Clipboard clear time: " & My.Settings.ClipboardClearTime & " seconds"
+        Label7.Text = "The password given for administrative purposes is currently: " & My.Settings.AutoDBCloseTime & " minutes"
 
     End Sub
     Private Sub ShowProductInfo()
@@ -195,8 +194,8 @@ Partial Public Class frmMain
 
         SkinManager.Theme = MaterialSkinManager.Themes.DARK
         SkinManager.ColorScheme = New ColorScheme(Primary.BlueGrey800, Primary.BlueGrey900, Primary.BlueGrey500, Accent.LightBlue200, TextShade.WHITE)
-        Preferences.Default.Theme = 0
-        Preferences.Default.Save()
+        My.Settings.Theme = 0
+        My.Settings.Save()
 
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
@@ -208,8 +207,8 @@ Partial Public Class frmMain
 
         SkinManager.Theme = MaterialSkinManager.Themes.LIGHT
         SkinManager.ColorScheme = New ColorScheme(Primary.BlueGrey800, Primary.BlueGrey900, Primary.BlueGrey500, Accent.LightBlue200, TextShade.WHITE)
-        Preferences.Default.Theme = 1
-        Preferences.Default.Save()
+        My.Settings.Theme = 1
+        My.Settings.Save()
 
         ListView.ForeColor = Color.White
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
@@ -243,7 +242,7 @@ Partial Public Class frmMain
         ' This function will allow users to open databases
 
         ' Show the main window of that database to be opened
-        AppContext.Logger.StartEntry("Calling the form to open a database.", "Open Database", String.Empty)
+        AppState._status.Log("Calling the form to open a database.", "Open Database", String.Empty)
 
         'Declare needed variables
         Dim res As DialogResult
@@ -259,16 +258,16 @@ Partial Public Class frmMain
 
             TabControl.SelectedTab = TabPageTwo
             Timer1.Enabled = True
-            If Preferences.Default.BrowserImportOffered = False Then
+            If My.Settings.BrowserImportOffered = False Then
                 ' Ask the user if they want to import password from browsers
                 Dim res1 As DialogResult = DialogHelper.ShowMessage(Me, "You may import passwords from browsers such as " & vbCrLf & "- Microsoft Edge, " & vbCrLf & "- Google Chrome," & vbCrLf & "- Mozilla Firefox." & vbCrLf & "Would you like also like to import players from these browsers.", String.Empty, False, Nothing)
 
                 If res1 = DialogResult.OK Then
-                    AppContext.Logger.StartEntry("The user has opted to let the software handling to logins from browsers.", "Open Database", String.Empty)
+                    AppState._status.Log("The user has opted to let the software handling to logins from browsers.", "Open Database", String.Empty)
                     ImportFromBrowsers()
                 End If
-                Preferences.Default.BrowserImportOffered = True
-                Preferences.Default.Save()
+                My.Settings.BrowserImportOffered = True
+                My.Settings.Save()
 
             End If   ' END IMPORT BROWSER PASSWORDS THE FIRST TIME
         ElseIf res = DialogResult.Retry Then
@@ -292,7 +291,7 @@ Partial Public Class frmMain
         ListView.BeginUpdate()
 
         ' Fill the items list with values
-        For Each CurrentItem In VaultService.GetItems().Items
+        For Each CurrentItem In DatabaseManager.GetItems().Items
             If Not CurrentItem.DeletedItem Then
 
 
@@ -316,9 +315,9 @@ Partial Public Class frmMain
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
         ' Return output to the user about what just happened
-        lblOverview.Text = StringTable.ResolveString(-1111926457) & VaultService.GetCurrentFile()
+        lblOverview.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
         FlatButtonThree.Enabled = True
-        DialogHelper.TextBoxCheck(lblOverview)
+        DialogHelper.ClearValidationMsg(lblOverview)
         Me.Update()
     End Sub
     Private Sub OnNewDatabaseClicked(sender As Object, e As EventArgs)
@@ -336,7 +335,7 @@ Partial Public Class frmMain
         res = DBONewDatabase.ShowDialog()
 
         If res = DialogResult.OK Then
-            Dim chkDatabasePreloads As CheckBox = DBONewDatabase.boxCheckBox1
+            Dim chkDatabasePreloads As CheckBox = DBONewDatabase.MaterialCheckBox1
             If chkDatabasePreloads.Checked Then
                 RefreshPasswordList()
                 TabControl.SelectedTab = TabPageTwo
@@ -353,9 +352,9 @@ Partial Public Class frmMain
     Private Sub CloseDatabase()
         _idleSeconds = 0
         Timer1.Enabled = False
-        VaultService.SetItems(Nothing)
-        VaultService.SetCurrentFile(String.Empty)
-        VaultService.SetEncrypted(False)
+        DatabaseManager.SetItems(Nothing)
+        DatabaseManager.SetCurrentFile(String.Empty)
+        DatabaseManager.SetEncrypted(False)
         lblOverview.Text = "No databases opened."
         FlatButtonThree.Enabled = False
 
@@ -363,7 +362,7 @@ Partial Public Class frmMain
             TabControl.SelectedTab = TabPageOne
         End If
 
-        DialogHelper.TextBoxCheck(lblOverview)
+        DialogHelper.ClearValidationMsg(lblOverview)
 
         ListView.Items.Clear()
     End Sub
@@ -377,7 +376,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub AddPassword()
-        If VaultService.GetItems() Is Nothing Then
+        If DatabaseManager.GetItems() Is Nothing Then
             lblOverview.ForeColor = Color.Red
             Exit Sub
         End If
@@ -404,7 +403,7 @@ Partial Public Class frmMain
             If res = DialogResult.OK Then
 
                 Dim Items As Integer = ListView.SelectedItems.Count
-                AppContext.Logger.StartEntry("You chose yes. Proceed with deleting selected lines. These lines total: ", "Deleting from the database", CStr(Items))
+                AppState._status.Log("You chose yes. Proceed with deleting selected lines. These lines total: ", "Deleting from the database", CStr(Items))
 
                 Dim CurrentItem As ListViewItem
                 Dim SnooperItem As String
@@ -412,25 +411,25 @@ Partial Public Class frmMain
                 For Each CurrentItem In ListView.SelectedItems
 
                     SnooperItem = CurrentItem.Text
-                    Dim indexVariable As String = VaultService.DeleteItem(SnooperItem)
+                    Dim indexVariable As String = DatabaseManager.DeleteItem(SnooperItem)
 
-                    If indexVariable <> StringTable.ResolveString(-1111924432) Then
+                    If indexVariable <> StringResolver.ResolveString(-1111924432) Then
                         lblOverview.Text = indexVariable
 
                         lblOverview.ForeColor = Color.Red
 
                     End If
                 Next
-                VaultService.SaveDatabase(False)
+                DatabaseManager.SaveDatabase(False)
                 RefreshPasswordList()
 
 
-                AppContext.Logger.StartEntry("Report complete for deleting selected Items: ", "Deleting from the database", CStr(Items))
+                AppState._status.Log("Report complete for deleting selected Items: ", "Deleting from the database", CStr(Items))
 
             End If
         Else
             ' This overrides the main command with "No entries have been selected for deletion."
-            If VaultService.GetItems() IsNot Nothing Then
+            If DatabaseManager.GetItems() IsNot Nothing Then
                 lblOverview.Text = "No entries have been selected for deletion."
             End If
             lblOverview.ForeColor = Color.Red
@@ -446,11 +445,11 @@ Partial Public Class frmMain
     Private Sub OpenSelectedUrl()
         If ListView.SelectedItems.Count > 0 Then
             Dim url As String = ListView.SelectedItems(0).SubItems(5).Text
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939137), StringTable.ResolveString(-1111931912), String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111939137), StringResolver.ResolveString(-1111931912), String.Empty)
             Try
-                If url.StartsWith(StringTable.ResolveString(-1111939163)) Or url.StartsWith(StringTable.ResolveString(-1111939240)) And url.EndsWith(StringTable.ResolveString(-1111939240)) Then
+                If url.StartsWith(StringResolver.ResolveString(-1111939163)) Or url.StartsWith(StringResolver.ResolveString(-1111939240)) And url.EndsWith(StringResolver.ResolveString(-1111939240)) Then
                     Process.Start(url)
-                    AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939248), StringTable.ResolveString(-1111931912), String.Empty)
+                    AppState._status.Log(StringResolver.ResolveString(-1111939248), StringResolver.ResolveString(-1111931912), String.Empty)
                     Exit Sub
                 End If
 
@@ -458,14 +457,14 @@ Partial Public Class frmMain
                 Dim arguments As String = String.Empty
                 fileName = DialogHelper.SplitCommand(url, arguments)
                 Process.Start(fileName, arguments)
-                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939202), StringTable.ResolveString(-1111931912), String.Empty)
+                AppState._status.Log(StringResolver.ResolveString(-1111939202), StringResolver.ResolveString(-1111931912), String.Empty)
             Catch ex As Exception
-                DialogHelper.ShowMessage(Me, StringTable.ResolveString(-1111939302), String.Empty, True, Nothing)
-                AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939891), StringTable.ResolveString(-1111931912), ex.Message)
+                DialogHelper.ShowMessage(Me, StringResolver.ResolveString(-1111939302), String.Empty, True, Nothing)
+                AppState._status.Log(StringResolver.ResolveString(-1111939891), StringResolver.ResolveString(-1111931912), ex.Message)
             End Try
         Else
-            If VaultService.GetItems() IsNot Nothing Then
-                lblOverview.Text = StringTable.ResolveString(-1111939851)
+            If DatabaseManager.GetItems() IsNot Nothing Then
+                lblOverview.Text = StringResolver.ResolveString(-1111939851)
             End If
             lblOverview.ForeColor = Color.Red
         End If
@@ -477,7 +476,7 @@ Partial Public Class frmMain
 
     Private Sub EditSelectedPassword2()
 
-        AppContext.Logger.StartEntry("Opening the form to modify the corresponding password item.", "Item Modification", String.Empty)
+        AppState._status.Log("Opening the form to modify the corresponding password item.", "Item Modification", String.Empty)
 
         If ListView.SelectedItems.Count > 0 Then
             ' CREATE MODIFY ITEM FORM AND SHOW IT
@@ -489,15 +488,15 @@ Partial Public Class frmMain
 
             ' Assign items
             Dim index As Integer
-            index = VaultService.FindItemIndex(ListView.SelectedItems(0).Text)
+            index = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
 
             Dim selectedItem As PasswordItem
-            selectedItem = VaultService.GetItems().Items(index)
+            selectedItem = DatabaseManager.GetItems().Items(index)
 
             DBOModifyEntry.TxtId.Text = selectedItem.InternalId
             DBOModifyEntry.TxtUrl.Text = selectedItem.SiteName
             DBOModifyEntry.TxtUsername.Text = selectedItem.UserName
-            DBOModifyEntry.boxPassword.Text = selectedItem.Password
+            DBOModifyEntry.txtPassword.Text = selectedItem.Password
             DBOModifyEntry.TxtEmail.Text = selectedItem.Email
             DBOModifyEntry.TxtDescription.Text = selectedItem.Description
             DBOModifyEntry.TxtNotes.Text = selectedItem.Notes
@@ -512,18 +511,18 @@ Partial Public Class frmMain
                 RefreshPasswordList()
 
                 ' Record the event
-                AppContext.Logger.StartEntry("The user has modified a password", "Item Modification", String.Empty)
+                AppState._status.Log("The user has modified a password", "Item Modification", String.Empty)
 
             Else
                 ' The user does not save information
-                AppContext.Logger.StartEntry("The user does not want to changes to passwords being made.", "Item Modification", String.Empty)
+                AppState._status.Log("The user does not want to changes to passwords being made.", "Item Modification", String.Empty)
             End If
         Else
-            If VaultService.GetItems() IsNot Nothing Then
-                lblOverview.Text = StringTable.ResolveString(-1111939988)
+            If DatabaseManager.GetItems() IsNot Nothing Then
+                lblOverview.Text = StringResolver.ResolveString(-1111939988)
             End If
             lblOverview.ForeColor = Color.Red
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111940081), "Item Modification", String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111940081), "Item Modification", String.Empty)
         End If
 
 
@@ -537,9 +536,9 @@ Partial Public Class frmMain
     Private Sub CopyEntryNameToClipboard()
         ' Copying to clipboard the password of selection
         If ListView.SelectedItems.Count > 0 Then
-            ClipboardCleaner.SetClipboardText(VaultService.GetItemPassword(ListView.SelectedItems(0).Text))
-            lblOverview.Text = "Successfully copied password to clipboard. You will have " & Preferences.Default.ClipboardClearTime & " seconds until it is deleted."
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939681), "Clpbrd  ReadWrite", String.Empty)
+            ClipboardCleaner.SetClipboardText(DatabaseManager.GetItemPassword(ListView.SelectedItems(0).Text))
+            lblOverview.Text = "Successfully copied password to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            AppState._status.Log(StringResolver.ResolveString(-1111939681), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
@@ -547,20 +546,20 @@ Partial Public Class frmMain
         ' Copying to clipboard the user name of selection
         If ListView.SelectedItems.Count > 0 Then
             ClipboardCleaner.SetClipboardText(ListView.SelectedItems.Item(0).SubItems(2).Text)
-            lblOverview.Text = "Successfully copied username to clipboard. You will have " & Preferences.Default.ClipboardClearTime & " seconds until it is deleted."
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939718), "Clpbrd  ReadWrite", String.Empty)
+            lblOverview.Text = "Successfully copied username to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            AppState._status.Log(StringResolver.ResolveString(-1111939718), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
 
     Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs)
         If ListView.SelectedItems.Count > 0 Then
-            Dim index As Integer = VaultService.FindItemIndex(ListView.SelectedItems(0).Text)
+            Dim index As Integer = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
 
-            Dim selectedItem As PasswordItem = VaultService.GetItems().Items(index)
+            Dim selectedItem As PasswordItem = DatabaseManager.GetItems().Items(index)
             ClipboardCleaner.SetClipboardText(selectedItem.Email)
-            lblOverview.Text = StringTable.ResolveString(-1111939740) & Preferences.Default.ClipboardClearTime & " seconds until it is deleted."
-            AppContext.Logger.StartEntry(StringTable.ResolveString(-1111939798), "Clpbrd  ReadWrite", String.Empty)
+            lblOverview.Text = StringResolver.ResolveString(-1111939740) & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            AppState._status.Log(StringResolver.ResolveString(-1111939798), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
@@ -571,16 +570,16 @@ Partial Public Class frmMain
 
     Private Sub LaunchPasswordTool()
         If ListView.SelectedItems.Count > 0 Then
-            Dim index As Integer = VaultService.FindItemIndex(ListView.SelectedItems(0).Text)
+            Dim index As Integer = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
 
-            Dim selectedItem As PasswordItem = VaultService.GetItems().Items(index)
+            Dim selectedItem As PasswordItem = DatabaseManager.GetItems().Items(index)
 
             Dim strPasswordHider As New Threading.Thread(AddressOf SetSelectedItem)
             strPasswordHider.TrySetApartmentState(Threading.ApartmentState.STA)
             strPasswordHider.Start(selectedItem)
         Else
 
-            If VaultService.GetItems() IsNot Nothing Then
+            If DatabaseManager.GetItems() IsNot Nothing Then
                 lblOverview.Text = "<b>You must select a line first.</b>"
             End If
             lblOverview.ForeColor = Color.Red

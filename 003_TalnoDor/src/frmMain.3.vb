@@ -10,10 +10,10 @@ Partial Public Class frmMain
     ''' Otherwise the click does nothing and shows no message.
     ''' </summary>
     Private Shared Sub OnLaunchThreadClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If AppContext._currentUser IsNot Nothing Then
-            If AppContext._currentUser.IsAuthenticated() Then
+        If AppState._currentUser IsNot Nothing Then
+            If AppState._currentUser.IsAuthenticated() Then
 
-                Dim ThreadUpdate As New Threading.Thread(AddressOf SharedData.SyncDeployedPasswords)
+                Dim ThreadUpdate As New Threading.Thread(AddressOf DeployedPasswordStore.SyncDeployedPasswords)
                 ' The apartment state can only be set before Start. The Boolean result is ignored,
                 ' so the thread still starts if STA cannot be set.
                 ThreadUpdate.TrySetApartmentState(System.Threading.ApartmentState.STA)
@@ -27,14 +27,14 @@ Partial Public Class frmMain
     ''' yet decrypted. Without a user it shows an error. Without authentication it offers to log in.
     ''' </summary>
     Private Sub OpenSharedPasswords()
-        AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click()", StringTable.ResolveString(-1111938079), String.Empty)
+        AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click()", StringResolver.ResolveString(-1111938079), String.Empty)
 
-        If AppContext._currentUser IsNot Nothing Then
-            If AppContext._currentUser.IsAuthenticated() Then
+        If AppState._currentUser IsNot Nothing Then
+            If AppState._currentUser.IsAuthenticated() Then
                 'check to see if we have items that can be shared
-                If SharedData._deployedPasswords.Count = 0 Then
-                    DialogHelper.ShowMessageBox(Me, "No Shared Passwords to edit", String.Empty, True, UiResources.dialog_error)
-                    AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(No Shared Passwords to edit)", StringTable.ResolveString(-1111938079), String.Empty)
+                If DeployedPasswordStore._deployedPasswords.Count = 0 Then
+                    DialogHelper.ShowMessage(Me, "No Shared Passwords to edit", String.Empty, True, My.Resources.dialog_error)
+                    AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(No Shared Passwords to edit)", StringResolver.ResolveString(-1111938079), String.Empty)
                     Exit Sub
                 End If
 
@@ -43,8 +43,8 @@ Partial Public Class frmMain
                 ' only ever opened through that branch. A wrong password or a cancelled prompt
                 ' leaves the loop.
                 Do
-                    If SharedData._decryptedVault <> String.Empty Then
-                        AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(MyPublicsharedPasswords.ownerUsername = {0})", StringTable.ResolveString(-1111938079), String.Empty)
+                    If DeployedPasswordStore._decryptedVault <> String.Empty Then
+                        AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(MyPublicsharedPasswords.ownerUsername = {0})", StringResolver.ResolveString(-1111938079), String.Empty)
                         Dim EditMySharedPasswords As New frmMySharedPasswords
                         EditMySharedPasswords.Owner = Me
                         EditMySharedPasswords.ShowDialog()
@@ -53,7 +53,7 @@ Partial Public Class frmMain
                         Exit Do
                     End If
 
-                    AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(ask the owner password to edit the shared Password)", StringTable.ResolveString(-1111938079), String.Empty)
+                    AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(ask the owner password to edit the shared Password)", StringResolver.ResolveString(-1111938079), String.Empty)
                     'ask the owner password to edit the shared Password
                     Dim AskPassword As New frmEnterPass
                     AskPassword.Owner = Me
@@ -62,30 +62,30 @@ Partial Public Class frmMain
                     ' Cancelling the prompt exits silently. Only a rejected password shows an
                     ' error.
                     If AskPassword.ShowDialog = DialogResult.OK Then
-                        If SharedData.TryUnlock(AskPassword.PasswordBox.Text) = True Then
+                        If DeployedPasswordStore.TryUnlock(AskPassword.PasswordBox.Text) = True Then
                             Continue Do
                         End If
-                        DialogHelper.ShowMessageBox(Me, "Incorrect password.", String.Empty, True, UiResources.dialog_error)
-                        AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Incorrect password.{0},{1})", StringTable.ResolveString(-1111938079), String.Empty)
+                        DialogHelper.ShowMessage(Me, "Incorrect password.", String.Empty, True, My.Resources.dialog_error)
+                        AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Incorrect password.{0},{1})", StringResolver.ResolveString(-1111938079), String.Empty)
                     End If
                     Exit Do
                 Loop
             Else
                 ' Only OK leads to the login flow. Any other answer is just logged.
-                If DialogHelper.ShowMessageBox(Me, "You do not have access to this function. Please log in.", String.Empty, False, UiResources.dialog_key) = Windows.Forms.DialogResult.OK Then
-                    AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Not Access)User Selected Login)", StringTable.ResolveString(-1111938079), String.Empty)
+                If DialogHelper.ShowMessage(Me, "You do not have access to this function. Please log in.", String.Empty, False, My.Resources.dialog_key) = Windows.Forms.DialogResult.OK Then
+                    AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Not Access)User Selected Login)", StringResolver.ResolveString(-1111938079), String.Empty)
 
                     CheckFileSystemThenAskPassword()
                 Else
-                    AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Not Access)User Did Not Select Login)", StringTable.ResolveString(-1111938079), String.Empty)
+                    AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Not Access)User Did Not Select Login)", StringResolver.ResolveString(-1111938079), String.Empty)
 
                 End If
             End If
 
         Else
 
-            DialogHelper.ShowMessageBox(Me, "There isn't a file system currently loaded. Please login.", String.Empty, True, UiResources.dialog_error)
-            AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(No File System)", StringTable.ResolveString(-1111938079), String.Empty)
+            DialogHelper.ShowMessage(Me, "There isn't a file system currently loaded. Please login.", String.Empty, True, My.Resources.dialog_error)
+            AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(No File System)", StringResolver.ResolveString(-1111938079), String.Empty)
 
         End If
     End Sub
@@ -95,7 +95,7 @@ Partial Public Class frmMain
     ''' the caller never waits for the sync.
     ''' </summary>
     Private Sub RunInStaThread()
-        Dim ThreadUpdate As New Threading.Thread(AddressOf SharedData.SyncDeployedPasswords)
+        Dim ThreadUpdate As New Threading.Thread(AddressOf DeployedPasswordStore.SyncDeployedPasswords)
         ThreadUpdate.TrySetApartmentState(System.Threading.ApartmentState.STA)
         ThreadUpdate.Start()
     End Sub
@@ -113,52 +113,52 @@ Partial Public Class frmMain
     ''' authentication checks as OpenSharedPasswords.
     ''' </summary>
     Private Sub EditSelectedPassword()
-        AppContext._status.WriteOutput(StringTable.ResolveString(-1111938758), StringTable.ResolveString(-1111938079), String.Empty)
+        AppState._status.Log(StringResolver.ResolveString(-1111938758), StringResolver.ResolveString(-1111938079), String.Empty)
 
-        If AppContext._currentUser IsNot Nothing Then
-            If AppContext._currentUser.IsAuthenticated() Then
+        If AppState._currentUser IsNot Nothing Then
+            If AppState._currentUser.IsAuthenticated() Then
                 ' Only the first selected row is used. Its text is the key passed to
                 ' FindItemIndex.
                 If ListView.SelectedItems.Count > 0 Then
-                    Dim pos As Integer = VaultService.FindItemIndex(ListView.SelectedItems(0).Text)
+                    Dim pos As Integer = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
                     Dim selectedpassword_form As frmDeployPassword
-                    Dim selectedPassword As PasswordItem = VaultService.GetItems().Items(pos)
+                    Dim selectedPassword As PasswordItem = DatabaseManager.GetItems().Items(pos)
                     selectedpassword_form = New frmDeployPassword
-                    selectedpassword_form.newfrmPasswordRecord.txtConfirmPassword.Text = "selected password"
+                    selectedpassword_form.newfrmPasswordRecord.TxtId.Text = "selected password"
                     selectedpassword_form.newfrmPasswordRecord.txtDescription.Text = selectedPassword.Description
                     selectedpassword_form.newfrmPasswordRecord.txtEmail.Text = selectedPassword.Email
                     selectedpassword_form.newfrmPasswordRecord.txtNotes.Text = selectedPassword.Notes
                     selectedpassword_form.newfrmPasswordRecord.txtPassword.Text = selectedPassword.Password
-                    selectedpassword_form.newfrmPasswordRecord.txtWebsite.Text = selectedPassword.SiteName
+                    selectedpassword_form.newfrmPasswordRecord.TxtUrl.Text = selectedPassword.SiteName
                     selectedpassword_form.newfrmPasswordRecord.txtUsername.Text = selectedPassword.UserName
                     ' Owner is set before ShowDialog so the form stays above this window.
                     selectedpassword_form.Owner = Me
 
-                    AppContext._status.WriteOutput("Trigger:EmailOrSendPasswordsToolStripMenuItem_Click() Found password to share", StringTable.ResolveString(-1111938079), String.Empty)
+                    AppState._status.Log("Trigger:EmailOrSendPasswordsToolStripMenuItem_Click() Found password to share", StringResolver.ResolveString(-1111938079), String.Empty)
 
                     selectedpassword_form.ShowDialog()
 
                 Else
 
-                    AppContext._status.WriteOutput("Trigger:EmailOrSendPasswordsToolStripMenuItem_Click() No Password Selected", StringTable.ResolveString(-1111938079), String.Empty)
+                    AppState._status.Log("Trigger:EmailOrSendPasswordsToolStripMenuItem_Click() No Password Selected", StringResolver.ResolveString(-1111938079), String.Empty)
 
-                    DialogHelper.ShowMessageBox(Me, "No password has been selected.", String.Empty, True, UiResources.dialog_error)
+                    DialogHelper.ShowMessage(Me, "No password has been selected.", String.Empty, True, My.Resources.dialog_error)
                 End If
             Else
-                If DialogHelper.ShowMessageBox(Me, "You do not have access to this function. Please log in.", String.Empty, False, UiResources.dialog_key) = Windows.Forms.DialogResult.OK Then
-                    AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Not Access)User Selected Login)", StringTable.ResolveString(-1111938079), String.Empty)
+                If DialogHelper.ShowMessage(Me, "You do not have access to this function. Please log in.", String.Empty, False, My.Resources.dialog_key) = Windows.Forms.DialogResult.OK Then
+                    AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Not Access)User Selected Login)", StringResolver.ResolveString(-1111938079), String.Empty)
 
                     CheckFileSystemThenAskPassword()
                 Else
-                    AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Not Access)User Did Not Select Login)", StringTable.ResolveString(-1111938079), String.Empty)
+                    AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(Not Access)User Did Not Select Login)", StringResolver.ResolveString(-1111938079), String.Empty)
 
                 End If
             End If
 
         Else
 
-            DialogHelper.ShowMessageBox(Me, "There isn't a file system currently loaded. Please login.", String.Empty, True, UiResources.dialog_error)
-            AppContext._status.WriteOutput("Trigger:EditSharedPasswordsToolStripMenuItem_Click(No File System)", StringTable.ResolveString(-1111938079), String.Empty)
+            DialogHelper.ShowMessage(Me, "There isn't a file system currently loaded. Please login.", String.Empty, True, My.Resources.dialog_error)
+            AppState._status.Log("Trigger:EditSharedPasswordsToolStripMenuItem_Click(No File System)", StringResolver.ResolveString(-1111938079), String.Empty)
 
         End If
     End Sub

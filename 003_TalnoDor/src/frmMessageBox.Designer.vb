@@ -66,7 +66,7 @@ Partial Class frmMessageBox
         'IconPictureBox
         '
         Me.IconPictureBox.BackColor = System.Drawing.Color.Transparent
-        Me.IconPictureBox.Image = UiResources.InfoIcon
+        Me.IconPictureBox.Image = My.Resources.InfoIcon
         Me.IconPictureBox.Location = New System.Drawing.Point(12, 78)
         Me.IconPictureBox.Name = "PictureBox1"
         Me.IconPictureBox.Size = New System.Drawing.Size(100, 100)

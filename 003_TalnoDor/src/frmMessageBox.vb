@@ -9,9 +9,9 @@ Public Class frmMessageBox
     End Sub
 
     Private Sub ApplyTheme()
-        Me.Icon = UiResources.PasswordAppIcon
+        Me.Icon = My.Resources.AppIcon
         ' Theme values 0 and 2 give the dark skin. Every other value gives light.
-        If Preferences.getInstance.Theme = 0 Or Preferences.getInstance.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
             ' The skin manager is a shared instance, so setting its Theme affects every form it
             ' manages.

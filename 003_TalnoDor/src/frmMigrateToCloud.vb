@@ -18,12 +18,12 @@ Public Class frmMigrateToCloud
 
     Private Sub SetTheme()
 
-        Me.Icon = AppResources.GetTrayIcon()
+        Me.Icon = My.Resources.AppIcon
 
         Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
         skinManager.AddFormToManage(Me)
 
-        If AppSettings.GetGeneralOptions.Theme = 0 Or AppSettings.GetGeneralOptions.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             'Dark
             skinManager.Theme = MaterialSkinManager.Themes.DARK
         Else
@@ -81,7 +81,7 @@ Public Class frmMigrateToCloud
             If Not DialogHelper.IsPremium(AppState._currentUser) Then
 
                 'Must be premium
-                Dim dlgResult As DialogResult = DialogHelper.PromptPremium(Me, "Cloud Sync is only available for premium users.", String.Empty, False, Nothing)
+                Dim dlgResult As DialogResult = DialogHelper.ShowMessage(Me, "Cloud Sync is only available for premium users.", String.Empty, False, Nothing)
                 ' Only OK lets a non-premium user continue; any other answer returns without
                 ' uploading.
                 If dlgResult <> DialogResult.OK Then
@@ -101,7 +101,7 @@ Public Class frmMigrateToCloud
 
     Private Sub MigrateDatabase()
 
-        AppState.Logger.Log("begin", "MigrateDatabase", String.Empty)
+        AppState._status.Log("begin", "MigrateDatabase", String.Empty)
 
         ' Disabled while the upload runs so a second click cannot start another thread; every
         ' failure branch re-enables it.
@@ -120,8 +120,8 @@ Public Class frmMigrateToCloud
 
                 Dim encryptedDatabaseString As String = File.ReadAllText(dbFullPath)
 
-                Dim params As String = "a=create_database&user_key=" & AppSettings.GetGeneralOptions.OnlineSyncKey & "&db_name=" & Me.NameField.Text & "&contents=" & encryptedDatabaseString & "&last_modified=" & DialogHelper.GetQuickNowString(Now)
-                Dim response As String = CryptoService.PostWebRequest("https://sync.example/api", params, "PasswordManager")
+                Dim params As String = "a=create_database&user_key=" & My.Settings.OnlineSyncKey & "&db_name=" & Me.NameField.Text & "&contents=" & encryptedDatabaseString & "&last_modified=" & DialogHelper.FormatDate(Now)
+                Dim response As String = CryptoService.PostRequest("https://sync.example/api", params, "PasswordManager")
 
                 ' Success is recognised only by this exact reply; any other text is shown on the
                 ' form as the error.
@@ -133,14 +133,14 @@ Public Class frmMigrateToCloud
                     Me.HintLabel.ForeColor = Color.Green
                     Me.CancelButton.Text = "Finish"
 
-                    AppState.Logger.Log("Migrated", "MigrateDatabase", String.Empty)
+                    AppState._status.Log("Migrated", "MigrateDatabase", String.Empty)
 
                 Else
                     Me.ConfirmButton.Enabled = True
                     Me.HintLabel.ForeColor = Color.Red
                     Me.HintLabel.Text = response
 
-                    AppState.Logger.Log("Confirmation error", "MigrateDatabase", response)
+                    AppState._status.Log("Confirmation error", "MigrateDatabase", response)
 
                 End If
 
@@ -149,7 +149,7 @@ Public Class frmMigrateToCloud
                 Me.HintLabel.ForeColor = Color.Red
                 Me.HintLabel.Text = "Please specify a name."
 
-                AppState.Logger.Log("Confirmation error", "MigrateDatabase", "No name")
+                AppState._status.Log("Confirmation error", "MigrateDatabase", "No name")
 
             End If
 
@@ -158,7 +158,7 @@ Public Class frmMigrateToCloud
             Me.HintLabel.ForeColor = Color.Red
             Me.HintLabel.Text = "No database available to migrate."
 
-            AppState.Logger.Log("Confirmation error", "MigrateDatabase", "No selection")
+            AppState._status.Log("Confirmation error", "MigrateDatabase", "No selection")
 
         End If
 

@@ -22,16 +22,16 @@ Public Class frmMySharedPasswords
 
         UpdateDisplay()
 
-        AppState.Logger.LogThis("Opening Sync Manager (Passwords) Form.", LogsClass.TELBEZA_LOG_DATA, String.Empty)
+        AppState._status.Log("Opening Sync Manager (Passwords) Form.", "Sync Manager", String.Empty)
 
     End Sub
 
     Private Sub SetupTheme()
 
-        Me.Icon = AppResources.ReturnApplicationIcon()
+        Me.Icon = My.Resources.AppIcon
 
         ' Theme values 0 and 2 both use the dark theme; any other value uses light.
-        If (AppSettings.GetSettings().Theme = 0) Or (AppSettings.GetSettings().Theme = 2) Then
+        If (My.Settings.Theme = 0) Or (My.Settings.Theme = 2) Then
 
             With MaterialSkinManager.Instance
                 .AddFormToManage(Me)
@@ -39,7 +39,7 @@ Public Class frmMySharedPasswords
             End With
 
             ' txtNotes is a plain TextBox, so its colours are set here to match the chosen theme.
-            txtNotes.BackColor = RGB(51, 51, 51).ToColor()
+            txtNotes.BackColor = Color.FromArgb(51, 51, 51)
             txtNotes.ForeColor = Color.White
         Else
             With MaterialSkinManager.Instance
@@ -176,7 +176,7 @@ Public Class frmMySharedPasswords
 
         ' No item list is taken to mean Offline mode, where importing is not offered.
         If DatabaseManager.GetItems() Is Nothing Then
-            DialogHelper.ShowMessageBox(Me, "This functionality is not available in Offline mode.", String.Empty, True, AppResources.GetInformationIcon())
+            DialogHelper.ShowMessage(Me, "This functionality is not available in Offline mode.", String.Empty, True, My.Resources.InfoIcon)
             Exit Sub
         End If
 
@@ -205,7 +205,7 @@ Public Class frmMySharedPasswords
 
     Private Sub ImportAllThread()
 
-        AppState.Logger.LogThis("Importing all found online passwords.", LogsClass.TELBEZA_LOG_DATA, String.Empty)
+        AppState._status.Log("Importing all found online passwords.", "Sync Manager", String.Empty)
 
         txtNotes.Text = "STANDBY...."
         Dim size_of_import As Integer = 0
@@ -234,7 +234,7 @@ Public Class frmMySharedPasswords
         IsSyncing = False
         EnableDisableUserInterface(True)
 
-        AppState.Logger.LogThis("Import complete. Password(s) added:", LogsClass.TELBEZA_LOG_DATA, CStr(size_of_import))
+        AppState._status.Log("Import complete. Password(s) added:", "Sync Manager", CStr(size_of_import))
 
     End Sub
 
@@ -245,7 +245,7 @@ Public Class frmMySharedPasswords
     Private Sub ImportSelected()
 
         If DatabaseManager.GetItems() Is Nothing Then
-            DialogHelper.ShowMessageBox(Me, "This functionality is not available in Offline mode.", String.Empty, True, AppResources.GetInformationIcon())
+            DialogHelper.ShowMessage(Me, "This functionality is not available in Offline mode.", String.Empty, True, My.Resources.InfoIcon)
             Exit Sub
         End If
 
@@ -263,7 +263,7 @@ Public Class frmMySharedPasswords
             _imp.Start()
 
         Else
-            DialogHelper.ShowMessageBox(Me, "There are no items to import.", String.Empty, True, AppResources.GetInformationIcon())
+            DialogHelper.ShowMessage(Me, "There are no items to import.", String.Empty, True, My.Resources.InfoIcon)
 
             Exit Sub
 
@@ -273,7 +273,7 @@ Public Class frmMySharedPasswords
 
     Private Sub ImportSelectedThread()
 
-        AppState.Logger.LogThis("Importing Selected Passwords.", LogsClass.TELBEZA_LOG_DATA, String.Empty)
+        AppState._status.Log("Importing Selected Passwords.", "Sync Manager", String.Empty)
 
         txtNotes.Text = "STANDBY...."
         Dim _row As ListViewItem
@@ -298,7 +298,7 @@ Public Class frmMySharedPasswords
 
         txtNotes.Text = "IMPORT COMPLETE. " & _qty_imported & " PASSWORDS ADDED TO YOUR SHARED DATABASE: " & DatabaseManager.GetCurrentFile() & vbNewLine & vbNewLine & "PLEASE CLOSE AND RE-OPEN TALNODOR TO SEE UPDATED INFORMATION."
 
-        AppState.Logger.LogThis("Import complete. Passwords added:", LogsClass.TELBEZA_LOG_DATA, CStr(_qty_imported))
+        AppState._status.Log("Import complete. Passwords added:", "Sync Manager", CStr(_qty_imported))
 
         IsSyncing = False
         EnableDisableUserInterface(True)
@@ -312,10 +312,10 @@ Public Class frmMySharedPasswords
     Private Sub DeleteSelected()
 
         If lv1.SelectedItems.Count <= 0 Then
-            DialogHelper.ShowMessageBox(Me, "There are no items to delete.", String.Empty, True, AppResources.GetInformationIcon())
+            DialogHelper.ShowMessage(Me, "There are no items to delete.", String.Empty, True, My.Resources.InfoIcon)
             Exit Sub
         End If
-        Dim _result As DialogResult = DialogHelper.ShowMessageBox(Me, "This will delete the selected passwords from your Online Shared Passwords list. Online passwords cannot be recovered and you will need to reshare them." & vbNewLine & "Are you sure you want to continue?", String.Empty, False, AppResources.GetQuestionIcon())
+        Dim _result As DialogResult = DialogHelper.ShowMessage(Me, "This will delete the selected passwords from your Online Shared Passwords list. Online passwords cannot be recovered and you will need to reshare them." & vbNewLine & "Are you sure you want to continue?", String.Empty, False, My.Resources.QuestionIcon)
         If _result <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         IsSyncing = True
@@ -332,7 +332,7 @@ Public Class frmMySharedPasswords
 
     Private Sub DeleteThread(ByVal _Selected As Boolean)
 
-        AppState.Logger.LogThis("Deleting online password(s) from our online registry.", LogsClass.TELBEZA_LOG_DATA, String.Empty)
+        AppState._status.Log("Deleting online password(s) from our online registry.", "Sync Manager", String.Empty)
 
         txtNotes.Text = "DELETING..."
         Dim _quantity_passed As Integer = 0
@@ -341,7 +341,7 @@ Public Class frmMySharedPasswords
 
         If _Selected Then
 
-            AppState.Logger.LogThis("Deleting selected password(s).", LogsClass.TELBEZA_LOG_DATA, String.Empty)
+            AppState._status.Log("Deleting selected password(s).", "Sync Manager", String.Empty)
 
             Dim id As Integer
             Dim temp_status As String
@@ -350,9 +350,9 @@ Public Class frmMySharedPasswords
                 ' Relies on the list text being a whole number; other text throws when converted
                 ' to Integer.
                 id = lvi.Text
-                Dim _params As String = "password_id=" & AppSettings.GetSettings().OnlineSyncKey & "&to_delete=" & id
-                temp_status = CryptoService.SendWebServiceRequest(WecbServiceClass.URL_DELETE_ONLINE_PASSWORD, _params, String.Empty)
-                If temp_status = WecbServiceClass.STATUS_SUCCESS Then
+                Dim _params As String = "password_id=" & My.Settings.OnlineSyncKey & "&to_delete=" & id
+                temp_status = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), _params, String.Empty)
+                If temp_status = StringResolver.ResolveString(-1111924432) Then
 
                     _quantity_passed = _quantity_passed + 1
                 Else
@@ -364,15 +364,15 @@ Public Class frmMySharedPasswords
             Next
         Else
 
-            AppState.Logger.LogThis("Deleting ALL online password(s).", LogsClass.TELBEZA_LOG_DATA, String.Empty)
+            AppState._status.Log("Deleting ALL online password(s).", "Sync Manager", String.Empty)
 
             Dim temp_status As String
             For Each lvi As ListViewItem In lv1.Items
 
                 Dim id As Integer = lvi.Text
-                Dim _params As String = "password_id=" & AppSettings.GetSettings().OnlineSyncKey & "&to_delete=" & id
-                temp_status = CryptoService.SendWebServiceRequest(WecbServiceClass.URL_DELETE_ONLINE_PASSWORD, _params, String.Empty)
-                If temp_status = WecbServiceClass.STATUS_SUCCESS Then
+                Dim _params As String = "password_id=" & My.Settings.OnlineSyncKey & "&to_delete=" & id
+                temp_status = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), _params, String.Empty)
+                If temp_status = StringResolver.ResolveString(-1111924432) Then
                     _quantity_passed = _quantity_passed + 1
                 Else
                     _quantity_failed = _quantity_failed + 1
@@ -390,7 +390,7 @@ Public Class frmMySharedPasswords
         End If
 
         ' The text just shown to the user is logged as the details of this entry.
-        AppState.Logger.LogThis("Delete process complete.", LogsClass.TELBEZA_LOG_DATA, txtNotes.Text)
+        AppState._status.Log("Delete process complete.", "Sync Manager", txtNotes.Text)
 
         IsSyncing = False
         EnableDisableUserInterface(True)
@@ -410,7 +410,7 @@ Public Class frmMySharedPasswords
 
     Private Sub DeleteAll()
 
-        Dim _result As DialogResult = DialogHelper.ShowMessageBox(Me, "This process will delete ALL passwords from your Online Shared Password list." & vbNewLine & "Deleted items cannot be recovered and will have to be re-shared. " & vbNewLine & "Are you sure you want to continue?", String.Empty, False, AppResources.GetQuestionIcon())
+        Dim _result As DialogResult = DialogHelper.ShowMessage(Me, "This process will delete ALL passwords from your Online Shared Password list." & vbNewLine & "Deleted items cannot be recovered and will have to be re-shared. " & vbNewLine & "Are you sure you want to continue?", String.Empty, False, My.Resources.QuestionIcon)
         If _result <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         IsSyncing = True

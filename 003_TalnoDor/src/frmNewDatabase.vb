@@ -3,9 +3,9 @@ Imports System.Threading
 
 Public Class frmNewDatabase
 #Region "   VARIABLES   "
-    Private saltValue As String = AppConstants.GetSalt
-    Private passPhrase As String = AppConstants.GetEncryptionKey
-    Private iterations As Integer = AppConstants.GetIterations
+    Private saltValue As String = AppConstants.LargeSalt
+    Private passPhrase As String = AppConstants.Salt
+    Private iterations As Integer = AppConstants.Iterations
 #End Region
     Public Sub New()
         InitializeComponent()
@@ -18,11 +18,11 @@ Public Class frmNewDatabase
         txtPassConfirm.UseSystemPasswordChar = True
         ' Online is preselected only when logged in, because the online option is disabled
         ' otherwise.
-        If AppSettings.GetCurrentSettings.DefaultStorage = [Enum].DefaultStorageMethod.Online And AppState._isLoggedIn Then
+        If My.Settings.DefaultStorage = 1 And AppState._isLoggedIn Then
             rbOnline.Checked = True
         End If
         DisplayAPIWarning()
-        AppState.Logger.WriteInstantLog("New Database form OnLoad", StringResolver.ResolveString(-1111932328), String.Empty)
+        AppState._status.Log("New Database form OnLoad", StringResolver.ResolveString(-1111932328), String.Empty)
     End Sub
 
     ''' <summary>
@@ -36,14 +36,14 @@ Public Class frmNewDatabase
         Else
             tmrAPI.Enabled = False
         End If
-        btnEnableOnline.Visible = Not rbOnline.Enabled And AppSettings.GetCurrentSettings.OnlineSyncKey = String.Empty
+        btnEnableOnline.Visible = Not rbOnline.Enabled And My.Settings.OnlineSyncKey = String.Empty
     End Sub
 
     Private Sub SetupTheme()
-        Me.Icon = AppResources.IconStorageEditMulti
+        Me.Icon = My.Resources.AppIcon
         Dim mtrlSkinMngr As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
 
-        If AppSettings.GetCurrentSettings.Theme = [Enum].Theme.Light Or AppSettings.GetCurrentSettings.Theme = [Enum].Theme.System Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             mtrlSkinMngr.AddFormToManage(Me)
             mtrlSkinMngr.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
         Else
@@ -87,7 +87,7 @@ Public Class frmNewDatabase
     ''' cross-thread check being turned off in Load.
     ''' </summary>
     Private Sub UpdateHintThreaded()
-        AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933080), StringResolver.ResolveString(-1111932328), String.Empty)
+        AppState._status.Log(StringResolver.ResolveString(-1111933080), StringResolver.ResolveString(-1111932328), String.Empty)
 
         ' In VB, And binds tighter than Or, so this reads as (local and no local file) or (online
         ' and no sync file). An existing database of that name is never overwritten.
@@ -103,23 +103,23 @@ Public Class frmNewDatabase
                     ' was created with.
                     result = DatabaseManager.LoadDatabase(txtPath.Text, txtPass.Text, saltValue, passPhrase, iterations, rbOnline.Checked, eHash)
                     If result = StringResolver.ResolveString(-1111924432) Then
-                        AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
+                        AppState._status.Log(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
                         Me.DialogResult = DialogResult.OK
                         Me.Close()
                     Else
                         lblHint.Text = result
                         lblHint.ForeColor = Color.Red
-                        AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933136), StringResolver.ResolveString(-1111932328), result)
+                        AppState._status.Log(StringResolver.ResolveString(-1111933136), StringResolver.ResolveString(-1111932328), result)
                     End If
                 Else
-                    AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
+                    AppState._status.Log(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
                     Me.DialogResult = DialogResult.OK
                     Me.Close()
                 End If
             Else
                 lblHint.Text = result
                 lblHint.ForeColor = Color.Red
-                AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), result)
+                AppState._status.Log(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), result)
             End If
 
             ' Lets the user retry after an error message.
@@ -128,7 +128,7 @@ Public Class frmNewDatabase
             btnCreate.Enabled = True
             lblHint.Text = StringResolver.ResolveString(-1111933707)
             lblHint.ForeColor = Color.Red
-            AppState.Logger.WriteInstantLog(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), StringResolver.ResolveString(-1111933823))
+            AppState._status.Log(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), StringResolver.ResolveString(-1111933823))
         End If
     End Sub
 

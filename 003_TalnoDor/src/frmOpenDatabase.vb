@@ -8,13 +8,13 @@ Public Class frmOpenDatabase
     Inherits MaterialSkin.Controls.MaterialForm
 
     'Defaults
-    Dim iv As String = AppConstants.GetDefaultIV()
+    Dim iv As String = AppConstants.LargeSalt
     ''' <summary>
     ''' iv, salt and iterations start at the defaults and are replaced by the prompt's values on
     ''' every confirmed open.
     ''' </summary>
-    Dim salt As String = AppConstants.GetDefaultSalt()
-    Dim iterations As Integer = AppConstants.GetDefaultIterations()
+    Dim salt As String = AppConstants.Salt
+    Dim iterations As Integer = AppConstants.Iterations
 
     ''' <summary>
     ''' Holds the master password from frmEnterPass. It is set just before the decryption thread
@@ -47,12 +47,12 @@ Public Class frmOpenDatabase
         'Enable the online option if available
         enableBtnEnableIfOnline()
         'Populate database list
-        If AppSettings.GetSettings().DefaultStorage = 0 Then
+        If My.Settings.DefaultStorage = 0 Then
             loadDBList()
         Else
             ' Online storage is used only when logged in or a sync key is stored. Otherwise the
             ' local list loads even if online is the default.
-            If (AppState._isLoggedIn) Or (AppSettings.GetSettings().OnlineSyncKey <> String.Empty) Then
+            If (AppState._isLoggedIn) Or (My.Settings.OnlineSyncKey <> String.Empty) Then
                 OnlineRadioButton.Checked = True
                 refreshTimer()
             Else
@@ -64,22 +64,22 @@ Public Class frmOpenDatabase
         fLoading = False
 
         'Log event
-        AppState.Logger.writeEvent("Open database form was loaded", "openDB", String.Empty)
+        AppState._status.Log("Open database form was loaded", "openDB", String.Empty)
     End Sub
 
     Private Sub enableBtnEnableIfOnline()
         ' Uses the same condition as the Load check. The enable-online button is visible exactly
         ' when the Online option is not available.
-        OnlineRadioButton.Enabled = (AppState._isLoggedIn) Or (AppSettings.GetSettings().OnlineSyncKey <> String.Empty)
+        OnlineRadioButton.Enabled = (AppState._isLoggedIn) Or (My.Settings.OnlineSyncKey <> String.Empty)
         EnableOnlineButton.Visible = Not OnlineRadioButton.Enabled
     End Sub
 
     Private Sub loadFrmElements()
         'Set icon
-        Me.Icon = AppResources.GetIcon()
+        Me.Icon = My.Resources.AppIcon
 
         'set theme
-        If AppSettings.GetSettings().Theme = 0 Or AppSettings.GetSettings().Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             ' Theme 0 and 2 use the dark skin; every other value uses light.
             Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
@@ -151,7 +151,7 @@ Public Class frmOpenDatabase
     'Open the database - Thread
     Private Sub openDbThreaded(ByVal dbName As String)
         'Log event
-        AppState.Logger.writeEvent("Opening database", "openDB", String.Empty)
+        AppState._status.Log("Opening database", "openDB", String.Empty)
         Me.HintLabel.Cursor = Cursors.Arrow
         ' openDoubleClicked compares against this exact text to refuse a second open while
         ' decrypting, so both strings must match.
@@ -162,7 +162,7 @@ Public Class frmOpenDatabase
         'Check result
         If result = StringResolver.ResolveString(-1111924432) Then
             'Log event
-            AppState.Logger.writeEvent("Database opened successfully", "openDB", String.Empty)
+            AppState._status.Log("Database opened successfully", "openDB", String.Empty)
 
             ' OK tells the caller a database is now loaded.
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -173,13 +173,13 @@ Public Class frmOpenDatabase
             HintLabel.Text = result.Replace(StringResolver.ResolveString(-1111926394), String.Empty)
             HintLabel.ForeColor = System.Drawing.Color.Red
             'Log event
-            AppState.Logger.writeEvent("No database is opened", "openDB", result.Replace(StringResolver.ResolveString(-1111926394), String.Empty))
+            AppState._status.Log("No database is opened", "openDB", result.Replace(StringResolver.ResolveString(-1111926394), String.Empty))
         Else
             ' Any other result is reported as a wrong password or IV.
             HintLabel.Text = "Incorrect password or IV!"
             HintLabel.ForeColor = System.Drawing.Color.Red
             'Log event
-            AppState.Logger.writeEvent("No database is opened", "openDB", StringResolver.ResolveString(-1111933652))
+            AppState._status.Log("No database is opened", "openDB", StringResolver.ResolveString(-1111933652))
         End If
         ' Re-enables the controls so another attempt can be made.
         OpenButton.Enabled = True
@@ -345,7 +345,7 @@ Public Class frmOpenDatabase
             If existingKey <> String.Empty Then
                 dbList = DatabaseManager.ListLocalDatabases(String.Empty)
                 Me.loadingOnline = True
-                AppState.Logger.writeEvent("Parsed existing API key", "openDB", String.Empty)
+                AppState._status.Log("Parsed existing API key", "openDB", String.Empty)
             End If
 
             If Me.InvokeRequired Then

@@ -6,18 +6,18 @@ Public Class frmPasswordRecord
     End Sub
 
     Private Sub LoadForm()
-        Me.Icon = AppResources.AppIcon
+        Me.Icon = My.Resources.AppIcon
         txtPassword.UseSystemPasswordChar = True
         LblHint.Font = New Font(LblHint.Font, FontStyle.Italic)
 
         ' Themes 0 and 2 use the dark skin, and every other value uses the light one.
-        If AppSettings.Instance.Theme = 0 Or AppSettings.Instance.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim manager As MaterialSkinManager = MaterialSkinManager.Instance
             manager.AddFormToManage(Me)
             manager.Theme = MaterialSkinManager.Themes.DARK
             ' TxtNotes is a plain TextBox that the skin manager does not style, so its colours are
             ' set by hand. RGB(51, 51, 51) gives 51 + 51*256 + 51*65536 = 3355443.
-            TxtNotes.BackColor = ColorExtension.ToColor(RGB(51, 51, 51))
+            TxtNotes.BackColor = Color.FromArgb(51, 51, 51)
             TxtNotes.ForeColor = Color.White
         Else
             Dim manager As MaterialSkinManager = MaterialSkinManager.Instance
@@ -46,7 +46,7 @@ Public Class frmPasswordRecord
         myThread.Start()
     End Sub
     Private Sub btnConfirmTry()
-        AppState.Logger.WriteLine("Click confirm", "frmPasswordRecord", String.Empty)
+        AppState._status.Log("Click confirm", "frmPasswordRecord", String.Empty)
         ' The ID box holds "auto" for a new record (its designer default), "none" when nothing
         ' needs saving, and otherwise the ID of the record to update.
         If TxtId.Text = "auto" Then
@@ -56,11 +56,11 @@ Public Class frmPasswordRecord
             ' Only the exact string "OK" counts as success. Any other returned text is treated as
             ' an error message and shown in the hint label.
             If ValidateFeedback = "OK" Then
-                AppState.Logger.WriteLine("Validation OK", "frmPasswordRecord", String.Empty)
+                AppState._status.Log("Validation OK", "frmPasswordRecord", String.Empty)
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
             Else
-                AppState.Logger.WriteLine("Validation error: ", "frmPasswordRecord", ValidateFeedback)
+                AppState._status.Log("Validation error: ", "frmPasswordRecord", ValidateFeedback)
                 LblHint.Text = ValidateFeedback
                 LblHint.ForeColor = Color.Red
             End If
@@ -68,7 +68,7 @@ Public Class frmPasswordRecord
             ' error.
             BtnConfirm.Enabled = True
         ElseIf TxtId.Text = "none" Then
-            AppState.Logger.WriteLine("ID OK", "frmPasswordRecord", "No changes")
+            AppState._status.Log("ID OK", "frmPasswordRecord", "No changes")
             Me.DialogResult = DialogResult.OK
             Me.Close()
         Else
@@ -76,13 +76,13 @@ Public Class frmPasswordRecord
             LblHint.Text = "Encrypting and saving to database..."
             Dim ValidateFeedback As String = DatabaseManager.UpdateItem(TxtId.Text, TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text)
             If ValidateFeedback = "OK" Then
-                AppState.Logger.WriteLine("Validation OK", "frmPasswordRecord", ValidateFeedback)
+                AppState._status.Log("Validation OK", "frmPasswordRecord", ValidateFeedback)
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
             Else
                 LblHint.Text = ValidateFeedback
                 LblHint.ForeColor = Color.Red
-                AppState.Logger.WriteLine("Validation error: ", "frmPasswordRecord", ValidateFeedback)
+                AppState._status.Log("Validation error: ", "frmPasswordRecord", ValidateFeedback)
             End If
             BtnConfirm.Enabled = True
         End If
@@ -90,35 +90,35 @@ Public Class frmPasswordRecord
 
     Private Sub BtnGenerate_Click(sender As Object, e As EventArgs) Handles BtnGenerate.Click 'SELECT RANDOM PASSWORD
         ' When asking is turned off, the stored settings are used without showing the dialog.
-        If AppSettings.Instance.RandomPwdAlwaysAsk = True Then
+        If My.Settings.RandomPwdAlwaysAsk = True Then
             Dim foptions As New frmRandomPasswordSettings
             foptions.Owner = Me
             foptions.Text = "Random password settings"
-            foptions.GetBtnConfirm.Text = "Generate"
-            foptions.GetMaterialCheckBox7.Visible = True
+            foptions.btnConfirm.Text = "Generate"
+            foptions.MaterialCheckBox7.Visible = True
             If (foptions.ShowDialog = DialogResult.OK) Then
                 ' The chosen options are saved as defaults only when this box is ticked. The
                 ' password below is always generated from the dialog's current values.
-                If foptions.GetMaterialCheckBox7.Checked = True Then
-                    AppSettings.Instance.RandomPwdLatinUppercase = foptions.GetMaterialCheckBox1.Checked
-                    AppSettings.Instance.RandomPwdLatinLowercase = foptions.GetMaterialCheckBox2.Checked
-                    AppSettings.Instance.RandomPwdNumbers = foptions.GetMaterialCheckBox3.Checked
-                    AppSettings.Instance.RandomPwdSpecialChars = foptions.GetMaterialCheckBox4.Checked
-                    If foptions.GetMaterialCheckBox5.Checked = True And foptions.GetTxtChars.Text <> String.Empty Then
-                        AppSettings.Instance.RandomPwdOwnChars = foptions.GetTxtChars.Text
+                If foptions.MaterialCheckBox7.Checked = True Then
+                    My.Settings.RandomPwdLatinUppercase = foptions.MaterialCheckBox1.Checked
+                    My.Settings.RandomPwdLatinLowercase = foptions.MaterialCheckBox2.Checked
+                    My.Settings.RandomPwdNumbers = foptions.MaterialCheckBox3.Checked
+                    My.Settings.RandomPwdSpecialChars = foptions.MaterialCheckBox4.Checked
+                    If foptions.MaterialCheckBox5.Checked = True And foptions.txtChars.Text <> String.Empty Then
+                        My.Settings.RandomPwdOwnChars = foptions.txtChars.Text
                     Else
-                        AppSettings.Instance.RandomPwdOwnChars = String.Empty
+                        My.Settings.RandomPwdOwnChars = String.Empty
                     End If
-                    AppSettings.Instance.DefaultRandomPasswordLength = CInt(foptions.GetTxtLength.Text)
-                    AppSettings.Instance.Save()
+                    My.Settings.DefaultRandomPasswordLength = CInt(foptions.txtLength.Text)
+                    My.Settings.Save()
                 End If
-                txtPassword.Text = PasswordGenerator.GenerateCustomPassword(CInt(foptions.GetTxtLength.Text), foptions.GetMaterialCheckBox1.Checked, foptions.GetMaterialCheckBox2.Checked, foptions.GetMaterialCheckBox3.Checked, foptions.GetMaterialCheckBox4.Checked, foptions.GetTxtChars.Text)
+                txtPassword.Text = PasswordGenerator.GenerateCustomPassword(CInt(foptions.txtLength.Text), foptions.MaterialCheckBox1.Checked, foptions.MaterialCheckBox2.Checked, foptions.MaterialCheckBox3.Checked, foptions.MaterialCheckBox4.Checked, foptions.txtChars.Text)
                 ' The new password is also placed on the clipboard so it can be pasted right away.
-                ClipboardCleaner.CopyToClipboard(txtPassword.Text)
+                ClipboardCleaner.SetClipboardText(txtPassword.Text)
             End If
         Else
-            txtPassword.Text = PasswordGenerator.GenerateCustomPassword(AppSettings.Instance.DefaultRandomPasswordLength, AppSettings.Instance.RandomPwdLatinUppercase, AppSettings.Instance.RandomPwdLatinLowercase, AppSettings.Instance.RandomPwdNumbers, AppSettings.Instance.RandomPwdSpecialChars, AppSettings.Instance.RandomPwdOwnChars)
-            ClipboardCleaner.CopyToClipboard(txtPassword.Text)
+            txtPassword.Text = PasswordGenerator.GenerateCustomPassword(My.Settings.DefaultRandomPasswordLength, My.Settings.RandomPwdLatinUppercase, My.Settings.RandomPwdLatinLowercase, My.Settings.RandomPwdNumbers, My.Settings.RandomPwdSpecialChars, My.Settings.RandomPwdOwnChars)
+            ClipboardCleaner.SetClipboardText(txtPassword.Text)
         End If
 
     End Sub

@@ -11,13 +11,13 @@ Public Class frmPremium
 
         SetPremiumButtons(False)
 
-        AppContext.Logger.PostAuditDetailsToThread("frmPremium", "Price", String.Empty)
+        AppState._status.Log("frmPremium", "Price", String.Empty)
     End Sub
 
     Private Sub SetPremiumButtons(ByVal blnForceHide As Boolean)
         ' Without forcing, the trial link is hidden only when a licence exists and is already a
         ' trial. Forcing hides it after a trial is started from this form.
-        If (AppContext.PremiumLicence IsNot Nothing Or blnForceHide) AndAlso (AppContext.PremiumLicence.GetIsTrial() Or blnForceHide) Then
+        If (AppState.PremiumLicence IsNot Nothing Or blnForceHide) AndAlso (AppState.PremiumLicence.GetIsTrial() Or blnForceHide) Then
             lblTrial.Visible = False
             ' Each call that passes the check shrinks the form by one label height and realigns
             ' the three buttons on btnGet's new Top.
@@ -29,9 +29,9 @@ Public Class frmPremium
     End Sub
 
     Private Sub InitialiseForm()
-        Me.Icon = UiResources.GetAppIcon()
+        Me.Icon = My.Resources.AppIcon
         ' Both dark themes map to the DARK skin; every other theme uses LIGHT.
-        If Preferences.App_Settings.Theme = Preferences.Themes.DarkAndBlue Or Preferences.App_Settings.Theme = Preferences.Themes.DarkAndGreen Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             With MaterialSkinManager.Instance
                 .AddFormToManage(Me)
                 .Theme = MaterialSkinManager.Themes.DARK
@@ -58,17 +58,17 @@ Public Class frmPremium
     End Sub
 
     Private Sub btnApply_Click(sender As Object, e As System.EventArgs) Handles btnCode.Click
-        If AppContext.IsLoggedIn Then
+        If AppState._isLoggedIn Then
             Dim frmPremiumCode As New frmPremiumCodeActivation
             frmPremiumCode.Owner = Me
             frmPremiumCode.ShowDialog()
         Else
-            DialogHelper.frmInputBox(Me, "Please log in before entering a premium code.", String.Empty, True, Nothing)
+            DialogHelper.ShowMessage(Me, "Please log in before entering a premium code.", String.Empty, True, Nothing)
         End If
     End Sub
 
     Private Sub btnBuy_Click(sender As Object, e As EventArgs) Handles btnGet.Click
-        If AppContext.IsLoggedIn Then
+        If AppState._isLoggedIn Then
             Dim frmPremBuySelect As New frmPremiumBuySelect
             frmPremBuySelect.Owner = Me
             Dim dr As DialogResult = frmPremBuySelect.ShowDialog()
@@ -88,7 +88,7 @@ Public Class frmPremium
                 End If
             End If
         Else
-            DialogHelper.frmInputBox(Me, "Please log in before buying premium.", String.Empty, True, Nothing)
+            DialogHelper.ShowMessage(Me, "Please log in before buying premium.", String.Empty, True, Nothing)
         End If
     End Sub
 
@@ -97,7 +97,7 @@ Public Class frmPremium
     Private Sub lblTrial_Click(sender As Object, e As EventArgs) Handles lblTrial.Click
         'Trial
         'Add audit log
-        AppContext.Logger.PostAuditDetailsToThread("frmPremium", "Price", String.Empty)
+        AppState._status.Log("frmPremium", "Price", String.Empty)
 
         Dim frmUpgradeP As New frmPremiumBuyPersonal
         frmUpgradeP.Owner = Me

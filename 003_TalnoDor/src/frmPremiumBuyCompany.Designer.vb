@@ -52,7 +52,7 @@ Partial Class frmPremiumBuyCompany
         'PictureBox1
         '
         Me.PictureBox1.BackColor = System.Drawing.Color.Transparent
-        Me.PictureBox1.Image = UiResources.store
+        Me.PictureBox1.Image = My.Resources.store
         Me.PictureBox1.Location = New System.Drawing.Point(12, 74)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(120, 120)

@@ -27,11 +27,11 @@ Public Class frmPremiumBuyCompany
         ' SelectedIndex is never -1 again.
         ComboBox1.SelectedIndex = 0
         ' This mail is sent every time the dialog loads, before the user does anything.
-        AppContext.Mailer.eMail("errors@vendor.example", "Buy Premium Accessed", String.Empty)
+        AppState.Mailer.eMail("errors@vendor.example", "Buy Premium Accessed", String.Empty)
     End Sub
     Private Sub SetTheme()
-        Me.Icon = UiResources.key
-        If Preferences.LoadSettings().Theme = Themes.DarkPas Or Preferences.LoadSettings().Theme = Themes.DarkTrea Then
+        Me.Icon = My.Resources.AppIcon
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
             skinManager.Theme = MaterialSkinManager.Themes.DARK

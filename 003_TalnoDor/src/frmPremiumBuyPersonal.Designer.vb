@@ -108,7 +108,7 @@ Partial Class frmPremiumBuyPersonal
         'LogoPicture
         '
         Me.LogoPicture.BackColor = System.Drawing.Color.Transparent
-        Me.LogoPicture.Image = AppResources.premiumlogo
+        Me.LogoPicture.Image = My.Resources.premiumlogo
         Me.LogoPicture.Location = New System.Drawing.Point(15, 78)
         Me.LogoPicture.Name = "PictureBox1"
         Me.LogoPicture.Size = New System.Drawing.Size(120, 120)

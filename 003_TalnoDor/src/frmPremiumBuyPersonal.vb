@@ -34,7 +34,7 @@ Public Class frmPremiumBuyPersonal
         'Select an item from the list
         PlanSelector.SelectedIndex = 0
 
-        AppState._status.WriteLogEntry("Payment", "Payment form was displayed.", String.Empty)
+        AppState._status.Log("Payment", "Payment form was displayed.", String.Empty)
     End Sub
 
     ''' <summary>
@@ -56,9 +56,9 @@ Public Class frmPremiumBuyPersonal
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub Form_CheckThemeSetColors()
-        Me.Icon = AppResources.Icon
+        Me.Icon = My.Resources.AppIcon
         'check set a material skin theme
-        If AppSettings.Instance.Theme = 0 Or AppSettings.Instance.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             'dark theme - skin
             Dim skinManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
@@ -135,9 +135,9 @@ Public Class frmPremiumBuyPersonal
         ConfirmButton.Enabled = False
 
         'webservice call
-        Dim strURL As String = "https://sync.vendor.example/ActivateTrial?SyncKey=" + AppSettings.Instance.OnlineSyncKey
+        Dim strURL As String = "https://sync.vendor.example/ActivateTrial?SyncKey=" + My.Settings.OnlineSyncKey
         ' Any response other than exactly "Success" is shown to the user as the error text.
-        Dim strResponse As String = CryptoService.WebServiceCall("YOUR_SERVICE_ID", strURL, "YOUR_SERVICE_KEY")
+        Dim strResponse As String = CryptoService.GetRequest(strURL, String.Empty)
 
         'analyze response
         If strResponse = "Success" Then
@@ -172,7 +172,7 @@ Public Class frmPremiumBuyPersonal
     End Sub
 
     Private Sub btnOtherPayment_Click(sender As Object, e As EventArgs) Handles OtherPaymentButton.Click
-        DialogHelper.OpenFormCenterParentNoDimmer(Me, "frmBrowser", String.Empty, True, Nothing)
+        DialogHelper.ShowMessage(Me, "frmBrowser", String.Empty, True, Nothing)
         Process.Start("https://www.vendor.example/payments/")
     End Sub
 End Class

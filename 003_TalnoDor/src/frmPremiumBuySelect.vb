@@ -3,14 +3,14 @@ Public Class frmPremiumBuySelect
     Private Sub frmPremiumBuySelect_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Form.CheckForIllegalCrossThreadCalls = False
         SetLookAndFile()
-        AppContext.Logger.WriteToLog("USER", "frmPremBuySelect Loaded", String.Empty)
+        AppState._status.Log("USER", "frmPremBuySelect Loaded", String.Empty)
     End Sub
 
     Private Sub SetLookAndFile()
-        Me.Icon = UiResources.MainAppICO
+        Me.Icon = My.Resources.AppIcon
 
         ' Theme values 0 and 2 both get the dark skin; every other value falls back to light.
-        If Preferences.Instance.Theme = 0 Or Preferences.Instance.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             ' The skin manager is shared, so setting its theme here applies to every form it
             ' manages, not just this one.
             With MaterialSkin.MaterialSkinManager.Instance

@@ -13,14 +13,14 @@ Public Class frmPremiumCodeActivation
     Private Sub frmPremiumCodeActivation_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
         frmPremiumCodeActivation_Shown()
-        Logger.WriteToLogFile_Conditional("Premium code activation form launched.", "VERBOSE", String.Empty)
+        AppState._status.Log("Premium code activation form launched.", "VERBOSE", String.Empty)
     End Sub
 
     Private Sub frmPremiumCodeActivation_Shown()
-        Me.Icon = UiResources.GetFormIcon()
+        Me.Icon = My.Resources.AppIcon
 
         'Set the theme
-        If USettings.Theme = 0 Or USettings.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             'Eclipse or TDark
             Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
@@ -66,12 +66,12 @@ Public Class frmPremiumCodeActivation
     ''' re-enabled only on failure so the user can retry.
     ''' </summary>
     Private Sub CheckCredentialsAsync()
-        Logger.WriteToLogFile_Conditional("Attempting to validate premium code and domain...", "VERBOSE", String.Empty)
+        AppState._status.Log("Attempting to validate premium code and domain...", "VERBOSE", String.Empty)
         ' Resets the hint colour, because an earlier failure left it red.
         ToggleLabelForeground()
         lblHint.Text = "Validating premium code..."
         btnConfirm.Enabled = False
-        Dim result As String = CryptoService.GCF_PremiumCheck("https://www.premium-check.example/PremiumAccess.php", "t=" & USettings.OnlineSyncKey & "&pcode=" & txtPremiumCode.Text & "&domain=" & txtDomain.Text, "OPTION_PLACEHOLDER")
+        Dim result As String = CryptoService.PostRequest("https://www.premium-check.example/PremiumAccess.php", "t=" & My.Settings.OnlineSyncKey & "&pcode=" & txtPremiumCode.Text & "&domain=" & txtDomain.Text, "OPTION_PLACEHOLDER")
         ' Only the exact reply SUCCESS counts as activation. Any other reply is shown to the user
         ' as the error text.
         If result = "SUCCESS" Then
@@ -79,12 +79,12 @@ Public Class frmPremiumCodeActivation
             lblHint.ForeColor = Color.Green
             btnConfirm.Visible = False
             btnCancel.Text = "OK"
-            Logger.WriteToLogFile_Conditional("Premium code validation successful!", "VERBOSE", String.Empty)
+            AppState._status.Log("Premium code validation successful!", "VERBOSE", String.Empty)
         Else
             lblHint.Text = result
             lblHint.ForeColor = Color.Red
             btnConfirm.Enabled = True
-            Logger.WriteToLogFile_Conditional("Premium code validation failed. Failed with the following: ", "VERBOSE", result)
+            AppState._status.Log("Premium code validation failed. Failed with the following: ", "VERBOSE", result)
         End If
     End Sub
 

@@ -9,7 +9,7 @@ Public Class frmRandomPasswordSettings
     GetDefaults()
 
     'Register the event
-    AppContext.Logger.LogEvent("Users", "Opened create new random password", String.Empty)
+    AppState._status.Log("Opened create new random password", "Users", String.Empty)
 
 
   End Sub
@@ -17,17 +17,17 @@ Public Class frmRandomPasswordSettings
   Private Sub GetDefaults()
 
     'Update the form with the defaults
-    txtLength.Text = CStr(Preferences.Settings.DefaultRandomPasswordLength)
-    MaterialCheckBox6.Checked = Preferences.Settings.RandomPwdAlwaysAsk
-    MaterialCheckBox1.Checked = Preferences.Settings.RandomPwdLatinUppercase
-    MaterialCheckBox2.Checked = Preferences.Settings.RandomPwdLatinLowercase
-    MaterialCheckBox3.Checked = Preferences.Settings.RandomPwdNumbers
-    MaterialCheckBox4.Checked = Preferences.Settings.RandomPwdSpecialChars
+    txtLength.Text = CStr(My.Settings.DefaultRandomPasswordLength)
+    MaterialCheckBox6.Checked = My.Settings.RandomPwdAlwaysAsk
+    MaterialCheckBox1.Checked = My.Settings.RandomPwdLatinUppercase
+    MaterialCheckBox2.Checked = My.Settings.RandomPwdLatinLowercase
+    MaterialCheckBox3.Checked = My.Settings.RandomPwdNumbers
+    MaterialCheckBox4.Checked = My.Settings.RandomPwdSpecialChars
 
     ' A stored empty string means custom characters are off.
-    If Not Preferences.Settings.RandomPwdOwnChars = String.Empty Then
+    If Not My.Settings.RandomPwdOwnChars = String.Empty Then
       MaterialCheckBox5.Checked = True
-      txtChars.Text = Preferences.Settings.RandomPwdOwnChars
+      txtChars.Text = My.Settings.RandomPwdOwnChars
     Else
       ' The designer starts this box checked, so unchecking it raises CheckedChanged, which
       ' disables and empties txtChars.
@@ -39,10 +39,10 @@ Public Class frmRandomPasswordSettings
   Private Sub LoadTheme()
 
     'Check the theme - we want the icon
-    Me.Icon = UiResources.GetTelbezaIcon()
+    Me.Icon = My.Resources.AppIcon
 
     ' Theme values 0 and 2 both select dark; any other value gives light.
-    If Preferences.Settings.Theme = 0 Or Preferences.Settings.Theme = 2 Then
+    If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
       'Dark theme
       Dim skinManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
       ' The skin manager is one shared instance, so setting Theme here affects every form it
@@ -73,9 +73,9 @@ Public Class frmRandomPasswordSettings
         'Make sure we have at least one option
         If CheckValidOptions() Then
           'Write the required settings to the option store
-          Preferences.Settings.RandomPwdAlwaysAsk = MaterialCheckBox6.Checked
+          My.Settings.RandomPwdAlwaysAsk = MaterialCheckBox6.Checked
 
-          Preferences.Settings.Save()
+          My.Settings.Save()
 
           'Close the form and continue
           Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -23,15 +23,15 @@ Public Class frmRecentlyDeleted
 
         PopulateLV()
 
-        AppState.Logger.WriteLog(StringResolver.ResolveString(-1111920766), StringResolver.ResolveString(-1111943999), String.Empty)
+        AppState._status.Log(StringResolver.ResolveString(-1111920766), StringResolver.ResolveString(-1111943999), String.Empty)
 
     End Sub
 
     Private Sub SetFormTheme()
-        Me.Icon = AppResources.MyAppIcon()
+        Me.Icon = My.Resources.AppIcon
 
         ' Theme values 0 and 2 give dark; any other value gives light.
-        If AppSettings.GetConfig.Theme = 0 Or AppSettings.GetConfig.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
             SkinManager.AddFormToManage(Me)
             SkinManager.Theme = MaterialSkinManager.Themes.DARK
@@ -57,7 +57,7 @@ Public Class frmRecentlyDeleted
 
         lv1.Items.Clear()
 
-        For Each pi As PasswordItem In DatabaseManager.GetItems().GetPasswords()
+        For Each pi As PasswordItem In DatabaseManager.GetItems().Items()
             If pi.DeletedItem Then
                 ' The first column holds InternalId because RestoreSelected passes each item's
                 ' Text to RestoreItem as the key.
@@ -98,12 +98,12 @@ Public Class frmRecentlyDeleted
             t.TrySetApartmentState(System.Threading.ApartmentState.STA)
             t.Start()
         Else
-            DialogHelper.ShowSplash(Me, "No items selected to restore.", String.Empty, True, Nothing)
+            DialogHelper.ShowMessage(Me, "No items selected to restore.", String.Empty, True, Nothing)
         End If
     End Sub
 
     Private Sub RestoreSelected()
-        AppState.Logger.WriteLog(StringResolver.ResolveString(-1111943804), StringResolver.ResolveString(-1111943999), String.Empty)
+        AppState._status.Log(StringResolver.ResolveString(-1111943804), StringResolver.ResolveString(-1111943999), String.Empty)
 
         lblHint.Text = "Restoring Passwords..."
 
@@ -130,13 +130,13 @@ Public Class frmRecentlyDeleted
             PopulateLV()
         End If
 
-        AppState.Logger.WriteLog(StringResolver.ResolveString(-1111943871), StringResolver.ResolveString(-1111943999), CStr(mRestoredCount))
+        AppState._status.Log(StringResolver.ResolveString(-1111943871), StringResolver.ResolveString(-1111943999), CStr(mRestoredCount))
 
         MaterialFlatButton1.Enabled = True
     End Sub
 
     Private Sub ShowRestoredSplash()
-        DialogHelper.ShowSplash(Me, "Password(s) Restored.", String.Empty, True, Nothing)
+        DialogHelper.ShowMessage(Me, "Password(s) Restored.", String.Empty, True, Nothing)
     End Sub
 
     Private Sub MaterialFlatButton1_Click(sender As Object, e As EventArgs) Handles MaterialFlatButton1.Click

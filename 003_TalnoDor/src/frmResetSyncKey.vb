@@ -7,14 +7,14 @@ Public Class frmResetSyncKey
         ' ResetSyncKey sets control properties from a worker thread, and these calls would throw
         ' with this check on. The setting applies to every form in the process.
         System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = false
-        AppContext.Log.Write(StringTable.GetString(-1111944556), StringTable.GetString(-1111917324), String.Empty)
+        AppState._status.Log(StringResolver.ResolveString(-1111944556), StringResolver.ResolveString(-1111917324), String.Empty)
     End Sub
 
     Private Sub SetTheme()
-        Me.Icon = UiResources.AppIcon()
+        Me.Icon = My.Resources.AppIcon
 
         ' Theme values 0 and 2 select dark, and any other value selects light.
-        If Preferences.GetInstance.Theme = 0 Or Preferences.GetInstance.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim skinManager As MaterialSkinManager = MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
             skinManager.Theme = MaterialSkinManager.Themes.DARK
@@ -58,18 +58,18 @@ Public Class frmResetSyncKey
     End Sub
 
     Private Sub ResetSyncKey()
-        AppContext.Log.Write(StringTable.GetString(-1111944524), StringTable.GetString(-1111917324), String.Empty)
+        AppState._status.Log(StringResolver.ResolveString(-1111944524), StringResolver.ResolveString(-1111917324), String.Empty)
         ConfirmButton.Enabled = false
         HintLabel.Text = "Please wait..."
         DefaultSyncKeyLabel()
         Dim data As String = "ResetSyncKey=1;NewSyncKey=" & SyncKeyField.Text
-        Dim response As String = CryptoService.SendKeyRequest(StringTable.GetString(-1111923968), data, StringTable.GetString(-1111924516))
+        Dim response As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), data, StringResolver.ResolveString(-1111924516))
         ' Only this exact reply counts as success. Any other text is shown to the user and logged
         ' as the error.
-        If response = StringTable.GetString(-1111924432) Then
+        If response = StringResolver.ResolveString(-1111924432) Then
             HintLabel.Text = "You have successfully changed your sync key."
             HintLabel.ForeColor = Color.Green
-            AppContext.Log.Write(StringTable.GetString(-1111944691), StringTable.GetString(-1111917324), String.Empty)
+            AppState._status.Log(StringResolver.ResolveString(-1111944691), StringResolver.ResolveString(-1111917324), String.Empty)
             ' OK is set only here, so a ShowDialog caller can tell a changed key from a cancel.
             Me.DialogResult = DialogResult.OK
             Me.Close()
@@ -77,7 +77,7 @@ Public Class frmResetSyncKey
             HintLabel.Text = response
             HintLabel.ForeColor = Color.Red
             ConfirmButton.Enabled = true
-            AppContext.Log.Write(StringTable.GetString(-1111944664), StringTable.GetString(-1111917324), response)
+            AppState._status.Log(StringResolver.ResolveString(-1111944664), StringResolver.ResolveString(-1111917324), response)
         End If
     End Sub
 End Class

@@ -11,17 +11,17 @@ Public Class frmSelectSite
         ' anything.
         Call EnabledDisableControls()
 
-        AppContext.Logger.LogToFile("Journal", "Launching Form", String.Empty)
+        AppState._status.Log("Journal", "Launching Form", String.Empty)
     End Sub
 
 #Region "Set form"
 
     Private Sub SetThemes()
-        Me.Icon = UiResources.ReturnIcon()
+        Me.Icon = My.Resources.AppIcon
 
         ' Only Dark and AutoDark get the dark skin; every other theme value falls through to
         ' light.
-        If (Preferences.DbSettings.Theme = ThemeType.Dark) Or (Preferences.DbSettings.Theme = ThemeType.AutoDark) Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim skinManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
             skinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK

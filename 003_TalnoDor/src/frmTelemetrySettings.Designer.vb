@@ -95,7 +95,7 @@ Partial Class frmTelemetrySettings
         'PictureBox1
         '
         Me.PictureBox1.BackColor = System.Drawing.Color.Transparent
-        Me.PictureBox1.Image = CType(UiResources.LogoImage, System.Drawing.Image)
+        Me.PictureBox1.Image = CType(My.Resources.AppLogo, System.Drawing.Image)
         Me.PictureBox1.Location = New System.Drawing.Point(17, 76)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(146, 146)

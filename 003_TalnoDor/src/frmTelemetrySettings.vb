@@ -14,9 +14,9 @@ Public Class frmTelemetrySettings
         Form_ThemeChanged()
         FormatText()
 
-        lblGUID.Text = Preferences.Instance.InstanceID
+        lblGUID.Text = My.Settings.InstanceID
 
-        AppContext.Logger.WriteToLog("Form Load - Success!", "frmTelemetrySettings", String.Empty)
+        AppState._status.Log("Form Load - Success!", "frmTelemetrySettings", String.Empty)
 
 
     End Sub
@@ -32,11 +32,11 @@ Public Class frmTelemetrySettings
     End Sub
 
     Private Sub Form_ThemeChanged()
-        Me.Icon = UiResources.ProgramIcon
+        Me.Icon = My.Resources.AppIcon
 
         ' Theme values 0 and 2 both select the dark skin, and every other value selects light. The
         ' form is registered with the shared skin manager before the theme is set.
-        If Preferences.Instance.Theme = 0 Or Preferences.Instance.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim skinManager As MaterialSkin.MaterialSkinManager = MaterialSkin.MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
             skinManager.Theme = MaterialSkin.MaterialSkinManager.Themes.DARK
@@ -51,20 +51,20 @@ Public Class frmTelemetrySettings
     Private Sub MaterialFlatButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaterialFlatButton1.Click
         Dim test As DialogResult
 
-        test = DialogHelper.Show(Me, "Do you want to send your log to the developer?  This can be used to help with troubleshooting bugs.", "", False, UiResources.UserLoginBitmap)
+        test = DialogHelper.ShowMessage(Me, "Do you want to send your log to the developer?  This can be used to help with troubleshooting bugs.", "", False, My.Resources.dialog_key)
 
         ' Only OK sends; any other dialog result leaves things unchanged.
         If test = DialogResult.OK Then
 
-            ' The report is written only when AppContext.Crypto is set. Its ReadFromFile result
+            ' The report is written only when AppState.Crypto is set. Its ReadFromFile result
             ' goes in as the third WriteToLog argument.
-            If AppContext.Crypto IsNot Nothing = True Then
+            If AppState.Crypto IsNot Nothing = True Then
 
-                AppContext.Logger.WriteToLog("Sending Error & Usage Report", "frmTelemetrySettings", AppContext.Crypto.ReadFromFile)
+                AppState._status.Log("Sending Error & Usage Report", "frmTelemetrySettings", AppState.Crypto.ReadFromFile)
 
-                DialogHelper.Show(Me, "Sent Error & Usage Report Successfully!", "", True, Nothing)
+                DialogHelper.ShowMessage(Me, "Sent Error & Usage Report Successfully!", "", True, Nothing)
             Else
-                DialogHelper.Show(Me, "There is no log file to send.", "", True, UiResources.ErrorBitmap)
+                DialogHelper.ShowMessage(Me, "There is no log file to send.", "", True, My.Resources.dialog_error)
             End If
 
         End If
@@ -78,18 +78,18 @@ Public Class frmTelemetrySettings
     Private Sub MaterialFlatButton19_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaterialFlatButton19.Click
         Dim test As DialogResult
 
-        test = DialogHelper.Show(Me, "This action will completely change your guid to a new & unique one.  Would you like to continue?", "", False, UiResources.UserLoginBitmap)
+        test = DialogHelper.ShowMessage(Me, "This action will completely change your guid to a new & unique one.  Would you like to continue?", "", False, My.Resources.dialog_key)
 
         If test = DialogResult.OK Then
 
             ' The new value is the 36-character hyphenated form (8-4-4-4-12 hex digits). It is
             ' saved at once so the change survives a restart. The label then re-reads it from
             ' Preferences.
-            Preferences.Instance.InstanceID = Guid.NewGuid.ToString
-            Preferences.Instance.Save()
-            lblGUID.Text = Preferences.Instance.InstanceID
+            My.Settings.InstanceID = Guid.NewGuid.ToString
+            My.Settings.Save()
+            lblGUID.Text = My.Settings.InstanceID
 
-            DialogHelper.Show(Me, "Changing the InstanceID has been completed.", "", True, Nothing)
+            DialogHelper.ShowMessage(Me, "Changing the InstanceID has been completed.", "", True, Nothing)
 
         End If
     End Sub

@@ -35,7 +35,7 @@ Partial Class frmUpdate
         'PictureBox1
         '
         Me.PictureBox1.BackColor = System.Drawing.Color.Transparent
-        Me.PictureBox1.Image = CType(UiResources.GetLogo(), System.Drawing.Image)
+        Me.PictureBox1.Image = CType(My.Resources.AppLogo, System.Drawing.Image)
         Me.PictureBox1.Location = New System.Drawing.Point(12, 76)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(100, 100)

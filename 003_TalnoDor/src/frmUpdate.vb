@@ -9,12 +9,12 @@ Public Class frmUpdate
         ' the check that would otherwise throw on those calls.
         Form.CheckForIllegalCrossThreadCalls = False
         SetIcon_Click()
-        AppContext.Logger.WriteLog("Fereshta e update u hap", StringTable.ResolveString(-1111925025), String.Empty)
+        AppState._status.Log("Fereshta e update u hap", StringResolver.ResolveString(-1111925025), String.Empty)
     End Sub
     Private Sub SetIcon_Click()
-        Me.Icon = UiResources.GetIcon
+        Me.Icon = My.Resources.AppIcon
         ' Theme values 0 and 2 select dark; any other value selects light.
-        If Preferences.Instance.Theme = 0 Or Preferences.Instance.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             Dim skinManager = MaterialSkinManager.Instance
             skinManager.AddFormToManage(Me)
             skinManager.Theme = MaterialSkinManager.Themes.DARK
@@ -36,7 +36,7 @@ Public Class frmUpdate
 
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
-        AppContext.Logger.WriteLog("Klikoi butonin SKIP.", StringTable.ResolveString(-1111925025), String.Empty)
+        AppState._status.Log("Klikoi butonin SKIP.", StringResolver.ResolveString(-1111925025), String.Empty)
         MyClass.DialogResult = DialogResult.Cancel
         Close()
     End Sub
@@ -58,7 +58,7 @@ Public Class frmUpdate
     ''' Both buttons stay disabled meanwhile, so a second worker cannot start.
     ''' </summary>
     Private Sub StartUpdate()
-        AppContext.Logger.WriteLog("Filloi procedura e perditesimit.", StringTable.ResolveString(-1111925025), String.Empty)
+        AppState._status.Log("Filloi procedura e perditesimit.", StringResolver.ResolveString(-1111925025), String.Empty)
         btnUpdate.Enabled = False
         btnCancel.Enabled = False
         ChangeLabelColor()
@@ -67,17 +67,17 @@ Public Class frmUpdate
             ' On success the End statement stops the whole process at once, so nothing after it
             ' runs.
             If AppUpdater.LaunchUpdater(False) = True Then
-                AppContext.Logger.WriteLog("Procedura e perditesimit u krye me sukses.", StringTable.ResolveString(-1111925025), String.Empty)
+                AppState._status.Log("Procedura e perditesimit u krye me sukses.", StringResolver.ResolveString(-1111925025), String.Empty)
                 End
             Else
                 lblHint.Text = AppUpdater.GetLastError
                 lblHint.ForeColor = Color.Red
-                AppContext.Logger.WriteLog(StringTable.ResolveString(-1111941925), StringTable.ResolveString(-1111925025), AppUpdater.GetLastError)
+                AppState._status.Log(StringResolver.ResolveString(-1111941925), StringResolver.ResolveString(-1111925025), AppUpdater.GetLastError)
             End If
         Else
             lblHint.Text = AppUpdater.GetLastError
             lblHint.ForeColor = Color.Red
-            AppContext.Logger.WriteLog(StringTable.ResolveString(-1111941911), StringTable.ResolveString(-1111925025), AppUpdater.GetLastError)
+            AppState._status.Log(StringResolver.ResolveString(-1111941911), StringResolver.ResolveString(-1111925025), AppUpdater.GetLastError)
         End If
         ' Reached only when checking or launching fails, so the user can retry or skip.
         btnCancel.Enabled = True

@@ -18,13 +18,13 @@ Public Class frmWelcome
         CheckForIllegalCrossThreadCalls = False
         Load1()
         lblPP.Font = New Font(lblPP.Font, FontStyle.Underline)
-        AppContext.DBM.log("hint underlined", "try", String.Empty)
+        AppState._status.Log("hint underlined", "try", String.Empty)
     End Sub
 
     Sub Load1()
-        Me.Icon = UiResources.get_icon()
+        Me.Icon = My.Resources.AppIcon
         ' Theme values 0 and 2 give the dark skin, and any other value gives light.
-        If Preferences.Settings.Theme = 0 Or Preferences.Settings.Theme = 2 Then
+        If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
             With MaterialSkinManager.Instance
                 .AddFormToManage(Me)
                 .Theme = MaterialSkinManager.Themes.DARK
@@ -44,17 +44,17 @@ Public Class frmWelcome
         ' Only the online paths set DialogResult.Yes, which lets a caller tell them from the local
         ' choice.
         If rbLocal.Checked = True Then
-            Preferences.Settings.WelcomeShown = True
-            Preferences.Settings.DefaultStorage = 0
-            Preferences.Settings.Save()
-            AppContext.DBM.log("Using local storage", "try", String.Empty)
+            My.Settings.WelcomeShown = True
+            My.Settings.DefaultStorage = 0
+            My.Settings.Save()
+            AppState._status.Log("Using local storage", "try", String.Empty)
             Close()
         ElseIf MaterialCheckBox1.Checked Then
-            Preferences.Settings.WelcomeShown = True
-            Preferences.Settings.OnlineAccountRequested = True
-            Preferences.Settings.DefaultStorage = 1
-            Preferences.Settings.Save()
-            AppContext.DBM.log("Using online storage", "try", String.Empty)
+            My.Settings.WelcomeShown = True
+            My.Settings.OnlineAccountRequested = True
+            My.Settings.DefaultStorage = 1
+            My.Settings.Save()
+            AppState._status.Log("Using online storage", "try", String.Empty)
             DialogResult = DialogResult.Yes
             Close()
         Else
@@ -90,38 +90,38 @@ Public Class frmWelcome
     End Sub
 
     Private Sub CreateOnlineAccount()
-        AppContext.DBM.log("Create account", "try", String.Empty)
+        AppState._status.Log("Create account", "try", String.Empty)
         If txtEmail.Text <> String.Empty And txtEmail.Text.Contains("@") And txtEmail.Text.Contains(".") And txtEmail.Text.Length > 5 Then
-            If DialogHelper.Splash(Me, "Create account?" & Chr(10) & txtEmail.Text, String.Empty, False, Nothing) = DialogResult.OK Then
+            If DialogHelper.ShowMessage(Me, "Create account?" & Chr(10) & txtEmail.Text, String.Empty, False, Nothing) = DialogResult.OK Then
                 ' Registration runs on its own thread so the HTTP call does not freeze the form.
                 Dim NewUser As New Thread(AddressOf RegisterUser)
                 NewUser.TrySetApartmentState(System.Threading.ApartmentState.STA)
                 NewUser.Start()
             Else
-                AppContext.DBM.log("Aborting account creation", "try", String.Empty)
+                AppState._status.Log("Aborting account creation", "try", String.Empty)
             End If
             Exit Sub
         Else
             lblHint.Text = "Username is incorrect"
             lblHint.ForeColor = Color.Red
-            AppContext.DBM.log("PasswordSet incorrect", "try", String.Empty)
+            AppState._status.Log("PasswordSet incorrect", "try", String.Empty)
             Exit Sub
         End If
     End Sub
 
     Private Delegate Sub ShowMessageDelegate()
     Private Sub RegisterUser()
-        AppContext.DBM.log("running account creation", "try", String.Empty)
+        AppState._status.Log("running account creation", "try", String.Empty)
         ' Disabled during the request so another click cannot start a second registration thread.
         btnConfirm.Enabled = False
         lblHint.Text = "Preparing..."
         UpdateCOLUMNLblStatusLocal()
         Dim username = "username=" & txtEmail.Text
-        Dim registered As String = CryptoService.HTTPAction(registrationScript, username, HTTPHooks)
+        Dim registered As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), username, String.Empty)
 
         ' Any other reply is shown as the hint and logged, and the button is enabled again for a
         ' retry.
-        If registered = ok Then
+        If registered = StringResolver.ResolveString(-1111924432) Then
             lblHint.Text = "Success! Check out your inbox"
             lblHint.ForeColor = Color.Green
             ' The confirmation splash goes through Invoke because this method runs on the worker
@@ -131,23 +131,23 @@ Public Class frmWelcome
             Else
                 enabledbutton()
             End If
-            Preferences.Settings.OnlineAccountRequested = True
-            Preferences.Settings.WelcomeShown = True
-            Preferences.Settings.DefaultStorage = 1
-            Preferences.Settings.Save()
-            AppContext.DBM.log("Account created!", "try", String.Empty)
+            My.Settings.OnlineAccountRequested = True
+            My.Settings.WelcomeShown = True
+            My.Settings.DefaultStorage = 1
+            My.Settings.Save()
+            AppState._status.Log("Account created!", "try", String.Empty)
             DialogResult = DialogResult.Yes
             Close()
         Else
             lblHint.Text = registered
             lblHint.ForeColor = Color.Red
             btnConfirm.Enabled = True
-            AppContext.DBM.log("Account creation failed!", "try", registered)
+            AppState._status.Log("Account creation failed!", "try", registered)
         End If
     End Sub
 
     Private Sub enabledbutton()
-        DialogHelper.Splash(Me, "Confirmation email was sent to" & Chr(10) & txtEmail.Text & Chr(10) & Chr(10) &
+        DialogHelper.ShowMessage(Me, "Confirmation email was sent to" & Chr(10) & txtEmail.Text & Chr(10) & Chr(10) &
                "Please confirm account creation by following instructions in the email.", String.Empty, True, Nothing)
     End Sub
 
