@@ -48,14 +48,14 @@ Partial Public Class frmMain
             ShowProductInfo()
             ResizeListColumns()
             UpdateSyncPanelVisibility()
-            lblOverview.Font = New Font(lblOverview.Font, FontStyle.Bold)
+            LabelFive.Font = New Font(LabelFive.Font, FontStyle.Bold)
             AppState._status.Log(StringResolver.ResolveString(-1111928424), "Load", String.Empty)
             ApplyLicenseSettings()
             AppState._status.Log("Adding event handlers for the form.", "Load", String.Empty)
             RegisterCallbacks()
             AppState._status.Log(StringResolver.ResolveString(-1111928498), "Load", String.Empty)
-            DeploymentRefreshTimer.Interval = 60000
-            DeploymentRefreshTimer.Start()
+            tmrDeploymentRefresh.Interval = 60000
+            tmrDeploymentRefresh.Start()
             _isInitialized = True
             AppState._status.Log(StringResolver.ResolveString(-1111928466), "Load", String.Empty)
         Catch ex As Exception
@@ -119,20 +119,20 @@ Partial Public Class frmMain
 
     Private Sub ShowStatusMessage(status As String)
         If status.StartsWith("<b>") Then
-            status = Mid(status, 3)
-            lblOverview.Text = "FATAL ERROR HAS OCCURED!!!"
-            lblOverview.ForeColor = Color.Red
+            status = Mid(status, 4)
+            LabelFive.Text = "FATAL ERROR HAS OCCURED!!!"
+            LabelFive.ForeColor = Color.Red
             RunOnStaThread(True)
 
         Else
-            DialogHelper.ClearValidationMsg(lblOverview)
-            lblOverview.Text = status
+            DialogHelper.ClearValidationMsg(LabelFive)
+            LabelFive.Text = status
         End If
-        lblLog.Text = status
+        LabelFourteen.Text = status
     End Sub
 
     Private Sub ShowPasswordCount()
-        lblOverview.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
+        LabelFive.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
     End Sub
 
 
@@ -141,7 +141,7 @@ Partial Public Class frmMain
         If My.Settings.Theme = 0 Then
             RadioButtonTwo.Checked = True
         ElseIf My.Settings.Theme = 1 Then
-            rbnThemeBright.Checked = True
+            RadioButtonOne.Checked = True
         Else
             RadioButton3.Checked = True
         End If
@@ -188,7 +188,7 @@ Partial Public Class frmMain
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
     End Sub
-    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs)
+    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonTwo.Click
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 
@@ -201,7 +201,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs)
+    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonOne.Click
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 
@@ -214,12 +214,12 @@ Partial Public Class frmMain
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
     End Sub
 
-    Private Sub OnTabChanged(sender As Object, e As EventArgs)
+    Private Sub OnTabChanged(sender As Object, e As EventArgs) Handles TabControl.SelectedIndexChanged
         If TabControl.SelectedTab Is TabPageTwo Then
             RefreshListColumnWidths()
         End If
     End Sub
-    Private Sub OnListMouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+    Private Sub OnListMouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseMove, ListView.MouseMove
         _idleSeconds = 0
 
     End Sub
@@ -234,7 +234,7 @@ Partial Public Class frmMain
 
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
     End Sub
-    Private Sub OnOpenDatabaseClicked(sender As Object, e As EventArgs)
+    Private Sub OnOpenDatabaseClicked(sender As Object, e As EventArgs) Handles FlatButtonOne.Click
         OpenDatabase()
     End Sub
 
@@ -315,12 +315,12 @@ Partial Public Class frmMain
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
         ' Return output to the user about what just happened
-        lblOverview.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
+        LabelFive.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
         FlatButtonThree.Enabled = True
-        DialogHelper.ClearValidationMsg(lblOverview)
+        DialogHelper.ClearValidationMsg(LabelFive)
         Me.Update()
     End Sub
-    Private Sub OnNewDatabaseClicked(sender As Object, e As EventArgs)
+    Private Sub OnNewDatabaseClicked(sender As Object, e As EventArgs) Handles FlatButtonTwo.Click
         CreateDatabase()
     End Sub
 
@@ -345,7 +345,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub OnCloseDatabaseClicked(sender As Object, e2 As EventArgs)
+    Private Sub OnCloseDatabaseClicked(sender As Object, e2 As EventArgs) Handles CloseButton.Click
         CloseDatabase()
     End Sub
 
@@ -355,29 +355,29 @@ Partial Public Class frmMain
         DatabaseManager.SetItems(Nothing)
         DatabaseManager.SetCurrentFile(String.Empty)
         DatabaseManager.SetEncrypted(False)
-        lblOverview.Text = "No databases opened."
+        LabelFive.Text = "No databases opened."
         FlatButtonThree.Enabled = False
 
         If TabControl.SelectedTab Is TabPageTwo Then
             TabControl.SelectedTab = TabPageOne
         End If
 
-        DialogHelper.ClearValidationMsg(lblOverview)
+        DialogHelper.ClearValidationMsg(LabelFive)
 
         ListView.Items.Clear()
     End Sub
 
-    Private Sub OnAddPasswordClicked(sender As Object, e As EventArgs)
+    Private Sub OnAddPasswordClicked(sender As Object, e As EventArgs) Handles FlatButtonThree.Click
         AddPassword()
     End Sub
 
-    Private Sub OnAddPasswordMenuClicked(sender As Object, e As EventArgs)
+    Private Sub OnAddPasswordMenuClicked(sender As Object, e As EventArgs) Handles MenuItemOne.Click
         AddPassword()
     End Sub
 
     Private Sub AddPassword()
         If DatabaseManager.GetItems() Is Nothing Then
-            lblOverview.ForeColor = Color.Red
+            LabelFive.ForeColor = Color.Red
             Exit Sub
         End If
 
@@ -389,7 +389,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnDeleteClicked(sender As Object, e As EventArgs)
+    Private Sub OnDeleteClicked(sender As Object, e As EventArgs) Handles MenuItemThree.Click
         DeleteSelectedPasswords()
 
     End Sub
@@ -414,9 +414,9 @@ Partial Public Class frmMain
                     Dim indexVariable As String = DatabaseManager.DeleteItem(SnooperItem)
 
                     If indexVariable <> StringResolver.ResolveString(-1111924432) Then
-                        lblOverview.Text = indexVariable
+                        LabelFive.Text = indexVariable
 
-                        lblOverview.ForeColor = Color.Red
+                        LabelFive.ForeColor = Color.Red
 
                     End If
                 Next
@@ -430,15 +430,15 @@ Partial Public Class frmMain
         Else
             ' This overrides the main command with "No entries have been selected for deletion."
             If DatabaseManager.GetItems() IsNot Nothing Then
-                lblOverview.Text = "No entries have been selected for deletion."
+                LabelFive.Text = "No entries have been selected for deletion."
             End If
-            lblOverview.ForeColor = Color.Red
+            LabelFive.ForeColor = Color.Red
         End If
 
 
     End Sub
 
-    Private Sub OnOpenUrlClicked(sender As Object, e As EventArgs)
+    Private Sub OnOpenUrlClicked(sender As Object, e As EventArgs) Handles MenuItemEight.Click
         OpenSelectedUrl()
     End Sub
 
@@ -464,13 +464,13 @@ Partial Public Class frmMain
             End Try
         Else
             If DatabaseManager.GetItems() IsNot Nothing Then
-                lblOverview.Text = StringResolver.ResolveString(-1111939851)
+                LabelFive.Text = StringResolver.ResolveString(-1111939851)
             End If
-            lblOverview.ForeColor = Color.Red
+            LabelFive.ForeColor = Color.Red
         End If
     End Sub
 
-    Private Sub OnEditClicked(sender As Object, e As EventArgs)
+    Private Sub OnEditClicked(sender As Object, e As EventArgs) Handles MenuItemTwo.Click
         EditSelectedPassword2()
     End Sub
 
@@ -519,9 +519,9 @@ Partial Public Class frmMain
             End If
         Else
             If DatabaseManager.GetItems() IsNot Nothing Then
-                lblOverview.Text = StringResolver.ResolveString(-1111939988)
+                LabelFive.Text = StringResolver.ResolveString(-1111939988)
             End If
-            lblOverview.ForeColor = Color.Red
+            LabelFive.ForeColor = Color.Red
             AppState._status.Log(StringResolver.ResolveString(-1111940081), "Item Modification", String.Empty)
         End If
 
@@ -529,7 +529,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub OnCopyNameClicked(sender As Object, e As EventArgs)
+    Private Sub OnCopyNameClicked(sender As Object, e As EventArgs) Handles MenuItemFour.Click
         CopyEntryNameToClipboard()
     End Sub
 
@@ -537,34 +537,34 @@ Partial Public Class frmMain
         ' Copying to clipboard the password of selection
         If ListView.SelectedItems.Count > 0 Then
             ClipboardCleaner.SetClipboardText(DatabaseManager.GetItemPassword(ListView.SelectedItems(0).Text))
-            lblOverview.Text = "Successfully copied password to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            LabelFive.Text = "Successfully copied password to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
             AppState._status.Log(StringResolver.ResolveString(-1111939681), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
-    Private Sub OnCopyUserNameClicked(sender As Object, e As EventArgs)
+    Private Sub OnCopyUserNameClicked(sender As Object, e As EventArgs) Handles MenuItemFive.Click
         ' Copying to clipboard the user name of selection
         If ListView.SelectedItems.Count > 0 Then
             ClipboardCleaner.SetClipboardText(ListView.SelectedItems.Item(0).SubItems(2).Text)
-            lblOverview.Text = "Successfully copied username to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            LabelFive.Text = "Successfully copied username to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
             AppState._status.Log(StringResolver.ResolveString(-1111939718), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
 
-    Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs)
+    Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs) Handles MenuItemNine.Click
         If ListView.SelectedItems.Count > 0 Then
             Dim index As Integer = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
 
             Dim selectedItem As PasswordItem = DatabaseManager.GetItems().Items(index)
             ClipboardCleaner.SetClipboardText(selectedItem.Email)
-            lblOverview.Text = StringResolver.ResolveString(-1111939740) & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            LabelFive.Text = StringResolver.ResolveString(-1111939740) & My.Settings.ClipboardClearTime & " seconds until it is deleted."
             AppState._status.Log(StringResolver.ResolveString(-1111939798), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
 
-    Private Sub OnLaunchToolClicked(sender As Object, e As EventArgs)
+    Private Sub OnLaunchToolClicked(sender As Object, e As EventArgs) Handles MenuItemSix.Click
         LaunchPasswordTool()
     End Sub
 
@@ -580,9 +580,9 @@ Partial Public Class frmMain
         Else
 
             If DatabaseManager.GetItems() IsNot Nothing Then
-                lblOverview.Text = "<b>You must select a line first.</b>"
+                LabelFive.Text = "<b>You must select a line first.</b>"
             End If
-            lblOverview.ForeColor = Color.Red
+            LabelFive.ForeColor = Color.Red
 
         End If
         ContextMenu.Close()

@@ -9,7 +9,7 @@ Partial Public Class frmMain
     ''' Starts the shared-password sync in the background only for a signed-in, authenticated user.
     ''' Otherwise the click does nothing and shows no message.
     ''' </summary>
-    Private Shared Sub OnLaunchThreadClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Shared Sub OnLaunchThreadClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrDeploymentRefresh.Tick
         If AppState._currentUser IsNot Nothing Then
             If AppState._currentUser.IsAuthenticated() Then
 
@@ -100,11 +100,11 @@ Partial Public Class frmMain
         ThreadUpdate.Start()
     End Sub
 
-    Private Sub OnOpenSharedPasswordsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenSharedPasswordsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         OpenSharedPasswords()
     End Sub
 
-    Private Sub OnEditPasswordClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnEditPasswordClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
         EditSelectedPassword()
     End Sub
 
@@ -163,14 +163,14 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub OnTelemetrySettingsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnTelemetrySettingsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FlatButton6.Click
         Dim TelemetrySettings As New frmTelemetrySettings
         TelemetrySettings.Owner = Me
         TelemetrySettings.ShowDialog()
     End Sub
 
 
-    Private Sub OnOpenWebsiteClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenWebsiteClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FlatButtonSeven.Click
 
         ' Process.Start with a URL opens it in the default browser.
         System.Diagnostics.Process.Start("https://vault.example/project")
@@ -178,15 +178,172 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub OnOpenSupportPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenSupportPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FlatButtonEight.Click
 
         System.Diagnostics.Process.Start("https://vault.example/project/issues")
 
     End Sub
 
-    Private Sub OnOpenHelpPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenHelpPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FlatButtonNine.Click
 
         System.Diagnostics.Process.Start("https://vault.example/project")
 
     End Sub
+
+#Region " Jobs joined to the window "
+
+    ''' <summary>
+    ''' Refreshes the password list from a worker thread, through Invoke.
+    ''' </summary>
+    Private Sub fnLoadPasswords()
+        Invoke(New ThreadAction(AddressOf RefreshPasswordList))
+    End Sub
+
+    ''' <summary>
+    ''' Starts over: closes the database when reset is True, then asks to open one again. It runs
+    ''' on its own thread, so the window is reached through Invoke.
+    ''' </summary>
+    Private Sub SetLockedFlag(ByVal reset As Object)
+        If CBool(reset) Then Invoke(New ThreadAction(AddressOf CloseDatabase))
+        Invoke(New ThreadAction(AddressOf OpenDatabase))
+    End Sub
+
+    Private Sub OnLockClicked() Handles MenuItemSeven.Click
+        RunOnStaThread(True)
+    End Sub
+
+    Private Sub ImportFromBrowsers() Handles MenuItem8.Click
+        Dim ImportPasswords As New frmImportPasswords
+        ImportPasswords.Owner = Me
+        If ImportPasswords.ShowDialog() = DialogResult.OK Then RefreshPasswordList()
+    End Sub
+
+    ''' <summary>
+    ''' Asks for the API key of the online account, then shows the sync panel to match.
+    ''' </summary>
+    Private Sub StartDirtyCustomization() Handles RaisedButton1.Click
+        Dim EnterApiKey As New frmEnterApiKey
+        EnterApiKey.Owner = Me
+        EnterApiKey.ShowDialog()
+        UpdateSyncPanelVisibility()
+    End Sub
+
+    ''' <summary>
+    ''' Auto-type: gives the focus back to the window that had it, then types the user name, Tab
+    ''' and the password there. It runs on its own thread.
+    ''' </summary>
+    Private Sub SetSelectedItem(ByVal item As Object)
+        Dim selectedItem As PasswordItem = CType(item, PasswordItem)
+        Invoke(New ThreadAction(Sub() WindowState = FormWindowState.Minimized))
+        Threading.Thread.Sleep(500)
+        SendKeys.SendWait(EscapeSendKeys(selectedItem.UserName) & "{TAB}" & EscapeSendKeys(selectedItem.Password))
+    End Sub
+
+    ''' <summary>
+    ''' Encloses the characters that SendKeys reads as commands in braces.
+    ''' </summary>
+    Private Shared Function EscapeSendKeys(ByVal text As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(text, "[+^%~(){}\[\]]", "{$0}")
+    End Function
+
+    ''' <summary>
+    ''' Without a signed-in user, says so; otherwise asks the password that unlocks the shared vault.
+    ''' </summary>
+    Private Sub CheckFileSystemThenAskPassword()
+        If AppState._currentUser Is Nothing Then
+            DialogHelper.ShowMessage(Me, "There isn't a file system currently loaded. Please login.", String.Empty, True, My.Resources.dialog_error)
+            Exit Sub
+        End If
+        Dim AskPassword As New frmEnterPass
+        AskPassword.Owner = Me
+        AskPassword.AdvancedButton.Visible = False
+        If AskPassword.ShowDialog() = DialogResult.OK AndAlso Not DeployedPasswordStore.TryUnlock(AskPassword.PasswordBox.Text) Then
+            DialogHelper.ShowMessage(Me, "Incorrect password.", String.Empty, True, My.Resources.dialog_error)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Counts idle seconds while a database is open and closes it after AutoDBCloseTime minutes.
+    ''' </summary>
+    Private Sub OnIdleTick() Handles Timer1.Tick
+        _idleSeconds += 1
+        If _idleSeconds >= My.Settings.AutoDBCloseTime * 60 Then CloseDatabase()
+    End Sub
+
+    Private Sub OnKeyActivity() Handles Me.KeyDown
+        _idleSeconds = 0
+    End Sub
+
+    Private Sub OnListDoubleClick() Handles ListView.DoubleClick
+        If My.Settings.DoubleClickAction = 0 Then
+            CopyEntryNameToClipboard()
+        Else
+            EditSelectedPassword2()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Saves the storage, double-click, algorithm and update choices; each pair is in its own panel.
+    ''' </summary>
+    Private Sub OnSettingClicked() Handles RadioButton1.Click, RadioButton2.Click, RadioButton4.Click, RadioButton5.Click, RadioButton6.Click, RadioButton7.Click, RadioButton8.Click, RadioButton9.Click
+        My.Settings.DefaultStorage = If(RadioButton1.Checked, 1, 0)
+        My.Settings.DoubleClickAction = If(RadioButton4.Checked, 1, 0)
+        My.Settings.CryptoAlgorithm = If(RadioButton6.Checked, "Rijndael", "AES + Feistel")
+        My.Settings.AutoUpdateEnabled = RadioButton8.Checked
+        My.Settings.Save()
+    End Sub
+
+    Private Sub OnDarkRedThemeClicked() Handles RadioButton3.Click
+        MaterialSkinManager.Instance.AddFormToManage(Me)
+        MaterialSkinManager.Instance.Theme = MaterialSkinManager.Themes.DARK
+        My.Settings.Theme = 2
+        My.Settings.Save()
+    End Sub
+
+    ''' <summary>
+    ''' The start: the welcome on the first run (Yes means the online account), then the prompt to
+    ''' open a database.
+    ''' </summary>
+    Private Sub OnShown() Handles Me.Shown
+        If Not My.Settings.WelcomeShown Then
+            Dim Welcome As New frmWelcome
+            Welcome.Owner = Me
+            If Welcome.ShowDialog() = DialogResult.Yes Then StartDirtyCustomization()
+        End If
+        OpenDatabase()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the dialog that belongs to the button or menu item clicked.
+    ''' </summary>
+    Private Sub OnOpenFormClicked(sender As Object, e As EventArgs) Handles MenuItem1.Click, MenuItem9.Click, FlatButton3.Click, FlatButtonFour.Click, FlatButtonFive.Click, FlatButton11.Click, FlatButton12.Click, FlatButtonTen.Click, FlatButtonSix.Click, FlatButton2.Click
+        Dim dialog As Form
+        If sender Is MenuItem1 Then
+            dialog = New frmChangeDBPassword
+        ElseIf sender Is MenuItem9 Then
+            dialog = New frmRecentlyDeleted
+        ElseIf sender Is FlatButton3 Then
+            dialog = New frmRandomPasswordSettings
+        ElseIf sender Is FlatButtonFour Then
+            dialog = New frmBackups
+        ElseIf sender Is FlatButtonFive Then
+            dialog = New frmMigrateToCloud
+        ElseIf sender Is FlatButton11 Then
+            dialog = New frmEnableDeployment
+        ElseIf sender Is FlatButton12 Then
+            dialog = New frmDeploymentControl
+        ElseIf sender Is FlatButtonTen Then
+            dialog = New frmPremium
+        ElseIf sender Is FlatButtonSix Then
+            dialog = New frmUpdate
+        Else
+            dialog = New frmImportPlugin
+        End If
+        dialog.Owner = Me
+        dialog.ShowDialog()
+        If DatabaseManager.GetItems() IsNot Nothing Then RefreshPasswordList()
+    End Sub
+
+#End Region
+
 End Class
