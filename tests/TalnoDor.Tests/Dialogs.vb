@@ -1,0 +1,31 @@
+''' <summary>
+''' Answers the modal dialogs that the code under test opens: a timer on the test's thread runs in
+''' the dialog's own message loop and hands each new modal form to Handler (by default: Cancel).
+''' </summary>
+Friend Module Dialogs
+
+    Friend Handler As Action(Of Form)
+    Private ReadOnly _seen As New List(Of Form)
+
+    ''' <summary>
+    ''' Starts answering on the calling thread with the handler given.
+    ''' </summary>
+    Friend Sub Answer(ByVal formHandler As Action(Of Form))
+        Handler = formHandler
+        Dim closer As New Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub()
+                                    For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If open.Modal AndAlso Not _seen.Contains(open) Then
+                                            _seen.Add(open)
+                                            Handler(open)
+                                        End If
+                                    Next
+                                End Sub
+        closer.Start()
+    End Sub
+
+    Friend Sub Cancel(ByVal dialog As Form)
+        dialog.DialogResult = DialogResult.Cancel
+    End Sub
+
+End Module
