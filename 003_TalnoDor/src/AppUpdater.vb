@@ -54,7 +54,7 @@ Public NotInheritable Class AppUpdater
 
     Public Shared Function LaunchUpdater(ByVal RestartAsAdmin As Boolean) As Boolean
 
-        Dim args As String = "CheckSelf" & """" & Application.ExecutablePath & """" & " " & "/AutoUpdate"
+        Dim args As String = "/CheckSelf " & """" & Application.ExecutablePath & """" & " " & "/AutoUpdate"
         Dim cmd As String = PathHelper.GetUserFolder & StringResolver.ResolveString(-1111889706)
 
         If My.Settings.AutoUpdateEnabled Then
@@ -113,7 +113,7 @@ Public NotInheritable Class AppUpdater
         Dim args() As String = System.Environment.GetCommandLineArgs
 
         For Each a As String In args
-            If a.StartsWith("/AUTOUPDATE") Then
+            If a.StartsWith("/AutoUpdate") Then
                 Return True
             End If
         Next

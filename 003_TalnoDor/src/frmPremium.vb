@@ -17,7 +17,7 @@ Public Class frmPremium
     Private Sub SetPremiumButtons(ByVal blnForceHide As Boolean)
         ' Without forcing, the trial link is hidden only when a licence exists and is already a
         ' trial. Forcing hides it after a trial is started from this form.
-        If (AppState.PremiumLicence IsNot Nothing Or blnForceHide) AndAlso (AppState.PremiumLicence.GetIsTrial() Or blnForceHide) Then
+        If (AppState.PremiumLicence IsNot Nothing Or blnForceHide) AndAlso (blnForceHide OrElse AppState.PremiumLicence.GetIsTrial()) Then
             lblTrial.Visible = False
             ' Each call that passes the check shrinks the form by one label height and realigns
             ' the three buttons on btnGet's new Top.
