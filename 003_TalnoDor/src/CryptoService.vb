@@ -14,10 +14,14 @@ Public NotInheritable Class CryptoService
     ''' </summary>
     Public Shared ServerAddress As String = ConfigurationManager.AppSettings("ServerAddress")
 
-    Private Shared Function Resolve(ByVal url As String) As String
+    ''' <summary>
+    ''' The address as a Uri: one that is not absolute throws, where WebClient would take it for a
+    ''' local file.
+    ''' </summary>
+    Private Shared Function Resolve(ByVal url As String) As Uri
         Dim target As Uri = Nothing
-        If String.IsNullOrEmpty(ServerAddress) OrElse Not Uri.TryCreate(url, UriKind.Absolute, target) Then Return url
-        Return ServerAddress.TrimEnd("/"c) & target.PathAndQuery
+        If String.IsNullOrEmpty(ServerAddress) OrElse Not Uri.TryCreate(url, UriKind.Absolute, target) Then Return New Uri(url)
+        Return New Uri(ServerAddress.TrimEnd("/"c) & target.PathAndQuery)
     End Function
 
     ''' <summary>

@@ -105,11 +105,11 @@ Public Class frmBackups
         Dim DateEndString As String = DialogHelper.CutString(DialogHelper.FormatDate(dtTo.Value))
 
 
-        Dim toSend As String = "username=" & My.Settings.OnlineSyncKey & "&databasename=" & cmbDatabases.Items(cmbDatabases.SelectedIndex) & "&end=" & DateStartString & "&start=" & DateEndString
+        Dim toSend As String = "username=" & My.Settings.OnlineSyncKey & "&databasename=" & cmbDatabases.Items(cmbDatabases.SelectedIndex) & "&end=" & DateEndString & "&start=" & DateStartString
         Dim Response As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), toSend, "Aborting sync: Error contacting the online database.")
 
         If Response.StartsWith("Success: ") Then
-            Dim EncResponse As String = Mid(Response, 4)
+            Dim EncResponse As String = Mid(Response, 10)
             records = JsonHelper.Deserialize(Of List(Of PasswordRecord))(EncResponse)
             If Not records Is Nothing Then
                 lv1.BeginUpdate()

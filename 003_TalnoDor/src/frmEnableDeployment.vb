@@ -98,7 +98,7 @@ Public Class frmEnableDeployment
         Dim strEncryptedPass As String = String.Empty
         Dim strPostData As String
 
-        If My.Settings.CryptoAlgorithm = "AES" Then
+        If My.Settings.CryptoAlgorithm = "AES + Feistel" Then
             CryptoSettings.FeistelRounds = 24
             ' The salts and the 50000 iterations must match whatever later decrypts the private
             ' key, or the stored key cannot be recovered.

@@ -281,7 +281,7 @@ Public Class frmMySharedPasswords
         For Each _row In lv1.SelectedItems
 
             Dim _tPass As PasswordItem = DeployedPasswordStore.GetDeployedPassword(_row.Index)
-            If Not _row Is Nothing Then
+            If Not _tPass Is Nothing Then
 
                 ' Import this selected password.
                 DatabaseManager.AddExistingItem(_tPass, True)

@@ -62,8 +62,7 @@ Public Class frmResetSyncKey
         ConfirmButton.Enabled = false
         HintLabel.Text = "Please wait..."
         DefaultSyncKeyLabel()
-        Dim data As String = "ResetSyncKey=1;NewSyncKey=" & SyncKeyField.Text
-        Dim response As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), data, StringResolver.ResolveString(-1111924516))
+        Dim response As String = DeployedPasswordStore.BuildSyncUrl(SyncKeyField.Text)
         ' Only this exact reply counts as success. Any other text is shown to the user and logged
         ' as the error.
         If response = StringResolver.ResolveString(-1111924432) Then
