@@ -316,7 +316,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Opens the dialog that belongs to the button or menu item clicked.
     ''' </summary>
-    Private Sub OnOpenFormClicked(sender As Object, e As EventArgs) Handles MenuItem1.Click, MenuItem9.Click, FlatButton3.Click, FlatButtonFour.Click, FlatButtonFive.Click, FlatButton11.Click, FlatButton12.Click, FlatButtonTen.Click, FlatButtonSix.Click, FlatButton2.Click
+    Private Sub OnOpenFormClicked(sender As Object, e As EventArgs) Handles MenuItem1.Click, MenuItem9.Click, FlatButton3.Click, FlatButtonFour.Click, FlatButtonFive.Click, FlatButton11.Click, FlatButton12.Click, FlatButton1.Click, FlatButtonTen.Click, FlatButtonSix.Click, FlatButton2.Click
         Dim dialog As Form
         If sender Is MenuItem1 Then
             dialog = New frmChangeDBPassword
@@ -332,6 +332,8 @@ Partial Public Class frmMain
             dialog = New frmEnableDeployment
         ElseIf sender Is FlatButton12 Then
             dialog = New frmDeploymentControl
+        ElseIf sender Is FlatButton1 Then
+            dialog = New frmResetSyncKey
         ElseIf sender Is FlatButtonTen Then
             dialog = New frmPremium
         ElseIf sender Is FlatButtonSix Then

@@ -148,6 +148,7 @@ Partial Class frmMain
         Me.FlatButtonFive = New MaterialSkin.Controls.MaterialFlatButton()
         Me.FlatButton11 = New MaterialSkin.Controls.MaterialFlatButton()
         Me.FlatButton12 = New MaterialSkin.Controls.MaterialFlatButton()
+        Me.FlatButton1 = New MaterialSkin.Controls.MaterialFlatButton()
         Me.LabelThree = New MaterialSkin.Controls.MaterialLabel()
         Me.lblVersion = New MaterialSkin.Controls.MaterialLabel()
         Me.LabelSix = New MaterialSkin.Controls.MaterialLabel()
@@ -221,6 +222,7 @@ Partial Class frmMain
         Place(Me.TabPageFour, Me.FlatButtonFive, "Migrate to cloud", 232, 136, 200, 36)
         Place(Me.TabPageFour, Me.FlatButton11, "Enable deployment", 16, 184, 200, 36)
         Place(Me.TabPageFour, Me.FlatButton12, "Deployment account", 232, 184, 200, 36)
+        Place(Me.TabPageFour, Me.FlatButton1, "Reset sync key", 448, 184, 200, 36)
         '
         'About
         '

@@ -1,3 +1,4 @@
+' Stand-in for the vendor's online servers at the addresses the program names literally (details below).
 Imports System.IO
 Imports System.Net
 Imports System.Text
