@@ -74,25 +74,6 @@ Public NotInheritable Class DialogHelper
     End Function
 
     ''' <summary>
-    ''' Splits the host of an address into its first label and the rest.
-    ''' </summary>
-    ''' <param name="url">The address, e.g. http://www.example.com/page</param>
-    ''' <param name="fullName">Receives the rest of the host, e.g. example.com</param>
-    ''' <returns>The first label of the host, e.g. www</returns>
-    Public Shared Function GetURL_Domain(ByVal url As String, ByRef fullName As String) As String
-        Dim host As String = url
-        If host.Contains("://") Then host = host.Substring(host.IndexOf("://") + 3)
-        host = host.Split("/"c)(0)
-        Dim dot As Integer = host.IndexOf("."c)
-        If dot < 0 Then
-            fullName = String.Empty
-            Return host
-        End If
-        fullName = host.Substring(dot + 1)
-        Return host.Substring(0, dot)
-    End Function
-
-    ''' <summary>
     ''' Returns the domain of an e-mail address.
     ''' </summary>
     Public Shared Function Get365Domain(ByVal email As String) As String

@@ -339,6 +339,7 @@ Partial Public Class frmMain
             If chkDatabasePreloads.Checked Then
                 RefreshPasswordList()
                 TabControl.SelectedTab = TabPageTwo
+                Timer1.Enabled = True
             End If
         ElseIf res = DialogResult.Ignore Then
             StartDirtyCustomization()

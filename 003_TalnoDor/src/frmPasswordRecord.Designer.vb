@@ -89,7 +89,7 @@ Partial Class frmPasswordRecord
         Me.LblId.Name = "MaterialLabel1"
         Me.LblId.Size = New System.Drawing.Size(78, 19)
         Me.LblId.TabIndex = 13
-        Me.LblId.Text = "Description:"
+        Me.LblId.Text = "ID:"
         '
         'LblUrl
         '
@@ -141,7 +141,7 @@ Partial Class frmPasswordRecord
         Me.LblEmail.Name = "MaterialLabel5"
         Me.LblEmail.Size = New System.Drawing.Size(51, 19)
         Me.LblEmail.TabIndex = 17
-        Me.LblEmail.Text = "Notes:"
+        Me.LblEmail.Text = "Email Adress:"
         '
         'MaterialLabel6
         '
@@ -154,7 +154,7 @@ Partial Class frmPasswordRecord
         Me.MaterialLabel6.Name = "MaterialLabel6"
         Me.MaterialLabel6.Size = New System.Drawing.Size(90, 19)
         Me.MaterialLabel6.TabIndex = 18
-        Me.MaterialLabel6.Text = "Email Adress:"
+        Me.MaterialLabel6.Text = "Description:"
         '
         'TxtDescription
         '

@@ -53,9 +53,9 @@ Public Class frmPasswordRecord
             BtnConfirm.Enabled = False
             LblHint.Text = "Encrypting and saving to database..."
             Dim ValidateFeedback As String = DatabaseManager.AddNewItem(TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text, False)
-            ' Only the exact string "OK" counts as success. Any other returned text is treated as
+            ' Only the success marker counts as success. Any other returned text is treated as
             ' an error message and shown in the hint label.
-            If ValidateFeedback = "OK" Then
+            If ValidateFeedback = StringResolver.ResolveString(-1111924432) Then
                 AppState._status.Log("Validation OK", "frmPasswordRecord", String.Empty)
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
@@ -75,7 +75,7 @@ Public Class frmPasswordRecord
             BtnConfirm.Enabled = False
             LblHint.Text = "Encrypting and saving to database..."
             Dim ValidateFeedback As String = DatabaseManager.UpdateItem(TxtId.Text, TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text)
-            If ValidateFeedback = "OK" Then
+            If ValidateFeedback = StringResolver.ResolveString(-1111924432) Then
                 AppState._status.Log("Validation OK", "frmPasswordRecord", ValidateFeedback)
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
@@ -141,7 +141,7 @@ Public Class frmPasswordRecord
             ' An empty address leaves the site dialog with its own defaults.
             If TxtUrl.Text <> String.Empty Then
                 Dim DQ_FullName As String = String.Empty
-                Dim DQ_SubDomain As String = DialogHelper.GetURL_Domain(TxtUrl.Text, DQ_FullName)
+                Dim DQ_SubDomain As String = DialogHelper.SplitCommand(TxtUrl.Text, DQ_FullName)
                 fSelectSite.AppRadioButton.Checked = True
                 fSelectSite.AppPathTextField.Text = DQ_SubDomain
                 fSelectSite.AppArgsTextField.Text = DQ_FullName
@@ -152,7 +152,7 @@ Public Class frmPasswordRecord
             If fSelectSite.UrlRadioButton.Checked = True Then
                 TxtUrl.Text = fSelectSite.UrlTextField.Text
             Else
-                TxtUrl.Text = "http://" & fSelectSite.AppPathTextField.Text & "." & fSelectSite.AppArgsTextField.Text
+                TxtUrl.Text = """" & fSelectSite.AppPathTextField.Text & """ " & fSelectSite.AppArgsTextField.Text
             End If
         End If
     End Sub

@@ -31,6 +31,16 @@ Namespace MaterialSkin.Controls
         Inherits Label
         Public Property Depth As Integer
         Public Property MouseState As MouseState
+
+        ''' <summary>A transparent text colour is drawn in the theme's text colour.</summary>
+        Public Overrides Property ForeColor As Color
+            Get
+                Return MyBase.ForeColor
+            End Get
+            Set(value As Color)
+                MyBase.ForeColor = If(value.A = 0, MaterialSkinManager.Instance.TextColor, value)
+            End Set
+        End Property
     End Class
 
     ''' <summary>Shared part of the flat and raised buttons: a borderless flat Button with an optional icon.</summary>

@@ -81,6 +81,16 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SavedSettingsKeepTheirDefaults()
+        Settings.Default.Reset()
+        Settings.Default.Theme = 1
+        Settings.Default.Save()
+        Settings.Default.Reload()
+        Assert.Equal("Rijndael", Settings.Default.CryptoAlgorithm)
+        Assert.Equal(1, Settings.Default.Theme)
+    End Sub
+
+    <Fact>
     Public Sub CopyMenuItemsPutTheRightFieldOnTheClipboard()
         Using window As frmMain = OpenWithEntry()
             window.MenuItemFour.PerformClick()
