@@ -2,7 +2,7 @@ Imports MaterialSkin
 
 Public Class frmEnterPass
     ''' <summary>
-    ''' Fresh defaults are generated for each dialog instance; the caller reads these three fields
+    ''' Each dialog starts from the default key triple; the caller reads these three fields
     ''' after the dialog closes, whether or not Advanced was used.
     ''' </summary>
     Public InitVector As String = AppConstants.LargeSalt
