@@ -188,7 +188,7 @@ Partial Public Class frmMain
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
     End Sub
-    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonTwo.Click
+    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonTwo.CheckedChanged
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 
@@ -201,7 +201,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonOne.Click
+    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonOne.CheckedChanged
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 

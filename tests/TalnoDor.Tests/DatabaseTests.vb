@@ -33,18 +33,6 @@ Public Class DatabaseTests
     End Function
 
     ''' <summary>
-    ''' Pumps the message loop until the condition holds (worker threads of the forms finish).
-    ''' </summary>
-    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim limit As Date = Now.AddSeconds(30)
-        While Not condition() AndAlso Now < limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Assert.True(condition())
-    End Sub
-
-    ''' <summary>
     ''' Answers frmAdvancedEncryptionParams with the iteration count given, everything else with OK.
     ''' </summary>
     Private Shared Sub AnswerAdvanced(ByVal iterations As String)

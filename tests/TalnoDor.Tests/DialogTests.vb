@@ -13,18 +13,6 @@ Public Class DialogTests
         dialog.DialogResult = DialogResult.OK
     End Sub
 
-    ''' <summary>
-    ''' Lets a dialog's worker thread run until the condition holds (at most 30 seconds).
-    ''' </summary>
-    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim limit As Date = Now.AddSeconds(30)
-        While Not condition() AndAlso Now < limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Assert.True(condition())
-    End Sub
-
     <Fact>
     Public Sub WelcomeLocalChoiceIsSaved()
         Settings.Default.WelcomeShown = False

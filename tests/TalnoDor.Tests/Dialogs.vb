@@ -28,4 +28,17 @@ Friend Module Dialogs
         dialog.DialogResult = DialogResult.Cancel
     End Sub
 
+    ''' <summary>
+    ''' Pumps the message loop until the condition holds (worker threads of the forms finish),
+    ''' for at most 30 seconds.
+    ''' </summary>
+    Friend Sub WaitFor(ByVal condition As Func(Of Boolean))
+        Dim limit As Date = Now.AddSeconds(30)
+        While Not condition() AndAlso Now < limit
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Xunit.Assert.True(condition())
+    End Sub
+
 End Module

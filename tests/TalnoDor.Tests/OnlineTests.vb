@@ -24,15 +24,6 @@ Public Class OnlineTests
         Return server
     End Function
 
-    Private Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
-        Dim deadline As Date = Now.AddSeconds(30)
-        While Not condition() AndAlso Now < deadline
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
-        Assert.True(condition())
-    End Sub
-
     <Fact>
     Public Sub PostBodyArrivesAtTheServer()
         Dim reply As String = CryptoService.PostRequest("https://sync.example/api", "a=create_database&user_key=post-key&db_name=Body&contents=abc&last_modified=2024-01-02 03:04:05", "Error: ")
