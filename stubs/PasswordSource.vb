@@ -19,7 +19,10 @@ Public Class PasswordSource
                 Dim header As List(Of String) = parser.ReadFields().Select(Function(h) h.Trim().ToLowerInvariant()).ToList()
                 While Not parser.EndOfData
                     Dim fields As String() = parser.ReadFields()
-                    Dim field = Function(name As String) If(header.IndexOf(name) >= 0 AndAlso header.IndexOf(name) < fields.Length, fields(header.IndexOf(name)), String.Empty)
+                    Dim field = Function(name As String)
+                                    Dim column As Integer = header.IndexOf(name)
+                                    Return If(column >= 0 AndAlso column < fields.Length, fields(column), String.Empty)
+                                End Function
                     Dim record As New PasswordRecord2
                     record.Url(field("url"))
                     record.Name(If(field("name") <> String.Empty, field("name"), field("url")))
