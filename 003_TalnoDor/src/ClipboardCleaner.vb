@@ -32,8 +32,11 @@ Public NotInheritable Class ClipboardCleaner
         IntArrayCount += 1
         If IntArrayCount < My.Settings.ClipboardClearTime Then Exit Sub
         tmrClearClipboard.Stop()
-        ' Only the text put there is cleared; anything copied since stays.
-        If System.Windows.Forms.Clipboard.GetText() = Clipboard Then System.Windows.Forms.Clipboard.Clear()
+        ' Only the text put there is cleared; anything copied since stays, and so does text that can't be read.
+        Try
+            If System.Windows.Forms.Clipboard.GetText() = Clipboard Then System.Windows.Forms.Clipboard.Clear()
+        Catch ex As Runtime.Serialization.SerializationException
+        End Try
         Clipboard = String.Empty
         If FlipFinished IsNot Nothing Then FlipFinished()
     End Sub

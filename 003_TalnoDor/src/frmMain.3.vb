@@ -293,7 +293,7 @@ Partial Public Class frmMain
         My.Settings.Save()
     End Sub
 
-    Private Sub OnDarkRedThemeClicked() Handles RadioButton3.Click
+    Private Sub OnDarkRedThemeClicked() Handles RadioButton3.CheckedChanged
         MaterialSkinManager.Instance.AddFormToManage(Me)
         MaterialSkinManager.Instance.Theme = MaterialSkinManager.Themes.DARK
         My.Settings.Theme = 2

@@ -168,6 +168,8 @@ Partial Class frmMain
         Me.TabSelector.Height = 48
         Me.TabControl.Dock = DockStyle.Fill
         Me.TabControl.TabPages.AddRange(New TabPage() {Me.TabPageOne, Me.TabPageTwo, Me.TabPageThree, Me.TabPageFour, Me.TabPageFive})
+        Me.TabControl.Size = New Size(880, 532)
+        Me.TabPageTwo.Bounds = Me.TabControl.DisplayRectangle
         '
         'Start
         '

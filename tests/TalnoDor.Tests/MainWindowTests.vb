@@ -55,6 +55,31 @@ Public Class MainWindowTests
             Assert.Equal(MaterialSkinManager.Themes.DARK, MaterialSkinManager.Instance.Theme)
             window.RadioButton3.PerformClick()
             Assert.Equal(2, Settings.Default.Theme)
+            window.RadioButtonOne.PerformClick()
+            Assert.Equal(1, Settings.Default.Theme)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavedDarkRedThemeIsAppliedAtLoad()
+        Settings.Default.Theme = 2
+        MaterialSkinManager.Instance.Theme = MaterialSkinManager.Themes.LIGHT
+        Using window As frmMain = OpenMainWindow()
+            Assert.True(window.RadioButton3.Checked)
+            Assert.Equal(MaterialSkinManager.Themes.DARK, MaterialSkinManager.Instance.Theme)
+            Assert.Equal(Color.FromArgb(51, 51, 51).ToArgb, window.BackColor.ToArgb)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PasswordsTabHoldsTheListTheAddButtonAndTheStatusLine()
+        Using window As frmMain = OpenMainWindow()
+            window.TabControl.SelectedTab = window.TabPageTwo
+            Application.DoEvents()
+            Assert.Equal(New Size(880, 580), window.ClientSize)
+            For Each item As Control In {window.ListView, window.FlatButtonThree, window.LabelFive}
+                Assert.True(window.TabPageTwo.ClientRectangle.Contains(item.Bounds), item.Name & " " & item.Bounds.ToString & " outside " & window.TabPageTwo.ClientRectangle.ToString)
+            Next
         End Using
     End Sub
 
