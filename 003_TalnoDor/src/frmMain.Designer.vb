@@ -163,12 +163,13 @@ Partial Class frmMain
         '
         'Tabs
         '
+        Me.ClientSize = New Size(880, 580)
         Me.TabSelector.BaseTabControl = Me.TabControl
         Me.TabSelector.Dock = DockStyle.Top
         Me.TabSelector.Height = 48
         Me.TabControl.Dock = DockStyle.Fill
         Me.TabControl.TabPages.AddRange(New TabPage() {Me.TabPageOne, Me.TabPageTwo, Me.TabPageThree, Me.TabPageFour, Me.TabPageFive})
-        Me.TabControl.Size = New Size(880, 532)
+        Me.TabControl.Size = Me.ClientSize - New Size(0, Me.TabSelector.Height)
         Me.TabPageTwo.Bounds = Me.TabControl.DisplayRectangle
         '
         'Start
@@ -244,7 +245,6 @@ Partial Class frmMain
         '
         'frmMain
         '
-        Me.ClientSize = New Size(880, 580)
         Me.Controls.Add(Me.TabControl)
         Me.Controls.Add(Me.TabSelector)
         Me.KeyPreview = True
