@@ -195,7 +195,12 @@ Friend Class Rijndael
 
         'Decrypt the byte() array. 
         Dim plainTextBytes(cipherTextBytes.Length) As Byte
-        Dim decryptedByteCount As Integer = decStream.Read(plainTextBytes, 0, plainTextBytes.Length)
+        Dim decryptedByteCount As Integer = 0
+        Dim readCount As Integer
+        Do
+            readCount = decStream.Read(plainTextBytes, decryptedByteCount, plainTextBytes.Length - decryptedByteCount)
+            decryptedByteCount += readCount
+        Loop While readCount > 0
 
         memStream.Close()
         decStream.Close()

@@ -24,38 +24,43 @@ Public Class Theme
     End Function
 
     Public Function LoadTheme(strTheme As String) As Boolean
-        Dim Lines = strTheme.Split(vbCrLf)
-        For Each Line As String In Lines
-            Line = Line.Trim
-            If Line.StartsWith("TitleBarBackColor=") Then
-                Line = Line.Replace("TitleBarBackColor=", "")
-                Me.TitleBarBackColor = GetColorFromRGBString(Line)
-            ElseIf Line.StartsWith("TitleBarForeColor=") Then
-                Line = Line.Replace("TitleBarForeColor=", "")
-                Me.TitleBarForeColor = GetColorFromRGBString(Line)
-            ElseIf Line.StartsWith("MenuPanelBackColor=") Then
-                Line = Line.Replace("MenuPanelBackColor=", "")
-                Me.MenuPanelBackColor = GetColorFromRGBString(Line)
-            ElseIf Line.StartsWith("ContentPanelBackColor=") Then
-                Line = Line.Replace("ContentPanelBackColor=", "")
-                Me.ContentPanelBackColor = GetColorFromRGBString(Line)
-            ElseIf Line.StartsWith("MenuActiveColor=") Then
-                Line = Line.Replace("MenuActiveColor=", "")
-                Me.MenuActiveColor = GetColorFromRGBString(Line)
-            ElseIf Line.StartsWith("MenuHoverColor=") Then
-                Line = Line.Replace("MenuHoverColor=", "")
-                Me.MenuHoverColor = GetColorFromRGBString(Line)
-            ElseIf Line.StartsWith("ContentPanelForeColor=") Then
-                Line = Line.Replace("ContentPanelForeColor=", "")
-                Me.ContentPanelForeColor = GetColorFromRGBString(Line)
-            ElseIf Line.StartsWith("TileButtonBackColor=") Then
-                Line = Line.Replace("TileButtonBackColor=", "")
-                Me.TileButtonBackColor = GetColorFromRGBString(Line)
-            ElseIf Line.StartsWith("TileButtonHoverColor=") Then
-                Line = Line.Replace("TileButtonHoverColor=", "")
-                Me.TileButtonHoverColor = GetColorFromRGBString(Line)
-            End If
-        Next
+        Dim Lines = strTheme.Split(New Char() {ControlChars.Cr, ControlChars.Lf})
+        Try
+            For Each Line As String In Lines
+                Line = Line.Trim
+                If Line.StartsWith("TitleBarBackColor=") Then
+                    Line = Line.Replace("TitleBarBackColor=", "")
+                    Me.TitleBarBackColor = GetColorFromRGBString(Line)
+                ElseIf Line.StartsWith("TitleBarForeColor=") Then
+                    Line = Line.Replace("TitleBarForeColor=", "")
+                    Me.TitleBarForeColor = GetColorFromRGBString(Line)
+                ElseIf Line.StartsWith("MenuPanelBackColor=") Then
+                    Line = Line.Replace("MenuPanelBackColor=", "")
+                    Me.MenuPanelBackColor = GetColorFromRGBString(Line)
+                ElseIf Line.StartsWith("ContentPanelBackColor=") Then
+                    Line = Line.Replace("ContentPanelBackColor=", "")
+                    Me.ContentPanelBackColor = GetColorFromRGBString(Line)
+                ElseIf Line.StartsWith("MenuActiveColor=") Then
+                    Line = Line.Replace("MenuActiveColor=", "")
+                    Me.MenuActiveColor = GetColorFromRGBString(Line)
+                ElseIf Line.StartsWith("MenuHoverColor=") Then
+                    Line = Line.Replace("MenuHoverColor=", "")
+                    Me.MenuHoverColor = GetColorFromRGBString(Line)
+                ElseIf Line.StartsWith("ContentPanelForeColor=") Then
+                    Line = Line.Replace("ContentPanelForeColor=", "")
+                    Me.ContentPanelForeColor = GetColorFromRGBString(Line)
+                ElseIf Line.StartsWith("TileButtonBackColor=") Then
+                    Line = Line.Replace("TileButtonBackColor=", "")
+                    Me.TileButtonBackColor = GetColorFromRGBString(Line)
+                ElseIf Line.StartsWith("TileButtonHoverColor=") Then
+                    Line = Line.Replace("TileButtonHoverColor=", "")
+                    Me.TileButtonHoverColor = GetColorFromRGBString(Line)
+                End If
+            Next
+        Catch ex As Exception
+            'A color value that is not a number from 0 to 255
+            Return False
+        End Try
 
         Return True
     End Function

@@ -14,7 +14,7 @@ Public Class FileCryptor
     Public Event Progress(ByVal percentage As Int32)
 
     ''' <summary>
-    ''' Event that is raised when the operation is complete
+    ''' Event that is raised when the operation is complete, or has stopped on an error
     ''' </summary>
     Public Event Finished()
 
@@ -104,44 +104,53 @@ Public Class FileCryptor
 
         Dim chunk_size As Integer = 16
         Dim input_data As Byte()
-        Dim fileStream As FileStream = New FileStream(SourceFilePath, System.IO.FileMode.Open)
+        Dim fileStream As FileStream = Nothing
         Dim fileLength As Long
-        Dim outStream As New FileStream(ResultFilePath, System.IO.FileMode.Create)
+        Dim outStream As FileStream = Nothing
         Dim bytesRead As Int32 = 0
 
-        ReDim input_data(chunk_size - 1)
+        Try
+            Try
+                fileStream = New FileStream(SourceFilePath, System.IO.FileMode.Open)
+                outStream = New FileStream(ResultFilePath, System.IO.FileMode.Create)
 
-        fileLength = fileStream.Length
+                ReDim input_data(chunk_size - 1)
 
-        Dim totalBytes As Long = 0
+                fileLength = fileStream.Length
 
-        bytesRead = fileStream.Read(input_data, 0, chunk_size - 1)
-        Do While bytesRead > 0
-            totalBytes += bytesRead
+                Dim totalBytes As Long = 0
 
-            'Copy to src.Plaintext
-            If bytesRead = chunk_size Then
-                src.Plaintext = input_data
-            Else
-                Dim idx As Integer = bytesRead - 1
-                ReDim src.Plaintext(idx)
-                Array.Copy(input_data, src.Plaintext, bytesRead)
-            End If
+                bytesRead = fileStream.Read(input_data, 0, chunk_size - 1)
+                Do While bytesRead > 0
+                    totalBytes += bytesRead
 
-            src.PlaintextLength = bytesRead
-            src.Encrypt()
-            outStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
+                    'Copy to src.Plaintext
+                    If bytesRead = chunk_size Then
+                        src.Plaintext = input_data
+                    Else
+                        Dim idx As Integer = bytesRead - 1
+                        ReDim src.Plaintext(idx)
+                        Array.Copy(input_data, src.Plaintext, bytesRead)
+                    End If
 
-            'Fire the Progress Event
-            RaiseEvent Progress(CalculatePercentComplete(totalBytes, fileLength))
+                    src.PlaintextLength = bytesRead
+                    src.Encrypt()
+                    outStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
 
-            bytesRead = fileStream.Read(input_data, 0, chunk_size - 1)
+                    'Fire the Progress Event
+                    RaiseEvent Progress(CalculatePercentComplete(totalBytes, fileLength))
 
-        Loop
+                    bytesRead = fileStream.Read(input_data, 0, chunk_size - 1)
 
-        'Close the streams
-        fileStream.Close()
-        outStream.Close()
+                Loop
+            Finally
+                'Close the streams
+                If fileStream IsNot Nothing Then fileStream.Close()
+                If outStream IsNot Nothing Then outStream.Close()
+            End Try
+        Catch ex As Exception
+            'A file that cannot be opened, read or written ends the operation here: the streams are closed above and Finished is still raised
+        End Try
 
         'Fire the Finished Event
         RaiseEvent Finished()
@@ -159,44 +168,53 @@ Public Class FileCryptor
 
         Dim chunk_size As Integer = 16
         Dim input_data As Byte()
-        Dim fileStream As FileStream = New FileStream(SourceFilePath, System.IO.FileMode.Open)
+        Dim fileStream As FileStream = Nothing
         Dim fileLength As Long
-        Dim outStream As New FileStream(ResultFilePath, System.IO.FileMode.Create)
+        Dim outStream As FileStream = Nothing
         Dim bytesRead As Int32 = 0
 
-        ReDim input_data(chunk_size - 1)
+        Try
+            Try
+                fileStream = New FileStream(SourceFilePath, System.IO.FileMode.Open)
+                outStream = New FileStream(ResultFilePath, System.IO.FileMode.Create)
 
-        fileLength = fileStream.Length
+                ReDim input_data(chunk_size - 1)
 
-        Dim totalBytes As Long = 0
+                fileLength = fileStream.Length
 
-        bytesRead = fileStream.Read(input_data, 0, chunk_size)
-        Do While bytesRead > 0
-            totalBytes += bytesRead
+                Dim totalBytes As Long = 0
 
-            'Copy to src.Plaintext
-            If bytesRead = chunk_size Then
-                src.Plaintext = input_data
-            Else
-                Dim idx As Integer = bytesRead - 1
-                ReDim src.Plaintext(idx)
-                Array.Copy(input_data, src.Plaintext, bytesRead)
-            End If
+                bytesRead = fileStream.Read(input_data, 0, chunk_size)
+                Do While bytesRead > 0
+                    totalBytes += bytesRead
 
-            src.PlaintextLength = bytesRead
-            src.Decrypt()
-            outStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
+                    'Copy to src.Plaintext
+                    If bytesRead = chunk_size Then
+                        src.Plaintext = input_data
+                    Else
+                        Dim idx As Integer = bytesRead - 1
+                        ReDim src.Plaintext(idx)
+                        Array.Copy(input_data, src.Plaintext, bytesRead)
+                    End If
 
-            'Fire the Progress Event
-            RaiseEvent Progress(CalculatePercentComplete(totalBytes, fileLength))
+                    src.PlaintextLength = bytesRead
+                    src.Decrypt()
+                    outStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
 
-            bytesRead = fileStream.Read(input_data, 0, chunk_size)
+                    'Fire the Progress Event
+                    RaiseEvent Progress(CalculatePercentComplete(totalBytes, fileLength))
 
-        Loop
+                    bytesRead = fileStream.Read(input_data, 0, chunk_size)
 
-        'Close the streams
-        fileStream.Close()
-        outStream.Close()
+                Loop
+            Finally
+                'Close the streams
+                If fileStream IsNot Nothing Then fileStream.Close()
+                If outStream IsNot Nothing Then outStream.Close()
+            End Try
+        Catch ex As Exception
+            'A file that cannot be opened, read or written ends the operation here: the streams are closed above and Finished is still raised
+        End Try
 
         'Fire the Finished Event
         RaiseEvent Finished()

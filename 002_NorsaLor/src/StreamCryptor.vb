@@ -25,7 +25,7 @@ Public Class StreamCryptor
     Public Event Progress(ByVal percentage As Int32)
 
     ''' <summary>
-    ''' Event that is raised when the operation is complete
+    ''' Event that is raised when the operation is complete, or has stopped on an error
     ''' </summary>
     Public Event Finished()
 
@@ -102,44 +102,50 @@ Public Class StreamCryptor
         src.Plaintext = Nothing
         src.Initial_Vector = InitVector
 
-        Dim chunk_size As Integer = 16
-        Dim input_data As Byte()
-        Dim streamLength As Long
-        Dim bytesRead As Int32 = 0
+        Try
+            Try
+                Dim chunk_size As Integer = 16
+                Dim input_data As Byte()
+                Dim streamLength As Long
+                Dim bytesRead As Int32 = 0
 
-        ReDim input_data(chunk_size - 1)
+                ReDim input_data(chunk_size - 1)
 
-        streamLength = Me.InputStream.Length
+                streamLength = Me.InputStream.Length
 
-        Dim totalBytes As Long = 0
+                Dim totalBytes As Long = 0
 
-        bytesRead = Me.InputStream.Read(input_data, 0, chunk_size - 1)
-        Do While bytesRead > 0
-            totalBytes += bytesRead
+                bytesRead = Me.InputStream.Read(input_data, 0, chunk_size - 1)
+                Do While bytesRead > 0
+                    totalBytes += bytesRead
 
-            'Copy to src.Plaintext
-            If bytesRead = chunk_size Then
-                src.Plaintext = input_data
-            Else
-                Dim idx As Integer = bytesRead - 1
-                ReDim src.Plaintext(idx)
-                Array.Copy(input_data, src.Plaintext, bytesRead)
-            End If
+                    'Copy to src.Plaintext
+                    If bytesRead = chunk_size Then
+                        src.Plaintext = input_data
+                    Else
+                        Dim idx As Integer = bytesRead - 1
+                        ReDim src.Plaintext(idx)
+                        Array.Copy(input_data, src.Plaintext, bytesRead)
+                    End If
 
-            src.PlaintextLength = bytesRead
-            src.Encrypt()
-            Me.OutputStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
+                    src.PlaintextLength = bytesRead
+                    src.Encrypt()
+                    Me.OutputStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
 
-            'Fire the Progress Event
-            RaiseEvent Progress(CalculatePercentComplete(totalBytes, streamLength))
+                    'Fire the Progress Event
+                    RaiseEvent Progress(CalculatePercentComplete(totalBytes, streamLength))
 
-            bytesRead = Me.InputStream.Read(input_data, 0, chunk_size - 1)
+                    bytesRead = Me.InputStream.Read(input_data, 0, chunk_size - 1)
 
-        Loop
-
-        'Close the streams
-        Me.InputStream.Close()
-        Me.OutputStream.Close()
+                Loop
+            Finally
+                'Close the streams
+                Me.InputStream.Close()
+                Me.OutputStream.Close()
+            End Try
+        Catch ex As Exception
+            'A failed read, cipher or write ends the operation here: the streams are closed above and Finished is still raised
+        End Try
 
         'Fire the Finished Event
         RaiseEvent Finished()
@@ -155,44 +161,50 @@ Public Class StreamCryptor
         src.Plaintext = Nothing
         src.Initial_Vector = InitVector
 
-        Dim chunk_size As Integer = 16
-        Dim input_data As Byte()
-        Dim streamLength As Long
-        Dim bytesRead As Int32 = 0
+        Try
+            Try
+                Dim chunk_size As Integer = 16
+                Dim input_data As Byte()
+                Dim streamLength As Long
+                Dim bytesRead As Int32 = 0
 
-        ReDim input_data(chunk_size - 1)
+                ReDim input_data(chunk_size - 1)
 
-        streamLength = Me.InputStream.Length
+                streamLength = Me.InputStream.Length
 
-        Dim totalBytes As Long = 0
+                Dim totalBytes As Long = 0
 
-        bytesRead = Me.InputStream.Read(input_data, 0, chunk_size)
-        Do While bytesRead > 0
-            totalBytes += bytesRead
+                bytesRead = Me.InputStream.Read(input_data, 0, chunk_size)
+                Do While bytesRead > 0
+                    totalBytes += bytesRead
 
-            'Copy to src.Plaintext
-            If bytesRead = chunk_size Then
-                src.Plaintext = input_data
-            Else
-                Dim idx As Integer = bytesRead - 1
-                ReDim src.Plaintext(idx)
-                Array.Copy(input_data, src.Plaintext, bytesRead)
-            End If
+                    'Copy to src.Plaintext
+                    If bytesRead = chunk_size Then
+                        src.Plaintext = input_data
+                    Else
+                        Dim idx As Integer = bytesRead - 1
+                        ReDim src.Plaintext(idx)
+                        Array.Copy(input_data, src.Plaintext, bytesRead)
+                    End If
 
-            src.PlaintextLength = bytesRead
-            src.Decrypt()
-            Me.OutputStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
+                    src.PlaintextLength = bytesRead
+                    src.Decrypt()
+                    Me.OutputStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
 
-            'Fire the Progress Event
-            RaiseEvent Progress(CalculatePercentComplete(totalBytes, streamLength))
+                    'Fire the Progress Event
+                    RaiseEvent Progress(CalculatePercentComplete(totalBytes, streamLength))
 
-            bytesRead = Me.InputStream.Read(input_data, 0, chunk_size)
+                    bytesRead = Me.InputStream.Read(input_data, 0, chunk_size)
 
-        Loop
-
-        'Close the streams
-        Me.InputStream.Close()
-        Me.OutputStream.Close()
+                Loop
+            Finally
+                'Close the streams
+                Me.InputStream.Close()
+                Me.OutputStream.Close()
+            End Try
+        Catch ex As Exception
+            'A failed read, cipher or write ends the operation here: the streams are closed above and Finished is still raised
+        End Try
 
         'Fire the Finished Event
         RaiseEvent Finished()
