@@ -96,6 +96,11 @@ Public NotInheritable Class AesCipher
         Dim DBCryptoStream As New CryptoStream(DBMemoryStream, DBRijndaelManagedCreateDecryptor, CryptoStreamMode.Read)
         Dim plaintext(cipherTextString.Length) As Byte
         Dim decryptedByteCount As Integer = DBCryptoStream.Read(plaintext, 0, plaintext.Length)
+        Dim readCount As Integer = decryptedByteCount
+        Do While readCount > 0
+            readCount = DBCryptoStream.Read(plaintext, decryptedByteCount, plaintext.Length - decryptedByteCount)
+            decryptedByteCount += readCount
+        Loop
         DBMemoryStream.Close()
         DBCryptoStream.Close()
         Dim clearText As String = System.Text.Encoding.UTF8.GetString(plaintext, 0, decryptedByteCount)

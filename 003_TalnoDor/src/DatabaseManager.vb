@@ -21,6 +21,11 @@ Public NotInheritable Class DatabaseManager
     Private Shared _key2 As String = AppConstants.LargeSalt
     Private Shared _key3 As String = AppConstants.Salt
     Private Shared _key4 As Integer = AppConstants.Iterations
+    ''' <summary>
+    ''' Held wherever the item list is changed or walked, by the UI thread and the sync thread
+    ''' alike, and around the write of the database file.
+    ''' </summary>
+    Private Shared _itemsLock As New Object
 
 #End Region
 
@@ -111,7 +116,9 @@ Public NotInheritable Class DatabaseManager
         End If
 
         Dim db As New EncryptionSession(_key1, _key2, _key3, _key4)
-        db.SerializeAndEncrypt(Of PasswordItems)(GetItems(), fName)
+        SyncLock _itemsLock
+            db.SerializeAndEncrypt(Of PasswordItems)(GetItems(), fName)
+        End SyncLock
 
         If IsEncrypted() And Not skipSyncCheck Then
             'do a sync
@@ -124,17 +131,20 @@ Public NotInheritable Class DatabaseManager
 
     ''' <summary>
     ''' Keeps at most one sync running. A running sync is aborted before a new one starts, so the
-    ''' upload reflects the latest save.
+    ''' upload reflects the latest save. The abort happens under the item lock, so never while the
+    ''' sync is writing the database file.
     ''' </summary>
     Public Shared Sub RestartSyncThread()
 
         AppState._status.Log(StringResolver.ResolveString(-1111891295), StringResolver.ResolveString(-1111891303), String.Empty)
 
         'stop this thread if alive
-        If _syncThread.IsAlive Then
-            _syncThread.Abort()
-            AppState._status.Log(StringResolver.ResolveString(-1111891381), StringResolver.ResolveString(-1111891303), String.Empty)
-        End If
+        SyncLock _itemsLock
+            If _syncThread.IsAlive Then
+                _syncThread.Abort()
+                AppState._status.Log(StringResolver.ResolveString(-1111891381), StringResolver.ResolveString(-1111891303), String.Empty)
+            End If
+        End SyncLock
 
         'start thread
         _syncThread = New Thread(AddressOf DoOnlineFileSync)
@@ -275,31 +285,33 @@ Public NotInheritable Class DatabaseManager
 
         Dim changes As Integer = 0
 
-        For Each remoteItem As PasswordItem In newItems.Items
-            Dim index As Integer = FindItemIndex(remoteItem.InternalId)
+        SyncLock _itemsLock
+            For Each remoteItem As PasswordItem In newItems.Items
+                Dim index As Integer = FindItemIndex(remoteItem.InternalId)
 
-            If index >= 0 Then
-                Dim localItem As PasswordItem = GetItems().Items(index)
+                If index >= 0 Then
+                    Dim localItem As PasswordItem = GetItems().Items(index)
 
-                ' Delete and restore both set DeletedItem and bump DateModified, so they merge
-                ' like edits.
-                If localItem.DateModified < remoteItem.DateModified Then
-                    GetItems().Items(index).SiteName(remoteItem.SiteName)
-                    GetItems().Items(index).UserName(remoteItem.UserName)
-                    GetItems().Items(index).Password(remoteItem.Password)
-                    GetItems().Items(index).Email(remoteItem.Email)
-                    GetItems().Items(index).Description(remoteItem.Description)
-                    GetItems().Items(index).DateModified(remoteItem.DateModified)
-                    GetItems().Items(index).DeletedItem = remoteItem.DeletedItem
-                    GetItems().Items(index).Notes = remoteItem.Notes
+                    ' Delete and restore both set DeletedItem and bump DateModified, so they merge
+                    ' like edits.
+                    If localItem.DateModified < remoteItem.DateModified Then
+                        GetItems().Items(index).SiteName(remoteItem.SiteName)
+                        GetItems().Items(index).UserName(remoteItem.UserName)
+                        GetItems().Items(index).Password(remoteItem.Password)
+                        GetItems().Items(index).Email(remoteItem.Email)
+                        GetItems().Items(index).Description(remoteItem.Description)
+                        GetItems().Items(index).DateModified(remoteItem.DateModified)
+                        GetItems().Items(index).DeletedItem = remoteItem.DeletedItem
+                        GetItems().Items(index).Notes = remoteItem.Notes
+                        changes += 1
+                    End If
+                Else
+                    ' The remote object itself is added, not a copy.
+                    GetItems().Items.Add(remoteItem)
                     changes += 1
                 End If
-            Else
-                ' The remote object itself is added, not a copy.
-                GetItems().Items.Add(remoteItem)
-                changes += 1
-            End If
-        Next
+            Next
+        End SyncLock
 
         If changes > 0 Then
             RaiseEvent ProgressChanged(changes)
@@ -319,20 +331,22 @@ Public NotInheritable Class DatabaseManager
 
         Dim count As Integer = 0
 
-        Do
-            For Each item As PasswordItem In GetItems().Items
-                If item.DeletedItem Then
-                    Dim expiry As Date = item.DateModified.AddDays(7)
-                    If Now > expiry Then
-                        GetItems().Items.Remove(item)
-                        count += 1
-                        Continue Do
+        SyncLock _itemsLock
+            Do
+                For Each item As PasswordItem In GetItems().Items
+                    If item.DeletedItem Then
+                        Dim expiry As Date = item.DateModified.AddDays(7)
+                        If Now > expiry Then
+                            GetItems().Items.Remove(item)
+                            count += 1
+                            Continue Do
+                        End If
                     End If
-                End If
-            Next
+                Next
 
-            Exit Do
-        Loop
+                Exit Do
+            Loop
+        End SyncLock
 
         Return count
 
@@ -352,7 +366,7 @@ Public NotInheritable Class DatabaseManager
 
         Dim backupName, backupFile As String
 
-        Dim sfile As String = PathHelper.GetSyncFilePath(GetCurrentFile())
+        Dim sfile As String = If(IsEncrypted(), PathHelper.GetSyncFilePath(GetCurrentFile()), PathHelper.GetNamedDataFile(GetCurrentFile()))
 
         backupName = GetCurrentFile() & StringResolver.ResolveString(-1111891846) & DialogHelper.FormatDate(Now, StringResolver.ResolveString(-1111924654))
 
@@ -619,7 +633,9 @@ Public NotInheritable Class DatabaseManager
             newItem.DateAdded(Now)
             newItem.DateModified(newItem.DateAdded)
 
-            GetItems().Items.Add(newItem)
+            SyncLock _itemsLock
+                GetItems().Items.Add(newItem)
+            End SyncLock
 
             If Not skipSync Then
                 SaveDatabase(False)
@@ -643,7 +659,9 @@ Public NotInheritable Class DatabaseManager
             'unique ID
             newItem.InternalId(GenerateUniqueId())
 
-            GetItems().Items.Add(newItem)
+            SyncLock _itemsLock
+                GetItems().Items.Add(newItem)
+            End SyncLock
 
             If Not skipSync Then
                 SaveDatabase(False)
@@ -663,22 +681,24 @@ Public NotInheritable Class DatabaseManager
     Public Shared Function UpdateItem(ByVal pid As String, ByVal itemService As String, ByVal itemUsername As String, ByVal itemPassword As String, ByVal itemEmail As String, ByVal itemDescription As String, ByVal myNotes As String) As String
 
         Try
-            'Get the index from the pid
-            Dim i As Integer = FindItemIndex(pid)
+            SyncLock _itemsLock
+                'Get the index from the pid
+                Dim i As Integer = FindItemIndex(pid)
 
-            If i < 0 Then
-                Throw New Exception(StringResolver.ResolveString(-1111891927))
-            End If
+                If i < 0 Then
+                    Throw New Exception(StringResolver.ResolveString(-1111891927))
+                End If
 
-            GetItems().Items(i).SiteName(itemService)
-            GetItems().Items(i).UserName(itemUsername)
-            GetItems().Items(i).Password(itemPassword)
-            GetItems().Items(i).Email(itemEmail)
-            GetItems().Items(i).Description(itemDescription)
-            GetItems().Items(i).Notes = myNotes
+                GetItems().Items(i).SiteName(itemService)
+                GetItems().Items(i).UserName(itemUsername)
+                GetItems().Items(i).Password(itemPassword)
+                GetItems().Items(i).Email(itemEmail)
+                GetItems().Items(i).Description(itemDescription)
+                GetItems().Items(i).Notes = myNotes
 
-            'Timestamp
-            GetItems().Items(i).DateModified(Now)
+                'Timestamp
+                GetItems().Items(i).DateModified(Now)
+            End SyncLock
 
             SaveDatabase(False)
 
@@ -701,20 +721,22 @@ Public NotInheritable Class DatabaseManager
     Public Shared Function DeleteItem(ByVal pID As String) As String
 
         Try
-            Dim pwID As Integer = FindItemIndex(pID)
+            SyncLock _itemsLock
+                Dim pwID As Integer = FindItemIndex(pID)
 
-            'check id is valid, otherwise there was an error
-            If pwID < 0 Then
-                Throw New Exception(StringResolver.ResolveString(-1111891927))
-            End If
+                'check id is valid, otherwise there was an error
+                If pwID < 0 Then
+                    Throw New Exception(StringResolver.ResolveString(-1111891927))
+                End If
 
-            'Move item to trash
-            If IsEncrypted() Then
-                GetItems().Items(pwID).DeletedItem = True
-                GetItems().Items(pwID).DateModified(Now)
-            Else
-                GetItems().Items.RemoveAt(pwID)
-            End If
+                'Move item to trash
+                If IsEncrypted() Then
+                    GetItems().Items(pwID).DeletedItem = True
+                    GetItems().Items(pwID).DateModified(Now)
+                Else
+                    GetItems().Items.RemoveAt(pwID)
+                End If
+            End SyncLock
 
             Return StringResolver.ResolveString(-1111924432)
         Catch exx As Exception
@@ -731,16 +753,18 @@ Public NotInheritable Class DatabaseManager
     Public Shared Function RestoreItem(ByVal pID As String) As String
 
         Try
-            Dim pwID As Integer = FindItemIndex(pID)
+            SyncLock _itemsLock
+                Dim pwID As Integer = FindItemIndex(pID)
 
-            'check id is valid, otherwise there was an error
-            If pwID < 0 Then
-                Throw New Exception(StringResolver.ResolveString(-1111891927))
-            End If
+                'check id is valid, otherwise there was an error
+                If pwID < 0 Then
+                    Throw New Exception(StringResolver.ResolveString(-1111891927))
+                End If
 
-            'Move item from trash
-            GetItems().Items(pwID).DeletedItem = False
-            GetItems().Items(pwID).DateModified(Now)
+                'Move item from trash
+                GetItems().Items(pwID).DeletedItem = False
+                GetItems().Items(pwID).DateModified(Now)
+            End SyncLock
 
             Return StringResolver.ResolveString(-1111924432)
         Catch exx As Exception
@@ -797,12 +821,14 @@ Public NotInheritable Class DatabaseManager
             ' letter case.
             newID = PasswordGenerator.GeneratePassword(6, False).ToUpper
             'Check that the ID has not been taken yet
-            For Each item As PasswordItem In GetItems().Items
-                If item.InternalId = newID Then
-                    AppState._status.Log(StringResolver.ResolveString(-1111888300), StringResolver.ResolveString(-1111891303), String.Empty)
-                    Continue Do
-                End If
-            Next
+            SyncLock _itemsLock
+                For Each item As PasswordItem In GetItems().Items
+                    If item.InternalId = newID Then
+                        AppState._status.Log(StringResolver.ResolveString(-1111888300), StringResolver.ResolveString(-1111891303), String.Empty)
+                        Continue Do
+                    End If
+                Next
+            End SyncLock
 
             Exit Do
         Loop
@@ -823,19 +849,20 @@ Public NotInheritable Class DatabaseManager
     End Sub
 
     ''' <summary>
-    ''' Replace removes every occurrence, including repeats left by ShowMustSyncFirst.
+    ''' Removes every entry equal to the name, including repeats left by ShowMustSyncFirst, and no
+    ''' other entry that merely ends with it.
     ''' </summary>
     Private Shared Sub ClearMustSync(ByVal dbName As String)
-        dbName = dbName.ToLower & StringResolver.ResolveString(-1111888272)
-        My.Settings.MustSyncFirst = My.Settings.MustSyncFirst.Replace(dbName, String.Empty)
+        dbName = dbName.ToLower
+        My.Settings.MustSyncFirst = String.Concat(My.Settings.MustSyncFirst.Split({StringResolver.ResolveString(-1111888272)}, StringSplitOptions.RemoveEmptyEntries).Where(Function(entry) entry <> dbName).Select(Function(entry) entry & StringResolver.ResolveString(-1111888272)))
         My.Settings.Save()
     End Sub
 
     ''' <summary>
-    ''' Case-insensitive test against the whole flag list.
+    ''' Case-insensitive test for a whole entry of the flag list.
     ''' </summary>
     Private Shared Function GetSyncIsNecessary(ByVal dbName As String) As Boolean
-        Dim ca As String = My.Settings.MustSyncFirst.ToLower
+        Dim ca As String() = My.Settings.MustSyncFirst.ToLower.Split({StringResolver.ResolveString(-1111888272)}, StringSplitOptions.None)
         dbName = dbName.ToLower
         Return ca.Contains(dbName)
     End Function

@@ -38,7 +38,7 @@ Public NotInheritable Class DeployedPasswordStore
 
     Public Shared Function BuildSyncUrl(ByVal NewSyncKey As String) As String
 
-        Dim requestString As String = "ResetSync.php?APIKey=" & My.Settings.OnlineSyncKey & "&SyncKey=" & NewSyncKey
+        Dim requestString As String = "ResetSync.php?APIKey=" & Uri.EscapeDataString(My.Settings.OnlineSyncKey) & "&SyncKey=" & Uri.EscapeDataString(NewSyncKey)
         Dim requestValue As String = CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & requestString, StringResolver.ResolveString(-1111924469))
 
         Return requestValue
@@ -68,7 +68,7 @@ Public NotInheritable Class DeployedPasswordStore
         Dim targetItemJson As String = JsonHelper.Serialize(Pass)
         Dim encryptedItemJson As String = AES.Encrypt(targetItemJson, targetSalt)
 
-        Dim request As String = "DeployPassword.php?APIKey=" & My.Settings.OnlineSyncKey & "&DeployEmail=" & Email & "&DeploySaltTarget=" & targetSaltString & "&DeploySaltUser=" & userSaltString & "&DeploySaltLarge=" & targetLargeSaltString & "&DeployRandomKey=" & randomKeyString & "&DeployPasswordItem=" & encryptedItemJson
+        Dim request As String = "DeployPassword.php?APIKey=" & Uri.EscapeDataString(My.Settings.OnlineSyncKey) & "&DeployEmail=" & Uri.EscapeDataString(Email) & "&DeploySaltTarget=" & Uri.EscapeDataString(targetSaltString) & "&DeploySaltUser=" & Uri.EscapeDataString(userSaltString) & "&DeploySaltLarge=" & Uri.EscapeDataString(targetLargeSaltString) & "&DeployRandomKey=" & Uri.EscapeDataString(randomKeyString) & "&DeployPasswordItem=" & Uri.EscapeDataString(encryptedItemJson)
 
         Dim requestValue As String = CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & request, StringResolver.ResolveString(-1111924469))
 

@@ -16,6 +16,7 @@ Public NotInheritable Class FileWiper
             If File.Exists(FilePath) Then
                 If My.Settings.FileWipePasses <= 0 Then
                     File.Delete(FilePath)
+                    Return
                 End If
 
                 File.SetAttributes(FilePath, FileAttributes.Normal)
@@ -24,17 +25,17 @@ Public NotInheritable Class FileWiper
                 Dim sectors As Double = Math.Ceiling(fileInfo.Length / 512)
                 Dim dummyBuffer As Byte() = New Byte(511) {}
                 Dim cryptoRNG As New RNGCryptoServiceProvider()
-                Dim inputStream As New FileStream(FilePath, FileMode.Open)
-                For pass As Integer = 0 To My.Settings.FileWipePasses - 1
-                    inputStream.Position = 0
+                Using inputStream As New FileStream(FilePath, FileMode.Open)
+                    For pass As Integer = 0 To My.Settings.FileWipePasses - 1
+                        inputStream.Position = 0
 
-                    For sector As Integer = 0 To sectors - 1
-                        cryptoRNG.GetBytes(dummyBuffer)
-                        inputStream.Write(dummyBuffer, 0, dummyBuffer.Length)
+                        For sector As Integer = 0 To sectors - 1
+                            cryptoRNG.GetBytes(dummyBuffer)
+                            inputStream.Write(dummyBuffer, 0, dummyBuffer.Length)
+                        Next
                     Next
-                Next
-                inputStream.SetLength(0)
-                inputStream.Close()
+                    inputStream.SetLength(0)
+                End Using
 
                 Dim dt As New DateTime(2037, 1, 1, 0, 0, 0)
                 File.SetCreationTime(FilePath, dt)
@@ -44,7 +45,7 @@ Public NotInheritable Class FileWiper
                 File.Delete(FilePath)
             End If
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub

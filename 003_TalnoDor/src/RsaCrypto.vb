@@ -36,13 +36,14 @@ Public NotInheritable Class RsaCrypto
 
         Try
             ' Create a new RSA crypto object
-            Dim RSA As New RSACryptoServiceProvider
-            ' Import the RSA parameters that were previously exported
-            RSA.FromXmlString(PublicKeyXML)
+            Using RSA As New RSACryptoServiceProvider
+                ' Import the RSA parameters that were previously exported
+                RSA.FromXmlString(PublicKeyXML)
 
-            '  Return rsa encryption of base 64 byte array
-            Return New CipherBlob( _
-                Encrypt(Base64ByteArray, RSA.ExportParameters(False), False))
+                '  Return rsa encryption of base 64 byte array
+                Return New CipherBlob( _
+                    Encrypt(Base64ByteArray, RSA.ExportParameters(False), False))
+            End Using
 
         Catch Ex As System.Exception
             Throw New System.Exception( _
@@ -59,14 +60,15 @@ Public NotInheritable Class RsaCrypto
 
         Try
             ' Create a new RSA crypto object
-            Dim RSA As New RSACryptoServiceProvider
-            ' Import the RSA parameters that were previously exported
-            RSA.FromXmlString(PrivateKeyXML)
+            Using RSA As New RSACryptoServiceProvider
+                ' Import the RSA parameters that were previously exported
+                RSA.FromXmlString(PrivateKeyXML)
 
-            '  Return rsa decryption of the byte array
-            Return New CipherBlob( _
-                    Decrypt(Base64ByteArray, _
-                    RSA.ExportParameters(True), False))
+                '  Return rsa decryption of the byte array
+                Return New CipherBlob( _
+                        Decrypt(Base64ByteArray, _
+                        RSA.ExportParameters(True), False))
+            End Using
 
         Catch Ex As System.Exception
             Throw New System.Exception( _
@@ -82,12 +84,12 @@ Public NotInheritable Class RsaCrypto
     Public Shared Function SignData(Base64Data As Byte(), _
         PrivateKeyXML As String) As Byte()
 
-        Dim RSA As New RSACryptoServiceProvider
-        Dim SHA256 As New SHA256Managed
-        RSA.FromXmlString(PrivateKeyXML)
-        Dim dataHash() As Byte = SHA256.ComputeHash(Base64Data)
+        Using RSA As New RSACryptoServiceProvider, SHA256 As New SHA256Managed
+            RSA.FromXmlString(PrivateKeyXML)
+            Dim dataHash() As Byte = SHA256.ComputeHash(Base64Data)
 
-        Return RSA.SignHash(dataHash, CryptoConfig.MapNameToOID("SHA256"))
+            Return RSA.SignHash(dataHash, CryptoConfig.MapNameToOID("SHA256"))
+        End Using
 
     End Function
 
@@ -101,12 +103,12 @@ Public NotInheritable Class RsaCrypto
     ByVal HashData As Byte()) As Boolean
 
         Try
-            Dim rsaObj As New RSACryptoServiceProvider
-            Dim sha256Obj As New SHA256Managed
-            rsaObj.FromXmlString(PublicKeyXML)
-            Dim Base64DataHash() As Byte = sha256Obj.ComputeHash(Base64Data)
-            Return rsaObj.VerifyHash(Base64DataHash, _
-                CryptoConfig.MapNameToOID("SHA256"), HashData)
+            Using rsaObj As New RSACryptoServiceProvider, sha256Obj As New SHA256Managed
+                rsaObj.FromXmlString(PublicKeyXML)
+                Dim Base64DataHash() As Byte = sha256Obj.ComputeHash(Base64Data)
+                Return rsaObj.VerifyHash(Base64DataHash, _
+                    CryptoConfig.MapNameToOID("SHA256"), HashData)
+            End Using
         Catch
             Return False
         End Try

@@ -170,6 +170,72 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub SyncPurgeBesideUserAddsLosesNothing()
+        DatabaseManager.SetItems(New PasswordItems)
+        For i As Integer = 1 To 2000
+            Dim trashed As New PasswordItem
+            trashed.InternalId("T" & i.ToString("D6"))
+            trashed.DeletedItem = True
+            trashed.DateModified(Now.AddDays(-8))
+            DatabaseManager.GetItems().Items().Add(trashed)
+        Next
+        Dim adding As Boolean = True
+        Dim failure As Exception = Nothing
+        Dim sync As New Threading.Thread(Sub()
+                                             Try
+                                                 Do While adding
+                                                     DatabaseManager.PurgeDeletedItems()
+                                                 Loop
+                                             Catch ex As Exception
+                                                 failure = ex
+                                             End Try
+                                         End Sub)
+        sync.Start()
+        Try
+            For i As Integer = 1 To 2000
+                Assert.Equal(Success, DatabaseManager.AddNewItem("s", "u", "p", "e", "d", "n", True))
+            Next
+        Finally
+            adding = False
+            sync.Join()
+        End Try
+        Assert.Null(failure)
+        Assert.Equal(2000, DatabaseManager.GetItems().Items().Count)
+    End Sub
+
+    <Fact>
+    Public Sub BackupOfAnUnencryptedDatabaseOpensWithTheSameKeys()
+        Dim name As String = OpenNew("pw")
+        DatabaseManager.AddNewItem("s", "u", "p", "e", "d", "n", False)
+        DatabaseManager.BackupDatabase()
+        Dim backup As String = DatabaseManager.GetDatabaseList().GetItems().Select(Function(db) db.GetName()).Single(Function(n) n.StartsWith(name) AndAlso n <> name)
+        Assert.Equal(Success, Load(backup, "pw"))
+        Assert.Single(DatabaseManager.GetItems().Items())
+    End Sub
+
+    <Fact>
+    Public Sub SyncFlagsMatchWholeDatabaseNamesOnly()
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static
+        Dim flag As Reflection.MethodInfo = GetType(DatabaseManager).GetMethod("ShowMustSyncFirst", flags)
+        Dim clear As Reflection.MethodInfo = GetType(DatabaseManager).GetMethod("ClearMustSync", flags)
+        Dim necessary As Func(Of String, Boolean) = Function(name) CBool(GetType(DatabaseManager).GetMethod("GetSyncIsNecessary", flags).Invoke(Nothing, {name}))
+        Settings.Default.MustSyncFirst = String.Empty
+        Try
+            flag.Invoke(Nothing, {"OtherVault"})
+            Assert.False(necessary("Vault"))
+            flag.Invoke(Nothing, {"Vault"})
+            flag.Invoke(Nothing, {"Vault"})
+            Assert.True(necessary("vault"))
+
+            clear.Invoke(Nothing, {"Vault"})
+            Assert.False(necessary("Vault"))
+            Assert.True(necessary("OtherVault"))
+        Finally
+            Settings.Default.MustSyncFirst = String.Empty
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FeistelAlgorithmShowsTheLicenceRefusal()
         Dim name As String = NewName()
         Settings.Default.CryptoAlgorithm = "AES + Feistel"
@@ -205,6 +271,17 @@ Public Class DatabaseTests
         Dim pieces As String() = PasswordGenerator.GenerateCustomPassword(20, False, False, True, False, String.Empty).Split({"-"c}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal(20, pieces.Length)
         Assert.All(pieces, Sub(piece) Assert.Contains("-" & piece, numbers))
+    End Sub
+
+    <Fact>
+    Public Sub WipeOfALockedFileFailsAndKeepsTheFile()
+        Dim target As String = Path.GetTempFileName()
+        File.WriteAllText(target, "secret")
+        Using lock As New FileStream(target, FileMode.Open, FileAccess.Read, FileShare.None)
+            Assert.ThrowsAny(Of IOException)(Sub() FileWiper.WipeFile(target))
+        End Using
+        Assert.Equal("secret", File.ReadAllText(target))
+        File.Delete(target)
     End Sub
 
     <Fact>
