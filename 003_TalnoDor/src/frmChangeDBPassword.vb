@@ -49,10 +49,6 @@ Public Class frmChangeDBPassword
 
 #Region "Form Events"
     Private Sub frmChangeDBPassword_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' ApplyNewPassword runs on a worker thread and sets control properties directly; with this
-        ' check left on, those calls throw InvalidOperationException when a debugger is attached.
-        Form.CheckForIllegalCrossThreadCalls = False
-
         SetFormStyle()
 
         txtPass.UseSystemPasswordChar = True
@@ -100,47 +96,62 @@ Public Class frmChangeDBPassword
         AppState._status.Log("Applying New Password", StringResolver.ResolveString(-1111920720), String.Empty)
 
         ' Stops a second click starting another thread during the change; every path below turns
-        ' it back on at the end.
-        btnConfirm.Enabled = False
+        ' it back on at the end. Controls are handled on the UI thread; the two fields are read
+        ' there into locals.
+        Dim pass As String = String.Empty
+        Dim passConfirm As String = String.Empty
+        Me.Invoke(Sub()
+                      btnConfirm.Enabled = False
 
-        lblHint.Text = "Working..."
-        ChangeHintLabel()
+                      lblHint.Text = "Working..."
+                      ChangeHintLabel()
+                      pass = txtPass.Text
+                      passConfirm = txtPassConfirm.Text
+                  End Sub)
 
         ' The empty check comes first, so two empty fields report "Enter a password", not a match.
-        If txtPass.Text <> String.Empty Then
-            If txtPass.Text = txtPassConfirm.Text Then
+        If pass <> String.Empty Then
+            If pass = passConfirm Then
 
-                Dim result As String = DatabaseManager.Configure(txtPass.Text, _Salt, _Entropy, _iterations)
+                Dim result As String = DatabaseManager.Configure(pass, _Salt, _Entropy, _iterations)
                 ' Only this exact string means success; any other return is shown to the user as
                 ' the error text.
                 If result = StringResolver.ResolveString(-1111924432) Then
-                    lblHint.Text = "Database successfully changed"
-                    lblHint.ForeColor = Color.Green
-                    btnConfirm.Visible = False
-                    btnCancel.Text = "CLOSE"
+                    Me.Invoke(Sub()
+                                  lblHint.Text = "Database successfully changed"
+                                  lblHint.ForeColor = Color.Green
+                                  btnConfirm.Visible = False
+                                  btnCancel.Text = "CLOSE"
+                              End Sub)
 
                     AppState._status.Log("Database password successfully changed", StringResolver.ResolveString(-1111920720), String.Empty)
 
                 Else
-                    lblHint.Text = result
-                    lblHint.ForeColor = Color.Red
+                    Me.Invoke(Sub()
+                                  lblHint.Text = result
+                                  lblHint.ForeColor = Color.Red
+                              End Sub)
 
                     AppState._status.Log(StringResolver.ResolveString(-1111921275), StringResolver.ResolveString(-1111920720), result)
                 End If
             Else
-                lblHint.Text = "Passwords do not match!"
-                lblHint.ForeColor = Color.Red
+                Me.Invoke(Sub()
+                              lblHint.Text = "Passwords do not match!"
+                              lblHint.ForeColor = Color.Red
+                          End Sub)
 
                 AppState._status.Log(StringResolver.ResolveString(-1111921275), StringResolver.ResolveString(-1111920720), StringResolver.ResolveString(-1111921339))
             End If
         Else
-            lblHint.Text = "Enter a password"
-            lblHint.ForeColor = Color.Red
+            Me.Invoke(Sub()
+                          lblHint.Text = "Enter a password"
+                          lblHint.ForeColor = Color.Red
+                      End Sub)
 
             AppState._status.Log(StringResolver.ResolveString(-1111921275), StringResolver.ResolveString(-1111920720), StringResolver.ResolveString(-1111921398))
         End If
 
-        btnConfirm.Enabled = True
+        Me.Invoke(Sub() btnConfirm.Enabled = True)
     End Sub
 #End Region
 

@@ -11,8 +11,6 @@ Public Class frmDeleteDB
     Public Online As Boolean = False
 
     Private Sub frmDeleteDB_Load(sender As Object, e As EventArgs) Handles Me.Load
-        CheckForIllegalCrossThreadCalls = False
-
         CustomizeMaterial()
         If Online Then
             MaterialLabel1.Text = "This action can not be undone. This will permanantly delete the specified database from your machine, server and all clients." & vbNewLine & vbNewLine & "Type the database name below to confirm the deletion of '" & DBName & "'."
@@ -92,14 +90,19 @@ Public Class frmDeleteDB
             Dim File As String = PathHelper.GetNamedDataFile(DBName)
 
             IO.File.Delete(File)
-            Me.DialogResult = DialogResult.OK
-            Me.Close()
+            Me.Invoke(Sub()
+                          Me.DialogResult = DialogResult.OK
+                          Me.Close()
+                      End Sub)
         Catch ex As Exception
-            lblHint.Text = "An error has occured deleting this database: " & ex.Message
-            lblHint.ForeColor = Color.Red
+            Me.Invoke(Sub()
+                          lblHint.Text = "An error has occured deleting this database: " & ex.Message
+                          lblHint.ForeColor = Color.Red
+                      End Sub)
         End Try
-        ' Reached after success, online failure or a caught exception, so the user can retry.
-        btnDelete.Enabled = True
+        ' Reached after an online failure or a caught exception, so the user can retry. After a
+        ' success the form is closed, its handle gone, and Invoke would throw.
+        If Me.DialogResult <> DialogResult.OK Then Me.Invoke(Sub() btnDelete.Enabled = True)
 
     End Sub
 
@@ -115,11 +118,15 @@ Public Class frmDeleteDB
                 File.Delete(LocalFile)
             End If
 
-            DialogResult = Windows.Forms.DialogResult.OK
-            Close()
+            Me.Invoke(Sub()
+                          DialogResult = Windows.Forms.DialogResult.OK
+                          Close()
+                      End Sub)
         Else
-            lblHint.Text = Result
-            lblHint.ForeColor = Color.Red
+            Me.Invoke(Sub()
+                          lblHint.Text = Result
+                          lblHint.ForeColor = Color.Red
+                      End Sub)
         End If
 
     End Sub

@@ -5,9 +5,6 @@ Public Class frmDeploymentControl
     Dim AccountDeletionErrMessage As String = String.Empty
 
     Private Sub frmDeploymentControl_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ' Worker threads set label text directly, so this must stay False or those writes throw on
-        ' the wrong thread. It applies process-wide, not just to this form.
-        Control.CheckForIllegalCrossThreadCalls = False
         InitTheme()
 
         TitleLabel.Font = New Font(TitleLabel.Font, FontStyle.Bold)
@@ -45,8 +42,8 @@ Public Class frmDeploymentControl
         'Load all deployed passwords
         AppState._status.Log("#Import Password/Config files", "Info", String.Empty)
         DeployedPasswordStore.SyncDeployedPasswords()
-        ' Runs on the worker thread and sets the label directly.
-        RedrawPasswordCount()
+        ' The label is set on the UI thread.
+        Me.Invoke(Sub() RedrawPasswordCount())
         AppState._status.Log("#Completed Import Password/Config files", "Info", String.Empty)
     End Sub
 
@@ -95,8 +92,10 @@ Public Class frmDeploymentControl
         ' shown to the user.
         If Response = "NONE" Then
             'Set success label
-            lblResetHint.Text = "Your local account data has been successfully erased from our servers..."
-            lblResetHint.ForeColor = Drawing.Color.Green
+            Me.Invoke(Sub()
+                          lblResetHint.Text = "Your local account data has been successfully erased from our servers..."
+                          lblResetHint.ForeColor = Drawing.Color.Green
+                      End Sub)
             AppState._status.Log("#Deleted local client data", "Info", String.Empty)
         Else
             'Set fail label.
@@ -111,9 +110,11 @@ Public Class frmDeploymentControl
 
             ' The button is re-enabled only on failure. After a successful erase it stays
             ' disabled.
-            SyncButton.Enabled = True
-            lblResetHint.Text = "ERROR: Problem deleting local account data..."
-            lblResetHint.ForeColor = Drawing.Color.Red
+            Me.Invoke(Sub()
+                          SyncButton.Enabled = True
+                          lblResetHint.Text = "ERROR: Problem deleting local account data..."
+                          lblResetHint.ForeColor = Drawing.Color.Red
+                      End Sub)
             AppState._status.Log("#Account Deletion Err: ", "Info", Response)
         End If
 

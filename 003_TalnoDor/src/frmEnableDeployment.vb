@@ -11,10 +11,6 @@ Public Class frmEnableDeployment
     End Sub
 
     Private Sub frmEnableDeployment_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' CreatePackage runs on a worker thread and sets control properties directly, so this
-        ' setting keeps the cross-thread check from throwing.
-        Control.CheckForIllegalCrossThreadCalls = False
-
         SetTheme()
         TitleLabel.Font = New Font(TitleLabel.Font, FontStyle.Bold)
         TitleLabel.ForeColor = Color.Green
@@ -88,8 +84,12 @@ Public Class frmEnableDeployment
     Private Sub CreatePackage()
         AppState._status.Log("Connect To Online Sync", "FORM", String.Empty)
 
-        DialogHelper.ClearValidationMsg(HintLabel)
-        HintLabel.Text = "Connecting..."
+        Dim pass As String = String.Empty
+        Me.Invoke(Sub()
+                      DialogHelper.ClearValidationMsg(HintLabel)
+                      HintLabel.Text = "Connecting..."
+                      pass = PassField.Text
+                  End Sub)
 
         ' Each attempt generates a fresh key pair, so a retry after failure registers different
         ' keys.
@@ -102,11 +102,11 @@ Public Class frmEnableDeployment
             CryptoSettings.FeistelRounds = 24
             ' The salts and the 50000 iterations must match whatever later decrypts the private
             ' key, or the stored key cannot be recovered.
-            Dim cryptSelfID As New StringCryptor(PassField.Text, AppConstants.Salt, AppConstants.LargeSalt, 50000)
+            Dim cryptSelfID As New StringCryptor(pass, AppConstants.Salt, AppConstants.LargeSalt, 50000)
             strEncryptedPass = cryptSelfID.EncryptString(objKeypair.PrivateKey)
         Else
             Dim objRSA As New AesCipher
-            strEncryptedPass = objRSA.Encrypt(objKeypair.PrivateKey, PassField.Text)
+            strEncryptedPass = objRSA.Encrypt(objKeypair.PrivateKey, pass)
         End If
 
         '  POST the keys over SSL to get validated
@@ -116,21 +116,25 @@ Public Class frmEnableDeployment
 
         'Reset form after response
         If strResponse = "Success" Then
-            HintLabel.ForeColor = Color.Green
-            HintLabel.Text = "Success! Online Sync is now enabled."
+            Me.Invoke(Sub()
+                          HintLabel.ForeColor = Color.Green
+                          HintLabel.Text = "Success! Online Sync is now enabled."
 
-            ' After success the inputs stay locked and closing still returns DialogResult.Cancel.
-            CancelButton.Text = "CLOSE"
+                          ' After success the inputs stay locked and closing still returns DialogResult.Cancel.
+                          CancelButton.Text = "CLOSE"
+                      End Sub)
 
             AppState._status.Log("Connect To Online Sync - SUCCESS", "FORM", String.Empty)
 
         Else
-            HintLabel.ForeColor = Color.Red
-            HintLabel.Text = strResponse
+            Me.Invoke(Sub()
+                          HintLabel.ForeColor = Color.Red
+                          HintLabel.Text = strResponse
 
-            ConfirmButton.Enabled = True
-            PassField.Enabled = True
-            ConfirmPassField.Enabled = True
+                          ConfirmButton.Enabled = True
+                          PassField.Enabled = True
+                          ConfirmPassField.Enabled = True
+                      End Sub)
 
             AppState._status.Log("Connect To Online Sync - FAILED", "FORM", strResponse)
         End If

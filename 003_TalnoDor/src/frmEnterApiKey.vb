@@ -15,9 +15,6 @@ Public Class frmEnterApiKey
     End Sub
 
     Private Sub frmEnterApiKey_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ' Lets VK disable and relabel controls straight from its worker thread without WinForms
-        ' raising a cross-thread exception.
-        CheckForIllegalCrossThreadCalls = False
         ApiKeyTextBox.Text = My.Settings.OnlineSyncKey
 
         SetupForm()
@@ -69,10 +66,12 @@ Public Class frmEnterApiKey
 
         AppState._status.Log("Enter Api Key {VK}", "frmEnterApiKey", String.Empty)
 
-        btnConfirm.Enabled = False
-        HintLabel.Text = "Syncing..."
-        ApiKeyTextBox.Enabled = False
-        MaterialLabel1.Enabled = False
+        Me.Invoke(Sub()
+                      btnConfirm.Enabled = False
+                      HintLabel.Text = "Syncing..."
+                      ApiKeyTextBox.Enabled = False
+                      MaterialLabel1.Enabled = False
+                  End Sub)
 
         'Validate api key
         ReturnKey = TestAPIKey()
@@ -130,7 +129,7 @@ Public Class frmEnterApiKey
     End Sub
 
     Private Function TestAPIKey() As String
-        Dim url As String = "https://api.sync.example/sync/apicheck?apiKey=" & ApiKeyTextBox.Text
+        Dim url As String = "https://api.sync.example/sync/apicheck?apiKey=" & CStr(Me.Invoke(Function() ApiKeyTextBox.Text))
         Dim res As String = CryptoService.GetRequest(url, String.Empty)
 
         ' Only a response starting with {"Success counts as valid; any other text, an error

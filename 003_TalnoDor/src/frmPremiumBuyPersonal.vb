@@ -15,9 +15,6 @@ Public Class frmPremiumBuyPersonal
     End Sub
 
     Private Sub frmPremiumBuyPersonal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' ActivateTrial sets control properties from a worker thread; with this check on, those
-        ' calls throw InvalidOperationException when a debugger is attached.
-        Control.CheckForIllegalCrossThreadCalls = False 'not really best practice...
         'check theme and set colors
         Form_CheckThemeSetColors()
         'adds items to the website list
@@ -113,6 +110,8 @@ Public Class frmPremiumBuyPersonal
     Private Sub btnStartTrial()
         'hide the other payment button
         OtherPaymentButton.Visible = False
+        ' Disabled before the worker starts, so a quick second click cannot start another one.
+        ConfirmButton.Enabled = False
 
         ' The web service call runs off the UI thread so the dialog stays responsive while it
         ' waits.
@@ -126,13 +125,15 @@ Public Class frmPremiumBuyPersonal
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub ActivateTrial()
-        'check theme and set the hint color
-        MaterialForm_CheckTheme()
+        Me.Invoke(Sub()
+                      'check theme and set the hint color
+                      MaterialForm_CheckTheme()
 
-        'update interface
-        HintLabel.Text = "Activating the trial, please wait..."
-        ' Stops a second click from starting another activation while the first is pending.
-        ConfirmButton.Enabled = False
+                      'update interface
+                      HintLabel.Text = "Activating the trial, please wait..."
+                      ' Stops a second click from starting another activation while the first is pending.
+                      ConfirmButton.Enabled = False
+                  End Sub)
 
         'webservice call
         Dim strURL As String = "https://sync.vendor.example/ActivateTrial?SyncKey=" + My.Settings.OnlineSyncKey
@@ -141,16 +142,23 @@ Public Class frmPremiumBuyPersonal
 
         'analyze response
         If strResponse = "Success" Then
-            HintLabel.Text = "Congratulations, the trial is now activated!"
-            HintLabel.ForeColor = Color.Green
-            ConfirmButton.Visible = False
-            PlanSelector.Enabled = False
-            CancelButton.Text = "Close"
+            Me.Invoke(Sub()
+                          HintLabel.Text = "Congratulations, the trial is now activated!"
+                          HintLabel.ForeColor = Color.Green
+                          ConfirmButton.Visible = False
+                          PlanSelector.Enabled = False
+                          CancelButton.Text = "Close"
+                      End Sub)
             ' Public so the caller can tell whether activation succeeded.
             blnTrialActivated = True
         Else
-            HintLabel.Text = strResponse
-            HintLabel.ForeColor = Color.Red
+            ' Confirm and the other payment button come back, so the user can retry or pay.
+            Me.Invoke(Sub()
+                          HintLabel.Text = strResponse
+                          HintLabel.ForeColor = Color.Red
+                          ConfirmButton.Enabled = True
+                          OtherPaymentButton.Visible = True
+                      End Sub)
         End If
     End Sub
 

@@ -418,6 +418,26 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub ChangePasswordFormWorksWithTheCrossThreadCheckOn()
+        Dim name As String = OpenNew("old-pw")
+        AnswerAdvanced("15")
+        Using change As New frmChangeDBPassword
+            change.Show()
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                change.MaterialRaisedButton1.PerformClick()
+                change.txtPass.Text = "new-pw"
+                change.txtPassConfirm.Text = "new-pw"
+                change.btnConfirm.PerformClick()
+                WaitFor(Function() change.lblHint.Text = "Database successfully changed" AndAlso change.btnConfirm.Enabled)
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
+        End Using
+        Assert.Equal(Success, Load(name, "new-pw", 15))
+    End Sub
+
+    <Fact>
     Public Sub AdvancedParametersRefuseNonNumericIterations()
         Using advanced As New frmAdvancedEncryptionParams
             advanced.Show()
@@ -484,6 +504,29 @@ Public Class DatabaseTests
             delete.txtDBName.Text = name
             delete.btnDelete.PerformClick()
             WaitFor(Function() delete.DialogResult = DialogResult.OK)
+        End Using
+        Assert.False(File.Exists(PathHelper.GetNamedDataFile(name)))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteDatabaseWorksWithTheCrossThreadCheckOn()
+        Dim name As String = NewName()
+        DatabaseManager.CreateDatabase(name, "pw", AppConstants.LargeSalt, AppConstants.Salt, Rounds, False)
+        Using delete As New frmDeleteDB
+            delete.DBName = name
+            delete.Show()
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                delete.txtDBName.Text = name
+                delete.btnDelete.PerformClick()
+                WaitFor(Function() delete.IsDisposed)
+                ' The worker's last step runs after the close.
+                Threading.Thread.Sleep(200)
+                Application.DoEvents()
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
+            Assert.Equal(DialogResult.OK, delete.DialogResult)
         End Using
         Assert.False(File.Exists(PathHelper.GetNamedDataFile(name)))
     End Sub

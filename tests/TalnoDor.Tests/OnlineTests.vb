@@ -50,6 +50,23 @@ Public Class OnlineTests
     End Sub
 
     <Fact>
+    Public Sub ApiKeyIsSavedWithTheCrossThreadCheckOn()
+        Settings.Default.OnlineSyncKey = String.Empty
+        Using form As New frmEnterApiKey
+            form.Show()
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                form.ApiKeyTextBox.Text = "A1b2-C3d4"
+                form.btnConfirm.PerformClick()
+                WaitFor(Function() form.DialogResult = DialogResult.OK)
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
+        End Using
+        Assert.Equal("A1b2-C3d4", Settings.Default.OnlineSyncKey)
+    End Sub
+
+    <Fact>
     Public Sub WrongApiKeyIsRefused()
         Settings.Default.OnlineSyncKey = String.Empty
         Dim message As String = Nothing
@@ -100,6 +117,28 @@ Public Class OnlineTests
     End Sub
 
     <Fact>
+    Public Sub DeploymentAccountIsDeletedWithTheCrossThreadCheckOn()
+        Settings.Default.OnlineSyncKey = "delete-key-2"
+        Directory.CreateDirectory(StandIn.UserFolder("delete-key-2"))
+        ' The message box turns the check off as it loads, so it is turned on as the box is answered.
+        Dialogs.Answer(Sub(box)
+                           Control.CheckForIllegalCrossThreadCalls = True
+                           box.DialogResult = DialogResult.OK
+                       End Sub)
+        Using form As New frmDeploymentControl
+            form.Show()
+            Try
+                form.SyncButton.PerformClick()
+                WaitFor(Function() form.lblResetHint.ForeColor = Drawing.Color.Green OrElse form.lblResetHint.ForeColor = Drawing.Color.Red)
+                Assert.Equal("Your local account data has been successfully erased from our servers...", form.lblResetHint.Text)
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
+        End Using
+        Assert.False(Directory.Exists(StandIn.UserFolder("delete-key-2")))
+    End Sub
+
+    <Fact>
     Public Sub PremiumCodeIsRefusedAsUnpaid()
         Using form As New frmPremiumCodeActivation
             form.Show()
@@ -117,6 +156,22 @@ Public Class OnlineTests
             form.Show()
             form.ConfirmButton.PerformClick()
             WaitFor(Function() form.HintLabel.ForeColor = Drawing.Color.Red)
+            Assert.Equal("The trial cannot be activated: no licence can be issued.", form.HintLabel.Text)
+            Assert.False(form.blnTrialActivated)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TrialIsRefusedWithTheCrossThreadCheckOn()
+        Using form As New frmPremiumBuyPersonal
+            form.Show()
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                form.ConfirmButton.PerformClick()
+                WaitFor(Function() form.HintLabel.ForeColor = Drawing.Color.Red)
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
             Assert.Equal("The trial cannot be activated: no licence can be issued.", form.HintLabel.Text)
             Assert.False(form.blnTrialActivated)
         End Using
