@@ -1,6 +1,10 @@
 Public Class frmBackups
 
     Dim records As List(Of PasswordRecord) = Nothing
+    ''' <summary>
+    ''' The entry confirmed in SetAsLatestVersionOnline, set before RestoreToOnline starts.
+    ''' </summary>
+    Dim restoreEntryID As Integer
 
     Private Sub frmBackups_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Worker threads started below write to controls directly, so this turns off the
@@ -205,6 +209,7 @@ Public Class frmBackups
             Dim doWithThisPassword As String = DialogHelper.ShowInputDialog(Me, "Please confirm you wish to restore the database.", String.Empty, nT, ReturnValue)
 
             If ReturnValue = DialogResult.OK Then
+                restoreEntryID = mynumber
                 Dim BackupStarter As New Threading.Thread(AddressOf RestoreToOnline)
                 BackupStarter.TrySetApartmentState(Threading.ApartmentState.STA)
                 ' Start(Object) hands the confirmed text to RestoreToOnline's parameter.
@@ -221,9 +226,8 @@ Public Class frmBackups
         Me.RestoreToLocalToolStripMenuItem.Enabled = False
         Me.SetAsLatestVersionOnlineToolStripMenuItem.Enabled = False
         If PasswordExpected <> String.Empty Then
-            ' This reads the selection as it is when the thread runs, not the one held when the
-            ' dialog was confirmed.
-            Dim EntryID As Integer = CInt(lv1.SelectedItems(0).Text)
+            ' The entry selected when the dialog was confirmed, whatever is selected now.
+            Dim EntryID As Integer = restoreEntryID
             Dim passIWant As String = ReturnBackupValues(EntryID)
             Dim toSend As String = "username=" & My.Settings.OnlineSyncKey & "&databasename=" & PasswordExpected & "&data=" & passIWant & "&backup=" & DialogHelper.FormatDate(Now)
             Dim Response As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), toSend, "Aborting sync: Error contacting the online database.")

@@ -4,7 +4,6 @@ Imports System.IO
 
 Public Class frmImportPlugin
     Private Sub frmImportPlugin_Load(sender As Object, e As EventArgs) Handles Me.Load
-        CheckForIllegalCrossThreadCalls = False
         Call Theme()
     End Sub
     Private Sub Theme()
@@ -46,6 +45,7 @@ Public Class frmImportPlugin
 
     Private Sub Accept()
         If ImportCheckBox.Checked Then
+            ConfirmButton.Enabled = False
             Dim BfThr = New Thread(AddressOf DownloadMSI)
             BfThr.TrySetApartmentState(ApartmentState.STA)
             BfThr.Start()
@@ -58,22 +58,29 @@ Public Class frmImportPlugin
 
         AppState._status.Log("Article Sender Plugin", "File Download", String.Empty)
         Try
-            UpdateHintColor()
-            HintLabel.Text = "Please wait while the plugin downloads. This may take a minute or two depending on the connection..."
+            Me.Invoke(Sub()
+                          UpdateHintColor()
+                          HintLabel.Text = "Please wait while the plugin downloads. This may take a minute or two depending on the connection..."
+                      End Sub)
             Dim strurl As String = "http://files.telbeza.example/update/addons/SendArticle.msi"
             CryptoService.DownloadFile(strurl, PathHelper.GetDataFilePath())
 
             If File.Exists(PathHelper.GetDataFilePath()) Then
                 AppState._status.Log("File Downloaded successfully", "File Download", String.Empty)
 
-                Me.DialogResult = DialogResult.OK
-                Me.Close()
+                Me.Invoke(Sub()
+                              Me.DialogResult = DialogResult.OK
+                              Me.Close()
+                          End Sub)
             Else
                 Throw New Exception("Plugin File is missing")
             End If
         Catch exw As Exception
-            HintLabel.Text = exw.Message
-            HintLabel.ForeColor = Color.Red
+            Me.Invoke(Sub()
+                          HintLabel.Text = exw.Message
+                          HintLabel.ForeColor = Color.Red
+                          ConfirmButton.Enabled = True
+                      End Sub)
             AppState._status.Log("Article Sender Plugin", "File Download", exw.Message)
         End Try
     End Sub

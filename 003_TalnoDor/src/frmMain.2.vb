@@ -59,6 +59,7 @@ Partial Public Class frmMain
             _isInitialized = True
             AppState._status.Log(StringResolver.ResolveString(-1111928466), "Load", String.Empty)
         Catch ex As Exception
+            DialogHelper.ShowMessage(Me, ex.Message, StringResolver.ResolveString(-1111928551), True, Nothing)
             AppState._status.Log(StringResolver.ResolveString(-1111928551), "Load", ex.Message)
         End Try
     End Sub
@@ -118,6 +119,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ShowStatusMessage(status As String)
+        ' The sync worker raises this; BeginInvoke hands it to the UI thread without waiting on it.
+        If InvokeRequired Then
+            BeginInvoke(New DatabaseManager.StatusHandler(AddressOf ShowStatusMessage), status)
+            Return
+        End If
         If status.StartsWith("<b>") Then
             status = Mid(status, 4)
             LabelFive.Text = "FATAL ERROR HAS OCCURED!!!"

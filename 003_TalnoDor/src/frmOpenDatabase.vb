@@ -225,7 +225,7 @@ Public Class frmOpenDatabase
 
         'Clear hint text
         clrHintNormal()
-        HintLabel.Text = "Loading list.."
+        HintLabel.Text = String.Empty
     End Sub
 
     Private Sub loadDBListOnline()
@@ -300,13 +300,14 @@ Public Class frmOpenDatabase
     End Sub
 
     Private Sub rbLocal_CheckedChanged(sender As Object, e As EventArgs) Handles LocalRadioButton.CheckedChanged
-        If (Not fLoading) Then
+        ' A switch fires both handlers; only the one whose button became checked refreshes.
+        If (Not fLoading) And LocalRadioButton.Checked Then
             refreshTimer()
         End If
     End Sub
 
     Private Sub rbOnline_CheckedChanged(sender As Object, e As EventArgs) Handles OnlineRadioButton.CheckedChanged
-        If (Not fLoading) Then
+        If (Not fLoading) And OnlineRadioButton.Checked Then
             refreshTimer()
         End If
     End Sub

@@ -15,10 +15,6 @@ Public Class frmRecentlyDeleted
 
     Private Sub frmRecentlyDeleted_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
-        ' RestoreSelected runs on a worker thread and sets lblHint, MaterialFlatButton1 and reads
-        ' lv1 directly, so the cross-thread check is turned off here.
-        CheckForIllegalCrossThreadCalls = False
-
         SetFormTheme()
 
         PopulateLV()
@@ -59,11 +55,12 @@ Public Class frmRecentlyDeleted
 
         For Each pi As PasswordItem In DatabaseManager.GetItems().Items()
             If pi.DeletedItem Then
-                ' The first column holds InternalId because RestoreSelected passes each item's
-                ' Text to RestoreItem as the key.
-                Dim lvi As ListViewItem = lv1.Items.Add(pi.InternalId)
-                lvi.SubItems.Add(pi.Description)
-                lvi.SubItems.Add(CStr(pi.DateModified))
+                ' The Tag holds InternalId because RestoreSelected passes each item's Tag to
+                ' RestoreItem as the key.
+                Dim lvi As ListViewItem = lv1.Items.Add(pi.Description)
+                lvi.SubItems.Add(pi.UserName)
+                lvi.SubItems.Add(pi.SiteName)
+                lvi.Tag = pi.InternalId
             End If
         Next
         If lv1.Items.Count > 0 Then
@@ -93,6 +90,7 @@ Public Class frmRecentlyDeleted
     Private Sub StartRestore()
         If lv1.SelectedItems.Count > 0 Then
 
+            MaterialFlatButton1.Enabled = False
             Dim t As New System.Threading.Thread(AddressOf RestoreSelected)
             ' The apartment state must be set before Start; afterwards it cannot change.
             t.TrySetApartmentState(System.Threading.ApartmentState.STA)
@@ -105,14 +103,16 @@ Public Class frmRecentlyDeleted
     Private Sub RestoreSelected()
         AppState._status.Log(StringResolver.ResolveString(-1111943804), StringResolver.ResolveString(-1111943999), String.Empty)
 
-        lblHint.Text = "Restoring Passwords..."
+        Me.Invoke(Sub()
+                      lblHint.Text = "Restoring Passwords..."
 
-        MaterialFlatButton1.Enabled = False
+                      MaterialFlatButton1.Enabled = False
+                  End Sub)
 
         Dim x As String
 
-        For Each i As ListViewItem In lv1.SelectedItems
-            x = i.Text
+        For Each i As ListViewItem In CType(Me.Invoke(Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
+            x = CStr(i.Tag)
             DatabaseManager.RestoreItem(x)
             mRestoredCount = mRestoredCount + 1
         Next
@@ -132,7 +132,7 @@ Public Class frmRecentlyDeleted
 
         AppState._status.Log(StringResolver.ResolveString(-1111943871), StringResolver.ResolveString(-1111943999), CStr(mRestoredCount))
 
-        MaterialFlatButton1.Enabled = True
+        Me.Invoke(Sub() MaterialFlatButton1.Enabled = True)
     End Sub
 
     Private Sub ShowRestoredSplash()

@@ -5,9 +5,6 @@ Public Class frmUpdate
         InitializeComponent()
     End Sub
     Private Sub FormLoad() Handles Me.Load
-        ' StartUpdate runs on a worker thread and sets control properties directly; this turns off
-        ' the check that would otherwise throw on those calls.
-        Form.CheckForIllegalCrossThreadCalls = False
         SetIcon_Click()
         AppState._status.Log("Fereshta e update u hap", StringResolver.ResolveString(-1111925025), String.Empty)
     End Sub
@@ -59,10 +56,12 @@ Public Class frmUpdate
     ''' </summary>
     Private Sub StartUpdate()
         AppState._status.Log("Filloi procedura e perditesimit.", StringResolver.ResolveString(-1111925025), String.Empty)
-        btnUpdate.Enabled = False
-        btnCancel.Enabled = False
-        ChangeLabelColor()
-        lblHint.Text = "Duke u lidhur me serverin..."
+        Me.Invoke(Sub()
+                      btnUpdate.Enabled = False
+                      btnCancel.Enabled = False
+                      ChangeLabelColor()
+                      lblHint.Text = "Duke u lidhur me serverin..."
+                  End Sub)
         If AppUpdater.CheckForUpdate() = True Then
             ' On success the End statement stops the whole process at once, so nothing after it
             ' runs.
@@ -70,18 +69,24 @@ Public Class frmUpdate
                 AppState._status.Log("Procedura e perditesimit u krye me sukses.", StringResolver.ResolveString(-1111925025), String.Empty)
                 End
             Else
-                lblHint.Text = AppUpdater.GetLastError
-                lblHint.ForeColor = Color.Red
+                Me.Invoke(Sub()
+                              lblHint.Text = AppUpdater.GetLastError
+                              lblHint.ForeColor = Color.Red
+                          End Sub)
                 AppState._status.Log(StringResolver.ResolveString(-1111941925), StringResolver.ResolveString(-1111925025), AppUpdater.GetLastError)
             End If
         Else
-            lblHint.Text = AppUpdater.GetLastError
-            lblHint.ForeColor = Color.Red
+            Me.Invoke(Sub()
+                          lblHint.Text = AppUpdater.GetLastError
+                          lblHint.ForeColor = Color.Red
+                      End Sub)
             AppState._status.Log(StringResolver.ResolveString(-1111941911), StringResolver.ResolveString(-1111925025), AppUpdater.GetLastError)
         End If
         ' Reached only when checking or launching fails, so the user can retry or skip.
-        btnCancel.Enabled = True
-        btnUpdate.Enabled = True
+        Me.Invoke(Sub()
+                      btnCancel.Enabled = True
+                      btnUpdate.Enabled = True
+                  End Sub)
     End Sub
 
 End Class

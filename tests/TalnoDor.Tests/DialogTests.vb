@@ -132,6 +132,21 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub UpdateWorkerLeavesTheControlsToTheWindowThread()
+        Using update As New frmUpdate
+            update.Show()
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                update.btnUpdate.PerformClick()
+                WaitFor(Function() update.lblHint.ForeColor = Color.Red AndAlso update.btnUpdate.Enabled)
+                Assert.Equal(AppUpdater.GetLastError(), update.lblHint.Text)
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UpdateSkipCloses()
         Dim update As New frmUpdate
         update.Show()
@@ -158,6 +173,22 @@ Public Class DialogTests
             WaitFor(Function() plugin.HintLabel.ForeColor = Color.Red)
             Assert.Equal("Plugin File is missing", plugin.HintLabel.Text)
             Assert.False(File.Exists(PathHelper.GetDataFilePath()))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PluginDownloadLeavesTheControlsToTheWindowThread()
+        Using plugin As New frmImportPlugin
+            plugin.Show()
+            plugin.ImportCheckBox.Checked = True
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                plugin.ConfirmButton.PerformClick()
+                WaitFor(Function() plugin.HintLabel.ForeColor = Color.Red)
+                Assert.Equal("Plugin File is missing", plugin.HintLabel.Text)
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
         End Using
     End Sub
 
