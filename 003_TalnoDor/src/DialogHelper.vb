@@ -36,6 +36,21 @@ Public NotInheritable Class DialogHelper
     End Sub
 
     ''' <summary>
+    ''' Runs a worker thread's control work on the form's own thread. Once the user has closed the
+    ''' form its window is gone, Invoke would throw, and the work runs on the worker as before.
+    ''' </summary>
+    Public Shared Sub OnFormThread(ByVal form As Form, ByVal work As Action)
+        If form.IsHandleCreated AndAlso form.InvokeRequired Then form.Invoke(work) Else work()
+    End Sub
+
+    ''' <summary>
+    ''' Reads a control value on the form's own thread, as OnFormThread does its work.
+    ''' </summary>
+    Public Shared Function OnFormThread(Of T)(ByVal form As Form, ByVal work As Func(Of T)) As T
+        Return If(form.IsHandleCreated AndAlso form.InvokeRequired, CType(form.Invoke(work), T), work())
+    End Function
+
+    ''' <summary>
     ''' Formats a date as text, by default as yyyy-MM-dd HH:mm:ss.
     ''' </summary>
     Public Shared Function FormatDate(ByVal value As Date, Optional ByVal format As String = "yyyy-MM-dd HH:mm:ss") As String

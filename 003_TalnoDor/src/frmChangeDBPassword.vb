@@ -100,14 +100,14 @@ Public Class frmChangeDBPassword
         ' there into locals.
         Dim pass As String = String.Empty
         Dim passConfirm As String = String.Empty
-        Me.Invoke(Sub()
-                      btnConfirm.Enabled = False
+        DialogHelper.OnFormThread(Me, Sub()
+                                          btnConfirm.Enabled = False
 
-                      lblHint.Text = "Working..."
-                      ChangeHintLabel()
-                      pass = txtPass.Text
-                      passConfirm = txtPassConfirm.Text
-                  End Sub)
+                                          lblHint.Text = "Working..."
+                                          ChangeHintLabel()
+                                          pass = txtPass.Text
+                                          passConfirm = txtPassConfirm.Text
+                                      End Sub)
 
         ' The empty check comes first, so two empty fields report "Enter a password", not a match.
         If pass <> String.Empty Then
@@ -117,41 +117,41 @@ Public Class frmChangeDBPassword
                 ' Only this exact string means success; any other return is shown to the user as
                 ' the error text.
                 If result = StringResolver.ResolveString(-1111924432) Then
-                    Me.Invoke(Sub()
-                                  lblHint.Text = "Database successfully changed"
-                                  lblHint.ForeColor = Color.Green
-                                  btnConfirm.Visible = False
-                                  btnCancel.Text = "CLOSE"
-                              End Sub)
+                    DialogHelper.OnFormThread(Me, Sub()
+                                                      lblHint.Text = "Database successfully changed"
+                                                      lblHint.ForeColor = Color.Green
+                                                      btnConfirm.Visible = False
+                                                      btnCancel.Text = "CLOSE"
+                                                  End Sub)
 
                     AppState._status.Log("Database password successfully changed", StringResolver.ResolveString(-1111920720), String.Empty)
 
                 Else
-                    Me.Invoke(Sub()
-                                  lblHint.Text = result
-                                  lblHint.ForeColor = Color.Red
-                              End Sub)
+                    DialogHelper.OnFormThread(Me, Sub()
+                                                      lblHint.Text = result
+                                                      lblHint.ForeColor = Color.Red
+                                                  End Sub)
 
                     AppState._status.Log(StringResolver.ResolveString(-1111921275), StringResolver.ResolveString(-1111920720), result)
                 End If
             Else
-                Me.Invoke(Sub()
-                              lblHint.Text = "Passwords do not match!"
-                              lblHint.ForeColor = Color.Red
-                          End Sub)
+                DialogHelper.OnFormThread(Me, Sub()
+                                                  lblHint.Text = "Passwords do not match!"
+                                                  lblHint.ForeColor = Color.Red
+                                              End Sub)
 
                 AppState._status.Log(StringResolver.ResolveString(-1111921275), StringResolver.ResolveString(-1111920720), StringResolver.ResolveString(-1111921339))
             End If
         Else
-            Me.Invoke(Sub()
-                          lblHint.Text = "Enter a password"
-                          lblHint.ForeColor = Color.Red
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              lblHint.Text = "Enter a password"
+                                              lblHint.ForeColor = Color.Red
+                                          End Sub)
 
             AppState._status.Log(StringResolver.ResolveString(-1111921275), StringResolver.ResolveString(-1111920720), StringResolver.ResolveString(-1111921398))
         End If
 
-        Me.Invoke(Sub() btnConfirm.Enabled = True)
+        DialogHelper.OnFormThread(Me, Sub() btnConfirm.Enabled = True)
     End Sub
 #End Region
 

@@ -90,19 +90,18 @@ Public Class frmDeleteDB
             Dim File As String = PathHelper.GetNamedDataFile(DBName)
 
             IO.File.Delete(File)
-            Me.Invoke(Sub()
-                          Me.DialogResult = DialogResult.OK
-                          Me.Close()
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              Me.DialogResult = DialogResult.OK
+                                              Me.Close()
+                                          End Sub)
         Catch ex As Exception
-            Me.Invoke(Sub()
-                          lblHint.Text = "An error has occured deleting this database: " & ex.Message
-                          lblHint.ForeColor = Color.Red
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              lblHint.Text = "An error has occured deleting this database: " & ex.Message
+                                              lblHint.ForeColor = Color.Red
+                                          End Sub)
         End Try
-        ' Reached after an online failure or a caught exception, so the user can retry. After a
-        ' success the form is closed, its handle gone, and Invoke would throw.
-        If Me.DialogResult <> DialogResult.OK Then Me.Invoke(Sub() btnDelete.Enabled = True)
+        ' Reached after success, online failure or a caught exception, so the user can retry.
+        DialogHelper.OnFormThread(Me, Sub() btnDelete.Enabled = True)
 
     End Sub
 
@@ -118,15 +117,15 @@ Public Class frmDeleteDB
                 File.Delete(LocalFile)
             End If
 
-            Me.Invoke(Sub()
-                          DialogResult = Windows.Forms.DialogResult.OK
-                          Close()
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              DialogResult = Windows.Forms.DialogResult.OK
+                                              Close()
+                                          End Sub)
         Else
-            Me.Invoke(Sub()
-                          lblHint.Text = Result
-                          lblHint.ForeColor = Color.Red
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              lblHint.Text = Result
+                                              lblHint.ForeColor = Color.Red
+                                          End Sub)
         End If
 
     End Sub

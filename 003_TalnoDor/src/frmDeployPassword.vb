@@ -87,7 +87,7 @@ Public Class frmDeployPassword
 
         AppState._status.Log(My.Resources.Validating, My.Resources.Dev, String.Empty)
 
-        Dim validOry As String = DeployedPasswordStore.BuildSyncUrl(CStr(Me.Invoke(Function() RecipientTextBox.Text)))
+        Dim validOry As String = DeployedPasswordStore.BuildSyncUrl(CStr(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text)))
 
         ' Only a result starting with the Lock resource counts as valid. Any other text is treated
         ' as an error message and shown to the user.
@@ -97,24 +97,24 @@ Public Class frmDeployPassword
             ' what UploadPassword receives at deploy time.
             pwBase64 = validOry.Substring(3)
 
-            Me.Invoke(Sub()
-                          'Enable the edit and deploy buttons
-                          EditButton.Enabled = True
-                          DeployButton.Enabled = True
+            DialogHelper.OnFormThread(Me, Sub()
+                                              'Enable the edit and deploy buttons
+                                              EditButton.Enabled = True
+                                              DeployButton.Enabled = True
 
-                          ValidateButton.Text = My.Resources.CreateNew
-                          ValidationLabel.Text = My.Resources.PasswordString & RecipientTextBox.Text
-                          ValidateButton.Enabled = True
+                                              ValidateButton.Text = My.Resources.CreateNew
+                                              ValidationLabel.Text = My.Resources.PasswordString & RecipientTextBox.Text
+                                              ValidateButton.Enabled = True
 
-                          'Set font to green
-                          ValidationLabel.ForeColor = Color.Green
+                                              'Set font to green
+                                              ValidationLabel.ForeColor = Color.Green
 
-                          ' The hint turns green here only if the record form already has a
-                          ' description, meaning details were entered before this validation.
-                          If newfrmPasswordRecord.TxtDescription.Text <> String.Empty Then
-                              EditHintLabel.ForeColor = Color.Green
-                          End If
-                      End Sub)
+                                              ' The hint turns green here only if the record form already has a
+                                              ' description, meaning details were entered before this validation.
+                                              If newfrmPasswordRecord.TxtDescription.Text <> String.Empty Then
+                                                  EditHintLabel.ForeColor = Color.Green
+                                              End If
+                                          End Sub)
 
             AppState._status.Log(My.Resources.ValidPWString, My.Resources.Dev, String.Empty)
         Else
@@ -183,30 +183,30 @@ Public Class frmDeployPassword
 
         'Create temp password item
         Dim ItemTemp As New PasswordItem
-        Me.Invoke(Sub()
-                      ItemTemp.DateAdded(Now)
-                      ItemTemp.DateModified(Now)
-                      ItemTemp.Description(newfrmPasswordRecord.TxtDescription.Text)
-                      ItemTemp.Email(newfrmPasswordRecord.TxtEmail.Text)
-                      ItemTemp.InternalId("Password Information")
-                      ItemTemp.Password(newfrmPasswordRecord.TxtPassword.Text)
-                      ItemTemp.SiteName(newfrmPasswordRecord.TxtUrl.Text)
-                      ItemTemp.UserName(newfrmPasswordRecord.TxtUsername.Text)
-                      ItemTemp.Notes = newfrmPasswordRecord.TxtNotes.Text
-                      ItemTemp.DeletedItem = False
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          ItemTemp.DateAdded(Now)
+                                          ItemTemp.DateModified(Now)
+                                          ItemTemp.Description(newfrmPasswordRecord.TxtDescription.Text)
+                                          ItemTemp.Email(newfrmPasswordRecord.TxtEmail.Text)
+                                          ItemTemp.InternalId("Password Information")
+                                          ItemTemp.Password(newfrmPasswordRecord.TxtPassword.Text)
+                                          ItemTemp.SiteName(newfrmPasswordRecord.TxtUrl.Text)
+                                          ItemTemp.UserName(newfrmPasswordRecord.TxtUsername.Text)
+                                          ItemTemp.Notes = newfrmPasswordRecord.TxtNotes.Text
+                                          ItemTemp.DeletedItem = False
+                                      End Sub)
 
         'Attempt to deploy to the server
-        Dim deployVerf As String = DeployedPasswordStore.UploadPassword(CStr(Me.Invoke(Function() RecipientTextBox.Text)), pwBase64, ItemTemp)
+        Dim deployVerf As String = DeployedPasswordStore.UploadPassword(CStr(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text)), pwBase64, ItemTemp)
 
         ' Only an exact match with DeloySuccess is a success. Any other returned string is shown
         ' as the error.
         If deployVerf = My.Resources.DeloySuccess Then
             'Set Deployment Status 
-            Me.Invoke(Sub()
-                          Me.DeployStatusLabel.Text = "Password Deployed Successfully."
-                          Me.DeployStatusLabel.ForeColor = Color.Green
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              Me.DeployStatusLabel.Text = "Password Deployed Successfully."
+                                              Me.DeployStatusLabel.ForeColor = Color.Green
+                                          End Sub)
             AppState._status.Log(My.Resources.PasswordDeployed, My.Resources.Dev, String.Empty)
         Else
             'Set error message

@@ -43,7 +43,7 @@ Public Class frmDeploymentControl
         AppState._status.Log("#Import Password/Config files", "Info", String.Empty)
         DeployedPasswordStore.SyncDeployedPasswords()
         ' The label is set on the UI thread.
-        Me.Invoke(Sub() RedrawPasswordCount())
+        DialogHelper.OnFormThread(Me, Sub() RedrawPasswordCount())
         AppState._status.Log("#Completed Import Password/Config files", "Info", String.Empty)
     End Sub
 
@@ -92,10 +92,10 @@ Public Class frmDeploymentControl
         ' shown to the user.
         If Response = "NONE" Then
             'Set success label
-            Me.Invoke(Sub()
-                          lblResetHint.Text = "Your local account data has been successfully erased from our servers..."
-                          lblResetHint.ForeColor = Drawing.Color.Green
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              lblResetHint.Text = "Your local account data has been successfully erased from our servers..."
+                                              lblResetHint.ForeColor = Drawing.Color.Green
+                                          End Sub)
             AppState._status.Log("#Deleted local client data", "Info", String.Empty)
         Else
             'Set fail label.
@@ -110,11 +110,11 @@ Public Class frmDeploymentControl
 
             ' The button is re-enabled only on failure. After a successful erase it stays
             ' disabled.
-            Me.Invoke(Sub()
-                          SyncButton.Enabled = True
-                          lblResetHint.Text = "ERROR: Problem deleting local account data..."
-                          lblResetHint.ForeColor = Drawing.Color.Red
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              SyncButton.Enabled = True
+                                              lblResetHint.Text = "ERROR: Problem deleting local account data..."
+                                              lblResetHint.ForeColor = Drawing.Color.Red
+                                          End Sub)
             AppState._status.Log("#Account Deletion Err: ", "Info", Response)
         End If
 

@@ -85,11 +85,11 @@ Public Class frmEnableDeployment
         AppState._status.Log("Connect To Online Sync", "FORM", String.Empty)
 
         Dim pass As String = String.Empty
-        Me.Invoke(Sub()
-                      DialogHelper.ClearValidationMsg(HintLabel)
-                      HintLabel.Text = "Connecting..."
-                      pass = PassField.Text
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          DialogHelper.ClearValidationMsg(HintLabel)
+                                          HintLabel.Text = "Connecting..."
+                                          pass = PassField.Text
+                                      End Sub)
 
         ' Each attempt generates a fresh key pair, so a retry after failure registers different
         ' keys.
@@ -116,25 +116,25 @@ Public Class frmEnableDeployment
 
         'Reset form after response
         If strResponse = "Success" Then
-            Me.Invoke(Sub()
-                          HintLabel.ForeColor = Color.Green
-                          HintLabel.Text = "Success! Online Sync is now enabled."
+            DialogHelper.OnFormThread(Me, Sub()
+                                              HintLabel.ForeColor = Color.Green
+                                              HintLabel.Text = "Success! Online Sync is now enabled."
 
-                          ' After success the inputs stay locked and closing still returns DialogResult.Cancel.
-                          CancelButton.Text = "CLOSE"
-                      End Sub)
+                                              ' After success the inputs stay locked and closing still returns DialogResult.Cancel.
+                                              CancelButton.Text = "CLOSE"
+                                          End Sub)
 
             AppState._status.Log("Connect To Online Sync - SUCCESS", "FORM", String.Empty)
 
         Else
-            Me.Invoke(Sub()
-                          HintLabel.ForeColor = Color.Red
-                          HintLabel.Text = strResponse
+            DialogHelper.OnFormThread(Me, Sub()
+                                              HintLabel.ForeColor = Color.Red
+                                              HintLabel.Text = strResponse
 
-                          ConfirmButton.Enabled = True
-                          PassField.Enabled = True
-                          ConfirmPassField.Enabled = True
-                      End Sub)
+                                              ConfirmButton.Enabled = True
+                                              PassField.Enabled = True
+                                              ConfirmPassField.Enabled = True
+                                          End Sub)
 
             AppState._status.Log("Connect To Online Sync - FAILED", "FORM", strResponse)
         End If

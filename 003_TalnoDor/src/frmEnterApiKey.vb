@@ -66,12 +66,12 @@ Public Class frmEnterApiKey
 
         AppState._status.Log("Enter Api Key {VK}", "frmEnterApiKey", String.Empty)
 
-        Me.Invoke(Sub()
-                      btnConfirm.Enabled = False
-                      HintLabel.Text = "Syncing..."
-                      ApiKeyTextBox.Enabled = False
-                      MaterialLabel1.Enabled = False
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          btnConfirm.Enabled = False
+                                          HintLabel.Text = "Syncing..."
+                                          ApiKeyTextBox.Enabled = False
+                                          MaterialLabel1.Enabled = False
+                                      End Sub)
 
         'Validate api key
         ReturnKey = TestAPIKey()
@@ -129,7 +129,7 @@ Public Class frmEnterApiKey
     End Sub
 
     Private Function TestAPIKey() As String
-        Dim url As String = "https://api.sync.example/sync/apicheck?apiKey=" & CStr(Me.Invoke(Function() ApiKeyTextBox.Text))
+        Dim url As String = "https://api.sync.example/sync/apicheck?apiKey=" & CStr(DialogHelper.OnFormThread(Me, Function() ApiKeyTextBox.Text))
         Dim res As String = CryptoService.GetRequest(url, String.Empty)
 
         ' Only a response starting with {"Success counts as valid; any other text, an error

@@ -58,29 +58,29 @@ Public Class frmImportPlugin
 
         AppState._status.Log("Article Sender Plugin", "File Download", String.Empty)
         Try
-            Me.Invoke(Sub()
-                          UpdateHintColor()
-                          HintLabel.Text = "Please wait while the plugin downloads. This may take a minute or two depending on the connection..."
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              UpdateHintColor()
+                                              HintLabel.Text = "Please wait while the plugin downloads. This may take a minute or two depending on the connection..."
+                                          End Sub)
             Dim strurl As String = "http://files.telbeza.example/update/addons/SendArticle.msi"
             CryptoService.DownloadFile(strurl, PathHelper.GetDataFilePath())
 
             If File.Exists(PathHelper.GetDataFilePath()) Then
                 AppState._status.Log("File Downloaded successfully", "File Download", String.Empty)
 
-                Me.Invoke(Sub()
-                              Me.DialogResult = DialogResult.OK
-                              Me.Close()
-                          End Sub)
+                DialogHelper.OnFormThread(Me, Sub()
+                                                  Me.DialogResult = DialogResult.OK
+                                                  Me.Close()
+                                              End Sub)
             Else
                 Throw New Exception("Plugin File is missing")
             End If
         Catch exw As Exception
-            Me.Invoke(Sub()
-                          HintLabel.Text = exw.Message
-                          HintLabel.ForeColor = Color.Red
-                          ConfirmButton.Enabled = True
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              HintLabel.Text = exw.Message
+                                              HintLabel.ForeColor = Color.Red
+                                              ConfirmButton.Enabled = True
+                                          End Sub)
             AppState._status.Log("Article Sender Plugin", "File Download", exw.Message)
         End Try
     End Sub

@@ -125,15 +125,15 @@ Public Class frmPremiumBuyPersonal
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub ActivateTrial()
-        Me.Invoke(Sub()
-                      'check theme and set the hint color
-                      MaterialForm_CheckTheme()
+        DialogHelper.OnFormThread(Me, Sub()
+                                          'check theme and set the hint color
+                                          MaterialForm_CheckTheme()
 
-                      'update interface
-                      HintLabel.Text = "Activating the trial, please wait..."
-                      ' Stops a second click from starting another activation while the first is pending.
-                      ConfirmButton.Enabled = False
-                  End Sub)
+                                          'update interface
+                                          HintLabel.Text = "Activating the trial, please wait..."
+                                          ' Stops a second click from starting another activation while the first is pending.
+                                          ConfirmButton.Enabled = False
+                                      End Sub)
 
         'webservice call
         Dim strURL As String = "https://sync.vendor.example/ActivateTrial?SyncKey=" + My.Settings.OnlineSyncKey
@@ -142,23 +142,23 @@ Public Class frmPremiumBuyPersonal
 
         'analyze response
         If strResponse = "Success" Then
-            Me.Invoke(Sub()
-                          HintLabel.Text = "Congratulations, the trial is now activated!"
-                          HintLabel.ForeColor = Color.Green
-                          ConfirmButton.Visible = False
-                          PlanSelector.Enabled = False
-                          CancelButton.Text = "Close"
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              HintLabel.Text = "Congratulations, the trial is now activated!"
+                                              HintLabel.ForeColor = Color.Green
+                                              ConfirmButton.Visible = False
+                                              PlanSelector.Enabled = False
+                                              CancelButton.Text = "Close"
+                                          End Sub)
             ' Public so the caller can tell whether activation succeeded.
             blnTrialActivated = True
         Else
             ' Confirm and the other payment button come back, so the user can retry or pay.
-            Me.Invoke(Sub()
-                          HintLabel.Text = strResponse
-                          HintLabel.ForeColor = Color.Red
-                          ConfirmButton.Enabled = True
-                          OtherPaymentButton.Visible = True
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              HintLabel.Text = strResponse
+                                              HintLabel.ForeColor = Color.Red
+                                              ConfirmButton.Enabled = True
+                                              OtherPaymentButton.Visible = True
+                                          End Sub)
         End If
     End Sub
 

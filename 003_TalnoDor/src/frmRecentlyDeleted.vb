@@ -103,15 +103,15 @@ Public Class frmRecentlyDeleted
     Private Sub RestoreSelected()
         AppState._status.Log(StringResolver.ResolveString(-1111943804), StringResolver.ResolveString(-1111943999), String.Empty)
 
-        Me.Invoke(Sub()
-                      lblHint.Text = "Restoring Passwords..."
+        DialogHelper.OnFormThread(Me, Sub()
+                                          lblHint.Text = "Restoring Passwords..."
 
-                      MaterialFlatButton1.Enabled = False
-                  End Sub)
+                                          MaterialFlatButton1.Enabled = False
+                                      End Sub)
 
         Dim x As String
 
-        For Each i As ListViewItem In CType(Me.Invoke(Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
+        For Each i As ListViewItem In CType(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
             x = CStr(i.Tag)
             DatabaseManager.RestoreItem(x)
             mRestoredCount = mRestoredCount + 1
@@ -132,7 +132,7 @@ Public Class frmRecentlyDeleted
 
         AppState._status.Log(StringResolver.ResolveString(-1111943871), StringResolver.ResolveString(-1111943999), CStr(mRestoredCount))
 
-        Me.Invoke(Sub() MaterialFlatButton1.Enabled = True)
+        DialogHelper.OnFormThread(Me, Sub() MaterialFlatButton1.Enabled = True)
     End Sub
 
     Private Sub ShowRestoredSplash()

@@ -56,12 +56,12 @@ Public Class frmUpdate
     ''' </summary>
     Private Sub StartUpdate()
         AppState._status.Log("Filloi procedura e perditesimit.", StringResolver.ResolveString(-1111925025), String.Empty)
-        Me.Invoke(Sub()
-                      btnUpdate.Enabled = False
-                      btnCancel.Enabled = False
-                      ChangeLabelColor()
-                      lblHint.Text = "Duke u lidhur me serverin..."
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          btnUpdate.Enabled = False
+                                          btnCancel.Enabled = False
+                                          ChangeLabelColor()
+                                          lblHint.Text = "Duke u lidhur me serverin..."
+                                      End Sub)
         If AppUpdater.CheckForUpdate() = True Then
             ' On success the End statement stops the whole process at once, so nothing after it
             ' runs.
@@ -69,24 +69,24 @@ Public Class frmUpdate
                 AppState._status.Log("Procedura e perditesimit u krye me sukses.", StringResolver.ResolveString(-1111925025), String.Empty)
                 End
             Else
-                Me.Invoke(Sub()
-                              lblHint.Text = AppUpdater.GetLastError
-                              lblHint.ForeColor = Color.Red
-                          End Sub)
+                DialogHelper.OnFormThread(Me, Sub()
+                                                  lblHint.Text = AppUpdater.GetLastError
+                                                  lblHint.ForeColor = Color.Red
+                                              End Sub)
                 AppState._status.Log(StringResolver.ResolveString(-1111941925), StringResolver.ResolveString(-1111925025), AppUpdater.GetLastError)
             End If
         Else
-            Me.Invoke(Sub()
-                          lblHint.Text = AppUpdater.GetLastError
-                          lblHint.ForeColor = Color.Red
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              lblHint.Text = AppUpdater.GetLastError
+                                              lblHint.ForeColor = Color.Red
+                                          End Sub)
             AppState._status.Log(StringResolver.ResolveString(-1111941911), StringResolver.ResolveString(-1111925025), AppUpdater.GetLastError)
         End If
         ' Reached only when checking or launching fails, so the user can retry or skip.
-        Me.Invoke(Sub()
-                      btnCancel.Enabled = True
-                      btnUpdate.Enabled = True
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          btnCancel.Enabled = True
+                                          btnUpdate.Enabled = True
+                                      End Sub)
     End Sub
 
 End Class
