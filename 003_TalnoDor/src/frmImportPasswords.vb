@@ -23,10 +23,6 @@ Public Class frmImportPasswords
 
     End Sub
     Private Sub frmImportPasswords_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        ' Both worker threads write to the label and buttons directly, so the cross-thread check
-        ' is switched off for the whole form.
-        CheckForIllegalCrossThreadCalls = False
-
         InitFrm()
     End Sub
     Private Sub InitFrm()
@@ -67,8 +63,11 @@ Public Class frmImportPasswords
     Private Sub GetDataFromLifter()
         AppState._status.Log("frmImportPasswords - GetDataFromLifter - START", "GetDataFromLifter", String.Empty)
 
-        lblHint.Text = "Obtaining Passwords from You-Locked File" & vbNewLine & "Please Wait"
-        CheckSkinTheme()
+        ' Runs on the worker thread: the controls are changed on the UI thread through Invoke.
+        Me.Invoke(Sub()
+                      lblHint.Text = "Obtaining Passwords from You-Locked File" & vbNewLine & "Please Wait"
+                      CheckSkinTheme()
+                  End Sub)
 
         Try
             _ReturnedDataTable = _LifterData.GetAccountData()
@@ -77,16 +76,18 @@ Public Class frmImportPasswords
             AppState._status.Log("frmImportPasswords - GetDataFromLifter - END", "GetDataFromLifter", String.Empty)
 
         Catch ex As Exception
-            lblHint.Text = "Failed to Obtain Passwords from You-Locked File." & vbNewLine & "Do you have Lifter installed?"
-            lblHint.ForeColor = Color.Red
-            btnConfirm.Enabled = False
+            Me.Invoke(Sub()
+                          lblHint.Text = "Failed to Obtain Passwords from You-Locked File." & vbNewLine & "Do you have Lifter installed?"
+                          lblHint.ForeColor = Color.Red
+                          btnConfirm.Enabled = False
+                      End Sub)
 
             AppState._status.Log("frmImportPasswords - GetDataFromLifter - FAILED", "GetDataFromLifter", ex.Message)
         End Try
 
-        ' Raised on the worker thread even after a failure; the handler sees _ReturnedDataTable
-        ' still Nothing when GetAccountData threw.
-        RaiseEvent ProcessFinished()
+        ' Raised on the UI thread even after a failure; the handler sees _ReturnedDataTable still
+        ' Nothing when GetAccountData threw.
+        Me.Invoke(Sub() RaiseEvent ProcessFinished())
     End Sub
     ''' <summary>
     ''' Distinct account names in first-seen order, e.g. A, B, A gives A, B.
@@ -158,11 +159,14 @@ Public Class frmImportPasswords
     Private Sub ProcessImport()
         AppState._status.Log("frmImportPasswords - ProcessImport - START", "GetDataFromLifter", String.Empty)
 
-        lblHint.Text = "Importing Passwords" & vbNewLine & "Please Wait"
+        ' Runs on the worker thread: the controls are changed on the UI thread through Invoke.
+        Me.Invoke(Sub()
+                      lblHint.Text = "Importing Passwords" & vbNewLine & "Please Wait"
 
-        ' Disabled first so the import cannot be started twice or cancelled halfway.
-        btnConfirm.Enabled = False
-        btnCancel.Enabled = False
+                      ' Disabled first so the import cannot be started twice or cancelled halfway.
+                      btnConfirm.Enabled = False
+                      btnCancel.Enabled = False
+                  End Sub)
 
         ImportedPasswordsCount = 0
 
@@ -186,9 +190,11 @@ Public Class frmImportPasswords
 
         AppState._status.Log("frmImportPasswords - ProcessImport - END", "GetDataFromLifter", CStr(ImportedPasswordsCount))
 
-        DialogResult = Windows.Forms.DialogResult.OK
+        Me.Invoke(Sub()
+                      DialogResult = Windows.Forms.DialogResult.OK
 
-        Me.Close()
+                      Me.Close()
+                  End Sub)
     End Sub
     Private Sub ShowConfirmationDialog()
         ' Zero and one both take the singular wording, e.g. "1 Password Imported".

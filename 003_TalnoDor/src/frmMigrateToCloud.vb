@@ -6,10 +6,6 @@ Public Class frmMigrateToCloud
 
     Private Sub frmMigrateToCloud_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        ' MigrateDatabase sets control properties from a worker thread; turning this off keeps
-        ' those calls from throwing under the debugger.
-        Control.CheckForIllegalCrossThreadCalls = False
-
         SetTheme()
 
         LoadDatabases()
@@ -92,6 +88,8 @@ Public Class frmMigrateToCloud
 
         End If
 
+        ' Disabled before the thread starts so a quick second click cannot start another upload.
+        Me.ConfirmButton.Enabled = False
         backgroundThread = New Threading.Thread(AddressOf MigrateDatabase)
         ' The apartment state must be set before Start to take effect.
         backgroundThread.TrySetApartmentState(Threading.ApartmentState.STA)
@@ -104,23 +102,39 @@ Public Class frmMigrateToCloud
         AppState._status.Log("begin", "MigrateDatabase", String.Empty)
 
         ' Disabled while the upload runs so a second click cannot start another thread; every
-        ' failure branch re-enables it.
-        Me.ConfirmButton.Enabled = False
-        Me.HintLabel.Text = "Migrating..."
+        ' failure branch re-enables it. Controls are changed on the UI thread.
+        Me.Invoke(Sub()
+                      Me.ConfirmButton.Enabled = False
+                      Me.HintLabel.Text = "Migrating..."
 
-        ' Resets the hint colour that an earlier failure left red.
-        SetThemeColors()
+                      ' Resets the hint colour that an earlier failure left red.
+                      SetThemeColors()
+                  End Sub)
 
-        If Me.DatabasesComboBox.SelectedIndex >= 0 Then
+        If CInt(Me.Invoke(Function() Me.DatabasesComboBox.SelectedIndex)) >= 0 Then
 
-            If Me.NameField.Text <> String.Empty Then
+            Dim dbName As String = CStr(Me.Invoke(Function() Me.NameField.Text))
+            If dbName <> String.Empty Then
 
-                Dim dbFile As String = Me.DatabasesComboBox.Items(Me.DatabasesComboBox.SelectedIndex)
+                Dim dbFile As String = CStr(Me.Invoke(Function() Me.DatabasesComboBox.Items(Me.DatabasesComboBox.SelectedIndex)))
                 Dim dbFullPath As String = PathHelper.GetNamedDataFile(dbFile)
 
-                Dim encryptedDatabaseString As String = File.ReadAllText(dbFullPath)
+                ' A file that cannot be read is shown as the error, as a failed upload is.
+                Dim encryptedDatabaseString As String
+                Try
+                    encryptedDatabaseString = File.ReadAllText(dbFullPath)
+                Catch ex As Exception
+                    Me.Invoke(Sub()
+                                  Me.ConfirmButton.Enabled = True
+                                  Me.HintLabel.ForeColor = Color.Red
+                                  Me.HintLabel.Text = ex.Message
+                              End Sub)
 
-                Dim params As String = "a=create_database&user_key=" & My.Settings.OnlineSyncKey & "&db_name=" & Me.NameField.Text & "&contents=" & encryptedDatabaseString & "&last_modified=" & DialogHelper.FormatDate(Now)
+                    AppState._status.Log("Confirmation error", "MigrateDatabase", ex.Message)
+                    Exit Sub
+                End Try
+
+                Dim params As String = "a=create_database&user_key=" & Net.WebUtility.UrlEncode(My.Settings.OnlineSyncKey) & "&db_name=" & Net.WebUtility.UrlEncode(dbName) & "&contents=" & Net.WebUtility.UrlEncode(encryptedDatabaseString) & "&last_modified=" & Net.WebUtility.UrlEncode(DialogHelper.FormatDate(Now))
                 Dim response As String = CryptoService.PostRequest("https://sync.example/api", params, "PasswordManager")
 
                 ' Success is recognised only by this exact reply; any other text is shown on the
@@ -128,35 +142,43 @@ Public Class frmMigrateToCloud
                 If response = "Database created." Then
 
                     ' With Confirm hidden, the form cannot start another upload after success.
-                    Me.ConfirmButton.Visible = False
-                    Me.HintLabel.Text = "Migrated!"
-                    Me.HintLabel.ForeColor = Color.Green
-                    Me.CancelButton.Text = "Finish"
+                    Me.Invoke(Sub()
+                                  Me.ConfirmButton.Visible = False
+                                  Me.HintLabel.Text = "Migrated!"
+                                  Me.HintLabel.ForeColor = Color.Green
+                                  Me.CancelButton.Text = "Finish"
+                              End Sub)
 
                     AppState._status.Log("Migrated", "MigrateDatabase", String.Empty)
 
                 Else
-                    Me.ConfirmButton.Enabled = True
-                    Me.HintLabel.ForeColor = Color.Red
-                    Me.HintLabel.Text = response
+                    Me.Invoke(Sub()
+                                  Me.ConfirmButton.Enabled = True
+                                  Me.HintLabel.ForeColor = Color.Red
+                                  Me.HintLabel.Text = response
+                              End Sub)
 
                     AppState._status.Log("Confirmation error", "MigrateDatabase", response)
 
                 End If
 
             Else
-                Me.ConfirmButton.Enabled = True
-                Me.HintLabel.ForeColor = Color.Red
-                Me.HintLabel.Text = "Please specify a name."
+                Me.Invoke(Sub()
+                              Me.ConfirmButton.Enabled = True
+                              Me.HintLabel.ForeColor = Color.Red
+                              Me.HintLabel.Text = "Please specify a name."
+                          End Sub)
 
                 AppState._status.Log("Confirmation error", "MigrateDatabase", "No name")
 
             End If
 
         Else
-            Me.ConfirmButton.Enabled = True
-            Me.HintLabel.ForeColor = Color.Red
-            Me.HintLabel.Text = "No database available to migrate."
+            Me.Invoke(Sub()
+                          Me.ConfirmButton.Enabled = True
+                          Me.HintLabel.ForeColor = Color.Red
+                          Me.HintLabel.Text = "No database available to migrate."
+                      End Sub)
 
             AppState._status.Log("Confirmation error", "MigrateDatabase", "No selection")
 

@@ -12,7 +12,6 @@ Public Class frmNewDatabase
     End Sub
 
     Private Sub frmNewDatabase_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
         SetupTheme()
         txtPass.UseSystemPasswordChar = True
         txtPassConfirm.UseSystemPasswordChar = True
@@ -83,51 +82,78 @@ Public Class frmNewDatabase
     End Sub
 
     ''' <summary>
-    ''' Runs on the worker thread and reads and writes controls directly. This depends on the
-    ''' cross-thread check being turned off in Load.
+    ''' Runs on the worker thread. The control values are read, and the controls changed, on the
+    ''' UI thread through Invoke.
     ''' </summary>
     Private Sub UpdateHintThreaded()
         AppState._status.Log(StringResolver.ResolveString(-1111933080), StringResolver.ResolveString(-1111932328), String.Empty)
 
+        Dim dbPath As String = String.Empty
+        Dim dbPass As String = String.Empty
+        Dim isLocal As Boolean = False
+        Dim isOnline As Boolean = False
+        Dim openAfter As Boolean = False
+        Me.Invoke(Sub()
+                      dbPath = txtPath.Text
+                      dbPass = txtPass.Text
+                      isLocal = rbLocal.Checked
+                      isOnline = rbOnline.Checked
+                      openAfter = MaterialCheckBox1.Checked
+                  End Sub)
+
         ' In VB, And binds tighter than Or, so this reads as (local and no local file) or (online
         ' and no sync file). An existing database of that name is never overwritten.
-        If rbLocal.Checked And Not File.Exists(PathHelper.GetNamedDataFile(txtPath.Text)) Or rbOnline.Checked And Not File.Exists(PathHelper.GetSyncFilePath(txtPath.Text)) Then
-            Dim result As String = DatabaseManager.CreateDatabase(txtPath.Text, txtPass.Text, saltValue, passPhrase, iterations, rbOnline.Checked)
+        If isLocal And Not File.Exists(PathHelper.GetNamedDataFile(dbPath)) Or isOnline And Not File.Exists(PathHelper.GetSyncFilePath(dbPath)) Then
+            Dim result As String = DatabaseManager.CreateDatabase(dbPath, dbPass, saltValue, passPhrase, iterations, isOnline)
 
             ' Any result other than the success string is an error message and is shown as the
             ' hint.
             If result = StringResolver.ResolveString(-1111924432) Then
-                If MaterialCheckBox1.Checked Then
+                If openAfter Then
                     Dim eHash As Boolean = False
                     ' The database is reopened with the same salt, pass phrase and iterations it
                     ' was created with.
-                    result = DatabaseManager.LoadDatabase(txtPath.Text, txtPass.Text, saltValue, passPhrase, iterations, rbOnline.Checked, eHash)
+                    result = DatabaseManager.LoadDatabase(dbPath, dbPass, saltValue, passPhrase, iterations, isOnline, eHash)
                     If result = StringResolver.ResolveString(-1111924432) Then
                         AppState._status.Log(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
-                        Me.DialogResult = DialogResult.OK
-                        Me.Close()
+                        Me.Invoke(Sub()
+                                      Me.DialogResult = DialogResult.OK
+                                      Me.Close()
+                                      btnCreate.Enabled = True
+                                  End Sub)
                     Else
-                        lblHint.Text = result
-                        lblHint.ForeColor = Color.Red
+                        Me.Invoke(Sub()
+                                      lblHint.Text = result
+                                      lblHint.ForeColor = Color.Red
+                                      btnCreate.Enabled = True
+                                  End Sub)
                         AppState._status.Log(StringResolver.ResolveString(-1111933136), StringResolver.ResolveString(-1111932328), result)
                     End If
                 Else
                     AppState._status.Log(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
-                    Me.DialogResult = DialogResult.OK
-                    Me.Close()
+                    Me.Invoke(Sub()
+                                  Me.DialogResult = DialogResult.OK
+                                  Me.Close()
+                                  btnCreate.Enabled = True
+                              End Sub)
                 End If
             Else
-                lblHint.Text = result
-                lblHint.ForeColor = Color.Red
+                Me.Invoke(Sub()
+                              lblHint.Text = result
+                              lblHint.ForeColor = Color.Red
+                              btnCreate.Enabled = True
+                          End Sub)
                 AppState._status.Log(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), result)
             End If
 
-            ' Lets the user retry after an error message.
-            btnCreate.Enabled = True
+            ' Each branch above re-enables Create in its own Invoke, which lets the user retry
+            ' after an error message; after the form is closed its window is gone.
         Else
-            btnCreate.Enabled = True
-            lblHint.Text = StringResolver.ResolveString(-1111933707)
-            lblHint.ForeColor = Color.Red
+            Me.Invoke(Sub()
+                          btnCreate.Enabled = True
+                          lblHint.Text = StringResolver.ResolveString(-1111933707)
+                          lblHint.ForeColor = Color.Red
+                      End Sub)
             AppState._status.Log(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), StringResolver.ResolveString(-1111933823))
         End If
     End Sub

@@ -1,7 +1,6 @@
 Imports MaterialSkin
 Public Class frmPasswordRecord
     Private Sub frmPasswordRecord_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        CheckForIllegalCrossThreadCalls = False
         LoadForm()
     End Sub
 
@@ -40,6 +39,8 @@ Public Class frmPasswordRecord
     Private Sub StartConfirm()
         ' The save runs on its own thread so the form stays responsive while the entry is
         ' encrypted and written.
+        ' Disabled before the thread starts so a quick second click cannot start a second save.
+        BtnConfirm.Enabled = False
         Dim myThread As New System.Threading.Thread(AddressOf btnConfirmTry)
         ' The apartment state can only be set before Start, so this call must stay ahead of it.
         myThread.TrySetApartmentState(System.Threading.ApartmentState.STA)
@@ -47,44 +48,66 @@ Public Class frmPasswordRecord
     End Sub
     Private Sub btnConfirmTry()
         AppState._status.Log("Click confirm", "frmPasswordRecord", String.Empty)
+        ' Runs on the worker thread: the fields are read, and the controls changed, on the UI
+        ' thread through Invoke.
+        Dim fields As String() = CType(Me.Invoke(Function() New String() {TxtId.Text, TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text}), String())
         ' The ID box holds "auto" for a new record (its designer default), "none" when nothing
         ' needs saving, and otherwise the ID of the record to update.
-        If TxtId.Text = "auto" Then
-            BtnConfirm.Enabled = False
-            LblHint.Text = "Encrypting and saving to database..."
-            Dim ValidateFeedback As String = DatabaseManager.AddNewItem(TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text, False)
+        If fields(0) = "auto" Then
+            Me.Invoke(Sub()
+                          BtnConfirm.Enabled = False
+                          LblHint.Text = "Encrypting and saving to database..."
+                      End Sub)
+            Dim ValidateFeedback As String = DatabaseManager.AddNewItem(fields(1), fields(2), fields(3), fields(4), fields(5), fields(6), False)
             ' Only the success marker counts as success. Any other returned text is treated as
             ' an error message and shown in the hint label.
             If ValidateFeedback = StringResolver.ResolveString(-1111924432) Then
                 AppState._status.Log("Validation OK", "frmPasswordRecord", String.Empty)
-                Me.DialogResult = DialogResult.OK
-                Me.Close()
+                Me.Invoke(Sub()
+                              Me.DialogResult = DialogResult.OK
+                              Me.Close()
+                              BtnConfirm.Enabled = True
+                          End Sub)
             Else
                 AppState._status.Log("Validation error: ", "frmPasswordRecord", ValidateFeedback)
-                LblHint.Text = ValidateFeedback
-                LblHint.ForeColor = Color.Red
+                Me.Invoke(Sub()
+                              LblHint.Text = ValidateFeedback
+                              LblHint.ForeColor = Color.Red
+                              BtnConfirm.Enabled = True
+                          End Sub)
             End If
-            ' The button is re-enabled so the user can correct the fields and try again after an
-            ' error.
-            BtnConfirm.Enabled = True
-        ElseIf TxtId.Text = "none" Then
+            ' Each branch above re-enables the button in its own Invoke, so the user can correct the
+            ' fields and try again after an error; after the form is closed its window is gone.
+        ElseIf fields(0) = "none" Then
             AppState._status.Log("ID OK", "frmPasswordRecord", "No changes")
-            Me.DialogResult = DialogResult.OK
-            Me.Close()
+            ' Re-enabled after the close too, as Confirm was disabled on the click; a caller may show
+            ' this form again.
+            Me.Invoke(Sub()
+                          Me.DialogResult = DialogResult.OK
+                          Me.Close()
+                          BtnConfirm.Enabled = True
+                      End Sub)
         Else
-            BtnConfirm.Enabled = False
-            LblHint.Text = "Encrypting and saving to database..."
-            Dim ValidateFeedback As String = DatabaseManager.UpdateItem(TxtId.Text, TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text)
+            Me.Invoke(Sub()
+                          BtnConfirm.Enabled = False
+                          LblHint.Text = "Encrypting and saving to database..."
+                      End Sub)
+            Dim ValidateFeedback As String = DatabaseManager.UpdateItem(fields(0), fields(1), fields(2), fields(3), fields(4), fields(5), fields(6))
             If ValidateFeedback = StringResolver.ResolveString(-1111924432) Then
                 AppState._status.Log("Validation OK", "frmPasswordRecord", ValidateFeedback)
-                Me.DialogResult = DialogResult.OK
-                Me.Close()
+                Me.Invoke(Sub()
+                              Me.DialogResult = DialogResult.OK
+                              Me.Close()
+                              BtnConfirm.Enabled = True
+                          End Sub)
             Else
-                LblHint.Text = ValidateFeedback
-                LblHint.ForeColor = Color.Red
+                Me.Invoke(Sub()
+                              LblHint.Text = ValidateFeedback
+                              LblHint.ForeColor = Color.Red
+                              BtnConfirm.Enabled = True
+                          End Sub)
                 AppState._status.Log("Validation error: ", "frmPasswordRecord", ValidateFeedback)
             End If
-            BtnConfirm.Enabled = True
         End If
     End Sub
 
@@ -112,7 +135,7 @@ Public Class frmPasswordRecord
                     My.Settings.DefaultRandomPasswordLength = CInt(foptions.txtLength.Text)
                     My.Settings.Save()
                 End If
-                txtPassword.Text = PasswordGenerator.GenerateCustomPassword(CInt(foptions.txtLength.Text), foptions.MaterialCheckBox1.Checked, foptions.MaterialCheckBox2.Checked, foptions.MaterialCheckBox3.Checked, foptions.MaterialCheckBox4.Checked, foptions.txtChars.Text)
+                txtPassword.Text = PasswordGenerator.GenerateCustomPassword(CInt(foptions.txtLength.Text), foptions.MaterialCheckBox1.Checked, foptions.MaterialCheckBox2.Checked, foptions.MaterialCheckBox3.Checked, foptions.MaterialCheckBox4.Checked, If(foptions.MaterialCheckBox5.Checked, foptions.txtChars.Text, String.Empty))
                 ' The new password is also placed on the clipboard so it can be pasted right away.
                 ClipboardCleaner.SetClipboardText(txtPassword.Text)
             End If

@@ -4,9 +4,6 @@ Public Class frmResetSyncKey
 
     Private Sub frmResetSyncKey_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetTheme()
-        ' ResetSyncKey sets control properties from a worker thread, and these calls would throw
-        ' with this check on. The setting applies to every form in the process.
-        System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = false
         AppState._status.Log(StringResolver.ResolveString(-1111944556), StringResolver.ResolveString(-1111917324), String.Empty)
     End Sub
 
@@ -59,23 +56,33 @@ Public Class frmResetSyncKey
 
     Private Sub ResetSyncKey()
         AppState._status.Log(StringResolver.ResolveString(-1111944524), StringResolver.ResolveString(-1111917324), String.Empty)
-        ConfirmButton.Enabled = false
-        HintLabel.Text = "Please wait..."
-        DefaultSyncKeyLabel()
-        Dim response As String = DeployedPasswordStore.BuildSyncUrl(SyncKeyField.Text)
+        ' Runs on the worker thread: the controls are read and changed on the UI thread through
+        ' Invoke.
+        Me.Invoke(Sub()
+                      ConfirmButton.Enabled = false
+                      HintLabel.Text = "Please wait..."
+                      DefaultSyncKeyLabel()
+                  End Sub)
+        Dim response As String = DeployedPasswordStore.BuildSyncUrl(CStr(Me.Invoke(Function() SyncKeyField.Text)))
         ' Only this exact reply counts as success. Any other text is shown to the user and logged
         ' as the error.
         If response = StringResolver.ResolveString(-1111924432) Then
-            HintLabel.Text = "You have successfully changed your sync key."
-            HintLabel.ForeColor = Color.Green
+            Me.Invoke(Sub()
+                          HintLabel.Text = "You have successfully changed your sync key."
+                          HintLabel.ForeColor = Color.Green
+                      End Sub)
             AppState._status.Log(StringResolver.ResolveString(-1111944691), StringResolver.ResolveString(-1111917324), String.Empty)
             ' OK is set only here, so a ShowDialog caller can tell a changed key from a cancel.
-            Me.DialogResult = DialogResult.OK
-            Me.Close()
+            Me.Invoke(Sub()
+                          Me.DialogResult = DialogResult.OK
+                          Me.Close()
+                      End Sub)
         Else
-            HintLabel.Text = response
-            HintLabel.ForeColor = Color.Red
-            ConfirmButton.Enabled = true
+            Me.Invoke(Sub()
+                          HintLabel.Text = response
+                          HintLabel.ForeColor = Color.Red
+                          ConfirmButton.Enabled = true
+                      End Sub)
             AppState._status.Log(StringResolver.ResolveString(-1111944664), StringResolver.ResolveString(-1111917324), response)
         End If
     End Sub

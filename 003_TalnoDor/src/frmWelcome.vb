@@ -13,9 +13,6 @@ Public Class frmWelcome
 
 #Region "Load"
     Private Sub frmWelcome_load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' RegisterUser changes controls from a worker thread, and this turns off the check that
-        ' would otherwise throw on those calls.
-        CheckForIllegalCrossThreadCalls = False
         Load1()
         lblPP.Font = New Font(lblPP.Font, FontStyle.Underline)
         AppState._status.Log("hint underlined", "try", String.Empty)
@@ -94,6 +91,9 @@ Public Class frmWelcome
         If txtEmail.Text <> String.Empty And txtEmail.Text.Contains("@") And txtEmail.Text.Contains(".") And txtEmail.Text.Length > 5 Then
             If DialogHelper.ShowMessage(Me, "Create account?" & Chr(10) & txtEmail.Text, String.Empty, False, Nothing) = DialogResult.OK Then
                 ' Registration runs on its own thread so the HTTP call does not freeze the form.
+                ' Disabled before the thread starts so a quick second click cannot start a second
+                ' registration.
+                btnConfirm.Enabled = False
                 Dim NewUser As New Thread(AddressOf RegisterUser)
                 NewUser.TrySetApartmentState(System.Threading.ApartmentState.STA)
                 NewUser.Start()
@@ -112,18 +112,24 @@ Public Class frmWelcome
     Private Delegate Sub ShowMessageDelegate()
     Private Sub RegisterUser()
         AppState._status.Log("running account creation", "try", String.Empty)
-        ' Disabled during the request so another click cannot start a second registration thread.
-        btnConfirm.Enabled = False
-        lblHint.Text = "Preparing..."
-        UpdateCOLUMNLblStatusLocal()
-        Dim username = "username=" & txtEmail.Text
+        ' Runs on the worker thread: the controls are read and changed on the UI thread through
+        ' Invoke. Disabled during the request so another click cannot start a second registration
+        ' thread.
+        Me.Invoke(Sub()
+                      btnConfirm.Enabled = False
+                      lblHint.Text = "Preparing..."
+                      UpdateCOLUMNLblStatusLocal()
+                  End Sub)
+        Dim username = "username=" & Net.WebUtility.UrlEncode(CStr(Me.Invoke(Function() txtEmail.Text)))
         Dim registered As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), username, String.Empty)
 
         ' Any other reply is shown as the hint and logged, and the button is enabled again for a
         ' retry.
         If registered = StringResolver.ResolveString(-1111924432) Then
-            lblHint.Text = "Success! Check out your inbox"
-            lblHint.ForeColor = Color.Green
+            Me.Invoke(Sub()
+                          lblHint.Text = "Success! Check out your inbox"
+                          lblHint.ForeColor = Color.Green
+                      End Sub)
             ' The confirmation splash goes through Invoke because this method runs on the worker
             ' thread.
             If Me.InvokeRequired Then
@@ -136,12 +142,16 @@ Public Class frmWelcome
             My.Settings.DefaultStorage = 1
             My.Settings.Save()
             AppState._status.Log("Account created!", "try", String.Empty)
-            DialogResult = DialogResult.Yes
-            Close()
+            Me.Invoke(Sub()
+                          DialogResult = DialogResult.Yes
+                          Close()
+                      End Sub)
         Else
-            lblHint.Text = registered
-            lblHint.ForeColor = Color.Red
-            btnConfirm.Enabled = True
+            Me.Invoke(Sub()
+                          lblHint.Text = registered
+                          lblHint.ForeColor = Color.Red
+                          btnConfirm.Enabled = True
+                      End Sub)
             AppState._status.Log("Account creation failed!", "try", registered)
         End If
     End Sub

@@ -234,26 +234,32 @@ Public Class DatabaseTests
     Public Sub NewDatabaseFormCreatesWithAdvancedParametersOpensAndRefusesTheName()
         Dim name As String = NewName()
         AnswerAdvanced("12")
-        Using create As New frmNewDatabase
-            create.Show()
-            create.txtPath.Text = name
-            create.txtPass.Text = "pw-new"
-            create.txtPassConfirm.Text = "pw-new"
-            create.MaterialRaisedButton1.PerformClick()
-            create.btnCreate.PerformClick()
-            WaitFor(Function() create.DialogResult = DialogResult.OK)
-        End Using
-        Assert.Equal(name, DatabaseManager.GetCurrentFile())
-        Assert.Equal(Success, Load(name, "pw-new", 12))
+        ' The creation thread runs with the cross-thread check on (set after Load).
+        Try
+            Using create As New frmNewDatabase
+                create.Show()
+                Control.CheckForIllegalCrossThreadCalls = True
+                create.txtPath.Text = name
+                create.txtPass.Text = "pw-new"
+                create.txtPassConfirm.Text = "pw-new"
+                create.MaterialRaisedButton1.PerformClick()
+                create.btnCreate.PerformClick()
+                WaitFor(Function() create.DialogResult = DialogResult.OK)
+            End Using
+            Assert.Equal(name, DatabaseManager.GetCurrentFile())
+            Assert.Equal(Success, Load(name, "pw-new", 12))
 
-        Using again As New frmNewDatabase
-            again.Show()
-            again.txtPath.Text = name
-            again.txtPass.Text = "other"
-            again.txtPassConfirm.Text = "other"
-            again.btnCreate.PerformClick()
-            WaitFor(Function() again.lblHint.Text = StringResolver.ResolveString(-1111933707))
-        End Using
+            Using again As New frmNewDatabase
+                again.Show()
+                again.txtPath.Text = name
+                again.txtPass.Text = "other"
+                again.txtPassConfirm.Text = "other"
+                again.btnCreate.PerformClick()
+                WaitFor(Function() again.lblHint.Text = StringResolver.ResolveString(-1111933707))
+            End Using
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
         Assert.Equal(Success, Load(name, "pw-new", 12))
     End Sub
 
@@ -300,18 +306,24 @@ Public Class DatabaseTests
                            options.txtChars.Text = "#@"
                            options.btnConfirm.PerformClick()
                        End Sub)
-        Using record As New frmPasswordRecord
-            record.Show()
-            record.TxtDescription.Text = "Mail"
-            record.TxtUrl.Text = "https://mail.example"
-            record.TxtUsername.Text = "ann"
-            record.TxtEmail.Text = "ann@mail.example"
-            record.BtnGenerate.PerformClick()
-            Assert.Equal(12, record.txtPassword.Text.Length)
-            Assert.All(record.txtPassword.Text, Sub(c) Assert.True("#@".IndexOf(c) >= 0))
-            record.BtnConfirm.PerformClick()
-            WaitFor(Function() record.DialogResult = DialogResult.OK)
-        End Using
+        ' The save thread runs with the cross-thread check on (set after Load).
+        Try
+            Using record As New frmPasswordRecord
+                record.Show()
+                Control.CheckForIllegalCrossThreadCalls = True
+                record.TxtDescription.Text = "Mail"
+                record.TxtUrl.Text = "https://mail.example"
+                record.TxtUsername.Text = "ann"
+                record.TxtEmail.Text = "ann@mail.example"
+                record.BtnGenerate.PerformClick()
+                Assert.Equal(12, record.txtPassword.Text.Length)
+                Assert.All(record.txtPassword.Text, Sub(c) Assert.True("#@".IndexOf(c) >= 0))
+                record.BtnConfirm.PerformClick()
+                WaitFor(Function() record.DialogResult = DialogResult.OK)
+            End Using
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
 
         Dim added As PasswordItem = DatabaseManager.GetItems().Items().Single()
         Assert.Equal("Mail", added.Description())
@@ -382,11 +394,14 @@ Public Class DatabaseTests
         Try
             Using import As New frmImportPasswords
                 import.Show()
+                ' The import threads run with the cross-thread check on (set after Load).
+                Control.CheckForIllegalCrossThreadCalls = True
                 WaitFor(Function() import.lblHint.Text.StartsWith("Total Accounts with Password 2"))
                 import.btnConfirm.PerformClick()
                 WaitFor(Function() import.DialogResult = DialogResult.OK)
             End Using
         Finally
+            Control.CheckForIllegalCrossThreadCalls = False
             File.Delete(export)
         End Try
 

@@ -29,16 +29,26 @@ Public Class DialogTests
     <Fact>
     Public Sub WelcomeRegistrationFailsWithTheRequestMessage()
         Settings.Default.WelcomeShown = False
-        Dialogs.Answer(AddressOf Confirm)
-        Using welcome As New frmWelcome
-            welcome.Show()
-            welcome.rbOnline.PerformClick()
-            welcome.txtEmail.Text = "bob@example.org"
-            welcome.btnConfirm.PerformClick()
-            WaitFor(Function() welcome.lblHint.ForeColor = Color.Red AndAlso welcome.btnConfirm.Enabled)
-            Assert.Equal(CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), "username=bob@example.org", String.Empty), welcome.lblHint.Text)
-            Assert.False(Settings.Default.WelcomeShown)
-        End Using
+        ' The check is switched on once the confirmation (whose Load switches it off) is up, so the
+        ' registration thread runs with it.
+        Dialogs.Answer(Sub(dialog)
+                           Control.CheckForIllegalCrossThreadCalls = True
+                           Confirm(dialog)
+                       End Sub)
+        Try
+            Using welcome As New frmWelcome
+                welcome.Show()
+                welcome.rbOnline.PerformClick()
+                welcome.txtEmail.Text = "bob@example.org"
+                welcome.btnConfirm.PerformClick()
+                WaitFor(Function() welcome.lblHint.ForeColor = Color.Red AndAlso welcome.btnConfirm.Enabled)
+                Assert.Equal(CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), "username=bob%40example.org", String.Empty), welcome.lblHint.Text)
+                Assert.False(Settings.Default.WelcomeShown)
+            End Using
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+            Dialogs.Handler = AddressOf Confirm
+        End Try
     End Sub
 
     <Fact>

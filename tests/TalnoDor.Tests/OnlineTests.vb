@@ -86,6 +86,62 @@ Public Class OnlineTests
     End Sub
 
     <Fact>
+    Public Sub MigratedContentsAndNameArriveUnchangedFromTheUiThread()
+        Settings.Default.OnlineSyncKey = "signs-key"
+        DatabaseManager.CreateDatabase("Signs", "pw", AppConstants.LargeSalt, AppConstants.Salt, AppConstants.Iterations, False)
+        File.WriteAllText(PathHelper.GetNamedDataFile("Signs"), "a+b/c==")
+        Control.CheckForIllegalCrossThreadCalls = True
+        Try
+            Using form As New frmMigrateToCloud
+                form.Show()
+                form.DatabasesComboBox.SelectedItem = "Signs"
+                form.NameField.Text = "Home & work"
+                form.ConfirmButton.PerformClick()
+                WaitFor(Function() Not form.ConfirmButton.Visible OrElse form.HintLabel.ForeColor = Drawing.Color.Red)
+                Assert.Equal("Migrated!", form.HintLabel.Text)
+            End Using
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+        End Try
+        Assert.Equal("a+b/c==", File.ReadAllText(Path.Combine(StandIn.UserFolder("signs-key"), "Home & work")))
+    End Sub
+
+    <Fact>
+    Public Sub MigrationOfAMissingFileShowsTheError()
+        Settings.Default.OnlineSyncKey = "missing-key"
+        DatabaseManager.CreateDatabase("Gone", "pw", AppConstants.LargeSalt, AppConstants.Salt, AppConstants.Iterations, False)
+        Using form As New frmMigrateToCloud
+            form.Show()
+            form.DatabasesComboBox.SelectedItem = "Gone"
+            File.Delete(PathHelper.GetNamedDataFile("Gone"))
+            form.ConfirmButton.PerformClick()
+            WaitFor(Function() form.ConfirmButton.Enabled AndAlso form.HintLabel.ForeColor = Drawing.Color.Red)
+            Assert.NotEqual("Migrating...", form.HintLabel.Text)
+        End Using
+        Assert.False(Directory.Exists(StandIn.UserFolder("missing-key")))
+    End Sub
+
+    <Fact>
+    Public Sub SharedPasswordWithAnEmptyEntryShowsNoDetails()
+        DeployedPasswordStore._decryptedVault = String.Empty
+        DeployedPasswordStore._deployedPasswords = New List(Of DeployedPassword) From {New DeployedPassword}
+        Try
+            Using form As New frmMySharedPasswords
+                form.Show()
+                ' The detail thread runs with the cross-thread check on (set after Load).
+                Control.CheckForIllegalCrossThreadCalls = True
+                form.lv1.Items(0).Selected = True
+                Dim shown As Date = Now
+                WaitFor(Function() Now > shown.AddSeconds(1))
+                Assert.Equal("STANDBY...", form.txtNotes.Text)
+            End Using
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+            DeployedPasswordStore._deployedPasswords = New List(Of DeployedPassword)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DeploymentAccountIsDeleted()
         Settings.Default.OnlineSyncKey = "delete-key"
         Directory.CreateDirectory(StandIn.UserFolder("delete-key"))
