@@ -64,10 +64,10 @@ Public Class frmImportPasswords
         AppState._status.Log("frmImportPasswords - GetDataFromLifter - START", "GetDataFromLifter", String.Empty)
 
         ' Runs on the worker thread: the controls are changed on the UI thread through Invoke.
-        Me.Invoke(Sub()
-                      lblHint.Text = "Obtaining Passwords from You-Locked File" & vbNewLine & "Please Wait"
-                      CheckSkinTheme()
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          lblHint.Text = "Obtaining Passwords from You-Locked File" & vbNewLine & "Please Wait"
+                                          CheckSkinTheme()
+                                      End Sub)
 
         Try
             _ReturnedDataTable = _LifterData.GetAccountData()
@@ -76,18 +76,18 @@ Public Class frmImportPasswords
             AppState._status.Log("frmImportPasswords - GetDataFromLifter - END", "GetDataFromLifter", String.Empty)
 
         Catch ex As Exception
-            Me.Invoke(Sub()
-                          lblHint.Text = "Failed to Obtain Passwords from You-Locked File." & vbNewLine & "Do you have Lifter installed?"
-                          lblHint.ForeColor = Color.Red
-                          btnConfirm.Enabled = False
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              lblHint.Text = "Failed to Obtain Passwords from You-Locked File." & vbNewLine & "Do you have Lifter installed?"
+                                              lblHint.ForeColor = Color.Red
+                                              btnConfirm.Enabled = False
+                                          End Sub)
 
             AppState._status.Log("frmImportPasswords - GetDataFromLifter - FAILED", "GetDataFromLifter", ex.Message)
         End Try
 
         ' Raised on the UI thread even after a failure; the handler sees _ReturnedDataTable still
         ' Nothing when GetAccountData threw.
-        Me.Invoke(Sub() RaiseEvent ProcessFinished())
+        DialogHelper.OnFormThread(Me, Sub() RaiseEvent ProcessFinished())
     End Sub
     ''' <summary>
     ''' Distinct account names in first-seen order, e.g. A, B, A gives A, B.
@@ -160,13 +160,13 @@ Public Class frmImportPasswords
         AppState._status.Log("frmImportPasswords - ProcessImport - START", "GetDataFromLifter", String.Empty)
 
         ' Runs on the worker thread: the controls are changed on the UI thread through Invoke.
-        Me.Invoke(Sub()
-                      lblHint.Text = "Importing Passwords" & vbNewLine & "Please Wait"
+        DialogHelper.OnFormThread(Me, Sub()
+                                          lblHint.Text = "Importing Passwords" & vbNewLine & "Please Wait"
 
-                      ' Disabled first so the import cannot be started twice or cancelled halfway.
-                      btnConfirm.Enabled = False
-                      btnCancel.Enabled = False
-                  End Sub)
+                                          ' Disabled first so the import cannot be started twice or cancelled halfway.
+                                          btnConfirm.Enabled = False
+                                          btnCancel.Enabled = False
+                                      End Sub)
 
         ImportedPasswordsCount = 0
 
@@ -190,11 +190,11 @@ Public Class frmImportPasswords
 
         AppState._status.Log("frmImportPasswords - ProcessImport - END", "GetDataFromLifter", CStr(ImportedPasswordsCount))
 
-        Me.Invoke(Sub()
-                      DialogResult = Windows.Forms.DialogResult.OK
+        DialogHelper.OnFormThread(Me, Sub()
+                                          DialogResult = Windows.Forms.DialogResult.OK
 
-                      Me.Close()
-                  End Sub)
+                                          Me.Close()
+                                      End Sub)
     End Sub
     Private Sub ShowConfirmationDialog()
         ' Zero and one both take the singular wording, e.g. "1 Password Imported".

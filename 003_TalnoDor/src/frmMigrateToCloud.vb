@@ -103,20 +103,20 @@ Public Class frmMigrateToCloud
 
         ' Disabled while the upload runs so a second click cannot start another thread; every
         ' failure branch re-enables it. Controls are changed on the UI thread.
-        Me.Invoke(Sub()
-                      Me.ConfirmButton.Enabled = False
-                      Me.HintLabel.Text = "Migrating..."
+        DialogHelper.OnFormThread(Me, Sub()
+                                          Me.ConfirmButton.Enabled = False
+                                          Me.HintLabel.Text = "Migrating..."
 
-                      ' Resets the hint colour that an earlier failure left red.
-                      SetThemeColors()
-                  End Sub)
+                                          ' Resets the hint colour that an earlier failure left red.
+                                          SetThemeColors()
+                                      End Sub)
 
-        If CInt(Me.Invoke(Function() Me.DatabasesComboBox.SelectedIndex)) >= 0 Then
+        If CInt(DialogHelper.OnFormThread(Me, Function() Me.DatabasesComboBox.SelectedIndex)) >= 0 Then
 
-            Dim dbName As String = CStr(Me.Invoke(Function() Me.NameField.Text))
+            Dim dbName As String = CStr(DialogHelper.OnFormThread(Me, Function() Me.NameField.Text))
             If dbName <> String.Empty Then
 
-                Dim dbFile As String = CStr(Me.Invoke(Function() Me.DatabasesComboBox.Items(Me.DatabasesComboBox.SelectedIndex)))
+                Dim dbFile As String = CStr(DialogHelper.OnFormThread(Me, Function() Me.DatabasesComboBox.Items(Me.DatabasesComboBox.SelectedIndex)))
                 Dim dbFullPath As String = PathHelper.GetNamedDataFile(dbFile)
 
                 ' A file that cannot be read is shown as the error, as a failed upload is.
@@ -124,11 +124,11 @@ Public Class frmMigrateToCloud
                 Try
                     encryptedDatabaseString = File.ReadAllText(dbFullPath)
                 Catch ex As Exception
-                    Me.Invoke(Sub()
-                                  Me.ConfirmButton.Enabled = True
-                                  Me.HintLabel.ForeColor = Color.Red
-                                  Me.HintLabel.Text = ex.Message
-                              End Sub)
+                    DialogHelper.OnFormThread(Me, Sub()
+                                                      Me.ConfirmButton.Enabled = True
+                                                      Me.HintLabel.ForeColor = Color.Red
+                                                      Me.HintLabel.Text = ex.Message
+                                                  End Sub)
 
                     AppState._status.Log("Confirmation error", "MigrateDatabase", ex.Message)
                     Exit Sub
@@ -142,43 +142,43 @@ Public Class frmMigrateToCloud
                 If response = "Database created." Then
 
                     ' With Confirm hidden, the form cannot start another upload after success.
-                    Me.Invoke(Sub()
-                                  Me.ConfirmButton.Visible = False
-                                  Me.HintLabel.Text = "Migrated!"
-                                  Me.HintLabel.ForeColor = Color.Green
-                                  Me.CancelButton.Text = "Finish"
-                              End Sub)
+                    DialogHelper.OnFormThread(Me, Sub()
+                                                      Me.ConfirmButton.Visible = False
+                                                      Me.HintLabel.Text = "Migrated!"
+                                                      Me.HintLabel.ForeColor = Color.Green
+                                                      Me.CancelButton.Text = "Finish"
+                                                  End Sub)
 
                     AppState._status.Log("Migrated", "MigrateDatabase", String.Empty)
 
                 Else
-                    Me.Invoke(Sub()
-                                  Me.ConfirmButton.Enabled = True
-                                  Me.HintLabel.ForeColor = Color.Red
-                                  Me.HintLabel.Text = response
-                              End Sub)
+                    DialogHelper.OnFormThread(Me, Sub()
+                                                      Me.ConfirmButton.Enabled = True
+                                                      Me.HintLabel.ForeColor = Color.Red
+                                                      Me.HintLabel.Text = response
+                                                  End Sub)
 
                     AppState._status.Log("Confirmation error", "MigrateDatabase", response)
 
                 End If
 
             Else
-                Me.Invoke(Sub()
-                              Me.ConfirmButton.Enabled = True
-                              Me.HintLabel.ForeColor = Color.Red
-                              Me.HintLabel.Text = "Please specify a name."
-                          End Sub)
+                DialogHelper.OnFormThread(Me, Sub()
+                                                  Me.ConfirmButton.Enabled = True
+                                                  Me.HintLabel.ForeColor = Color.Red
+                                                  Me.HintLabel.Text = "Please specify a name."
+                                              End Sub)
 
                 AppState._status.Log("Confirmation error", "MigrateDatabase", "No name")
 
             End If
 
         Else
-            Me.Invoke(Sub()
-                          Me.ConfirmButton.Enabled = True
-                          Me.HintLabel.ForeColor = Color.Red
-                          Me.HintLabel.Text = "No database available to migrate."
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              Me.ConfirmButton.Enabled = True
+                                              Me.HintLabel.ForeColor = Color.Red
+                                              Me.HintLabel.Text = "No database available to migrate."
+                                          End Sub)
 
             AppState._status.Log("Confirmation error", "MigrateDatabase", "No selection")
 

@@ -132,14 +132,14 @@ Public Class frmMySharedPasswords
         ' The selection may have changed between starting this thread and running it, so it is
         ' checked again. The worker threads read and change the controls on the UI thread through
         ' Invoke.
-        If CInt(Me.Invoke(Function() lv1.SelectedItems.Count)) <= 0 Then
+        If CInt(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Count)) <= 0 Then
             Exit Sub
         End If
 
         ' The list row index is used as the store index, so this relies on lv1 rows being in the
         ' same order as DeployedPasswordStore._deployedPasswords, which is how UpdateDisplay
         ' builds them.
-        Dim _tempPassword As PasswordItem = DeployedPasswordStore.GetDeployedPassword(CInt(Me.Invoke(Function() lv1.SelectedItems.Item(0).Index)))
+        Dim _tempPassword As PasswordItem = DeployedPasswordStore.GetDeployedPassword(CInt(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Item(0).Index)))
         ' An empty store entry has nothing to show; the imports skip such entries too.
         If _tempPassword Is Nothing Then
             Exit Sub
@@ -166,7 +166,7 @@ Public Class frmMySharedPasswords
             _displayText &= "NOTES: " & _tempPassword.Notes & vbNewLine
         End If
 
-        Me.Invoke(Sub() txtNotes.Text = _displayText)
+        DialogHelper.OnFormThread(Me, Sub() txtNotes.Text = _displayText)
 
     End Sub
 
@@ -209,7 +209,7 @@ Public Class frmMySharedPasswords
 
         AppState._status.Log("Importing all found online passwords.", "Sync Manager", String.Empty)
 
-        Me.Invoke(Sub() txtNotes.Text = "STANDBY....")
+        DialogHelper.OnFormThread(Me, Sub() txtNotes.Text = "STANDBY....")
         Dim size_of_import As Integer = 0
         For row As Integer = 0 To DeployedPasswordStore._deployedPasswords.Count - 1
 
@@ -231,12 +231,12 @@ Public Class frmMySharedPasswords
             DatabaseManager.RaiseProgress(size_of_import)
         End If
 
-        Me.Invoke(Sub()
-                      txtNotes.Text = "IMPORT COMPLETE. " & size_of_import & " PASSWORDS ADDED TO YOUR SHARED DATABASE: " & DatabaseManager.GetCurrentFile() & vbNewLine & vbNewLine & "PLEASE CLOSE AND RE-OPEN TALNODOR TO SEE UPDATED INFORMATION."
+        DialogHelper.OnFormThread(Me, Sub()
+                                          txtNotes.Text = "IMPORT COMPLETE. " & size_of_import & " PASSWORDS ADDED TO YOUR SHARED DATABASE: " & DatabaseManager.GetCurrentFile() & vbNewLine & vbNewLine & "PLEASE CLOSE AND RE-OPEN TALNODOR TO SEE UPDATED INFORMATION."
 
-                      IsSyncing = False
-                      EnableDisableUserInterface(True)
-                  End Sub)
+                                          IsSyncing = False
+                                          EnableDisableUserInterface(True)
+                                      End Sub)
 
         AppState._status.Log("Import complete. Password(s) added:", "Sync Manager", CStr(size_of_import))
 
@@ -279,10 +279,10 @@ Public Class frmMySharedPasswords
 
         AppState._status.Log("Importing Selected Passwords.", "Sync Manager", String.Empty)
 
-        Me.Invoke(Sub() txtNotes.Text = "STANDBY....")
+        DialogHelper.OnFormThread(Me, Sub() txtNotes.Text = "STANDBY....")
         Dim _row As ListViewItem
         Dim _qty_imported As Integer = 0
-        For Each _row In CType(Me.Invoke(Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
+        For Each _row In CType(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
 
             Dim _tPass As PasswordItem = DeployedPasswordStore.GetDeployedPassword(_row.Index)
             If Not _tPass Is Nothing Then
@@ -300,14 +300,14 @@ Public Class frmMySharedPasswords
             DatabaseManager.RaiseProgress(_qty_imported)
         End If
 
-        Me.Invoke(Sub() txtNotes.Text = "IMPORT COMPLETE. " & _qty_imported & " PASSWORDS ADDED TO YOUR SHARED DATABASE: " & DatabaseManager.GetCurrentFile() & vbNewLine & vbNewLine & "PLEASE CLOSE AND RE-OPEN TALNODOR TO SEE UPDATED INFORMATION.")
+        DialogHelper.OnFormThread(Me, Sub() txtNotes.Text = "IMPORT COMPLETE. " & _qty_imported & " PASSWORDS ADDED TO YOUR SHARED DATABASE: " & DatabaseManager.GetCurrentFile() & vbNewLine & vbNewLine & "PLEASE CLOSE AND RE-OPEN TALNODOR TO SEE UPDATED INFORMATION.")
 
         AppState._status.Log("Import complete. Passwords added:", "Sync Manager", CStr(_qty_imported))
 
-        Me.Invoke(Sub()
-                      IsSyncing = False
-                      EnableDisableUserInterface(True)
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          IsSyncing = False
+                                          EnableDisableUserInterface(True)
+                                      End Sub)
 
     End Sub
 
@@ -340,7 +340,7 @@ Public Class frmMySharedPasswords
 
         AppState._status.Log("Deleting online password(s) from our online registry.", "Sync Manager", String.Empty)
 
-        Me.Invoke(Sub() txtNotes.Text = "DELETING...")
+        DialogHelper.OnFormThread(Me, Sub() txtNotes.Text = "DELETING...")
         Dim _quantity_passed As Integer = 0
         Dim _quantity_failed As Integer = 0
         Dim _failed_statuses As String = String.Empty
@@ -351,7 +351,7 @@ Public Class frmMySharedPasswords
 
             Dim id As Integer
             Dim temp_status As String
-            For Each lvi As ListViewItem In CType(Me.Invoke(Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
+            For Each lvi As ListViewItem In CType(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
 
                 ' Relies on the list text being a whole number; other text throws when converted
                 ' to Integer.
@@ -373,7 +373,7 @@ Public Class frmMySharedPasswords
             AppState._status.Log("Deleting ALL online password(s).", "Sync Manager", String.Empty)
 
             Dim temp_status As String
-            For Each lvi As ListViewItem In CType(Me.Invoke(Function() lv1.Items.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
+            For Each lvi As ListViewItem In CType(DialogHelper.OnFormThread(Me, Function() lv1.Items.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
 
                 Dim id As Integer = lvi.Text
                 Dim _params As String = "password_id=" & My.Settings.OnlineSyncKey & "&to_delete=" & id
@@ -390,20 +390,20 @@ Public Class frmMySharedPasswords
         ' The store is re-synced before UpdateDisplay rebuilds lv1, so row indices still line up
         ' with the store afterwards.
         DeployedPasswordStore.SyncDeployedPasswords()
-        Me.Invoke(Sub()
-                      txtNotes.Text = "DELETED " & _quantity_passed & " PASSWORD(S). PLEASE UPDATE YOUR ONLINE REGISTRY FROM WITHIN TALNODOR TO SEE THE UPDATE." & vbNewLine
-                      If _quantity_failed > 0 Then
-                          txtNotes.Text &= vbNewLine & "FAILED TO DELETE " & _quantity_failed & " PASSWORD(S)." & vbNewLine & "REASON FOR FAILURE: " & _failed_statuses
-                      End If
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          txtNotes.Text = "DELETED " & _quantity_passed & " PASSWORD(S). PLEASE UPDATE YOUR ONLINE REGISTRY FROM WITHIN TALNODOR TO SEE THE UPDATE." & vbNewLine
+                                          If _quantity_failed > 0 Then
+                                              txtNotes.Text &= vbNewLine & "FAILED TO DELETE " & _quantity_failed & " PASSWORD(S)." & vbNewLine & "REASON FOR FAILURE: " & _failed_statuses
+                                          End If
+                                      End Sub)
 
         ' The text just shown to the user is logged as the details of this entry.
-        AppState._status.Log("Delete process complete.", "Sync Manager", CStr(Me.Invoke(Function() txtNotes.Text)))
+        AppState._status.Log("Delete process complete.", "Sync Manager", CStr(DialogHelper.OnFormThread(Me, Function() txtNotes.Text)))
 
-        Me.Invoke(Sub()
-                      IsSyncing = False
-                      EnableDisableUserInterface(True)
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          IsSyncing = False
+                                          EnableDisableUserInterface(True)
+                                      End Sub)
 
         ' This runs on the worker thread, so the list rebuild is sent to the UI thread, and Invoke
         ' waits for it to finish.

@@ -93,13 +93,13 @@ Public Class frmNewDatabase
         Dim isLocal As Boolean = False
         Dim isOnline As Boolean = False
         Dim openAfter As Boolean = False
-        Me.Invoke(Sub()
-                      dbPath = txtPath.Text
-                      dbPass = txtPass.Text
-                      isLocal = rbLocal.Checked
-                      isOnline = rbOnline.Checked
-                      openAfter = MaterialCheckBox1.Checked
-                  End Sub)
+        DialogHelper.OnFormThread(Me, Sub()
+                                          dbPath = txtPath.Text
+                                          dbPass = txtPass.Text
+                                          isLocal = rbLocal.Checked
+                                          isOnline = rbOnline.Checked
+                                          openAfter = MaterialCheckBox1.Checked
+                                      End Sub)
 
         ' In VB, And binds tighter than Or, so this reads as (local and no local file) or (online
         ' and no sync file). An existing database of that name is never overwritten.
@@ -116,44 +116,40 @@ Public Class frmNewDatabase
                     result = DatabaseManager.LoadDatabase(dbPath, dbPass, saltValue, passPhrase, iterations, isOnline, eHash)
                     If result = StringResolver.ResolveString(-1111924432) Then
                         AppState._status.Log(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
-                        Me.Invoke(Sub()
-                                      Me.DialogResult = DialogResult.OK
-                                      Me.Close()
-                                      btnCreate.Enabled = True
-                                  End Sub)
+                        DialogHelper.OnFormThread(Me, Sub()
+                                                          Me.DialogResult = DialogResult.OK
+                                                          Me.Close()
+                                                      End Sub)
                     Else
-                        Me.Invoke(Sub()
-                                      lblHint.Text = result
-                                      lblHint.ForeColor = Color.Red
-                                      btnCreate.Enabled = True
-                                  End Sub)
+                        DialogHelper.OnFormThread(Me, Sub()
+                                                          lblHint.Text = result
+                                                          lblHint.ForeColor = Color.Red
+                                                      End Sub)
                         AppState._status.Log(StringResolver.ResolveString(-1111933136), StringResolver.ResolveString(-1111932328), result)
                     End If
                 Else
                     AppState._status.Log(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
-                    Me.Invoke(Sub()
-                                  Me.DialogResult = DialogResult.OK
-                                  Me.Close()
-                                  btnCreate.Enabled = True
-                              End Sub)
+                    DialogHelper.OnFormThread(Me, Sub()
+                                                      Me.DialogResult = DialogResult.OK
+                                                      Me.Close()
+                                                  End Sub)
                 End If
             Else
-                Me.Invoke(Sub()
-                              lblHint.Text = result
-                              lblHint.ForeColor = Color.Red
-                              btnCreate.Enabled = True
-                          End Sub)
+                DialogHelper.OnFormThread(Me, Sub()
+                                                  lblHint.Text = result
+                                                  lblHint.ForeColor = Color.Red
+                                              End Sub)
                 AppState._status.Log(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), result)
             End If
 
-            ' Each branch above re-enables Create in its own Invoke, which lets the user retry
-            ' after an error message; after the form is closed its window is gone.
+            ' Lets the user retry after an error message.
+            DialogHelper.OnFormThread(Me, Sub() btnCreate.Enabled = True)
         Else
-            Me.Invoke(Sub()
-                          btnCreate.Enabled = True
-                          lblHint.Text = StringResolver.ResolveString(-1111933707)
-                          lblHint.ForeColor = Color.Red
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              btnCreate.Enabled = True
+                                              lblHint.Text = StringResolver.ResolveString(-1111933707)
+                                              lblHint.ForeColor = Color.Red
+                                          End Sub)
             AppState._status.Log(StringResolver.ResolveString(-1111933745), StringResolver.ResolveString(-1111932328), StringResolver.ResolveString(-1111933823))
         End If
     End Sub

@@ -50,64 +50,62 @@ Public Class frmPasswordRecord
         AppState._status.Log("Click confirm", "frmPasswordRecord", String.Empty)
         ' Runs on the worker thread: the fields are read, and the controls changed, on the UI
         ' thread through Invoke.
-        Dim fields As String() = CType(Me.Invoke(Function() New String() {TxtId.Text, TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text}), String())
+        Dim fields As String() = CType(DialogHelper.OnFormThread(Me, Function() New String() {TxtId.Text, TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text}), String())
         ' The ID box holds "auto" for a new record (its designer default), "none" when nothing
         ' needs saving, and otherwise the ID of the record to update.
         If fields(0) = "auto" Then
-            Me.Invoke(Sub()
-                          BtnConfirm.Enabled = False
-                          LblHint.Text = "Encrypting and saving to database..."
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              BtnConfirm.Enabled = False
+                                              LblHint.Text = "Encrypting and saving to database..."
+                                          End Sub)
             Dim ValidateFeedback As String = DatabaseManager.AddNewItem(fields(1), fields(2), fields(3), fields(4), fields(5), fields(6), False)
             ' Only the success marker counts as success. Any other returned text is treated as
             ' an error message and shown in the hint label.
             If ValidateFeedback = StringResolver.ResolveString(-1111924432) Then
                 AppState._status.Log("Validation OK", "frmPasswordRecord", String.Empty)
-                Me.Invoke(Sub()
-                              Me.DialogResult = DialogResult.OK
-                              Me.Close()
-                              BtnConfirm.Enabled = True
-                          End Sub)
+                DialogHelper.OnFormThread(Me, Sub()
+                                                  Me.DialogResult = DialogResult.OK
+                                                  Me.Close()
+                                              End Sub)
             Else
                 AppState._status.Log("Validation error: ", "frmPasswordRecord", ValidateFeedback)
-                Me.Invoke(Sub()
-                              LblHint.Text = ValidateFeedback
-                              LblHint.ForeColor = Color.Red
-                              BtnConfirm.Enabled = True
-                          End Sub)
+                DialogHelper.OnFormThread(Me, Sub()
+                                                  LblHint.Text = ValidateFeedback
+                                                  LblHint.ForeColor = Color.Red
+                                              End Sub)
             End If
-            ' Each branch above re-enables the button in its own Invoke, so the user can correct the
-            ' fields and try again after an error; after the form is closed its window is gone.
+            ' The button is re-enabled so the user can correct the fields and try again after an
+            ' error.
+            DialogHelper.OnFormThread(Me, Sub() BtnConfirm.Enabled = True)
         ElseIf fields(0) = "none" Then
             AppState._status.Log("ID OK", "frmPasswordRecord", "No changes")
             ' Re-enabled after the close too, as Confirm was disabled on the click; a caller may show
             ' this form again.
-            Me.Invoke(Sub()
-                          Me.DialogResult = DialogResult.OK
-                          Me.Close()
-                          BtnConfirm.Enabled = True
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              Me.DialogResult = DialogResult.OK
+                                              Me.Close()
+                                              BtnConfirm.Enabled = True
+                                          End Sub)
         Else
-            Me.Invoke(Sub()
-                          BtnConfirm.Enabled = False
-                          LblHint.Text = "Encrypting and saving to database..."
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              BtnConfirm.Enabled = False
+                                              LblHint.Text = "Encrypting and saving to database..."
+                                          End Sub)
             Dim ValidateFeedback As String = DatabaseManager.UpdateItem(fields(0), fields(1), fields(2), fields(3), fields(4), fields(5), fields(6))
             If ValidateFeedback = StringResolver.ResolveString(-1111924432) Then
                 AppState._status.Log("Validation OK", "frmPasswordRecord", ValidateFeedback)
-                Me.Invoke(Sub()
-                              Me.DialogResult = DialogResult.OK
-                              Me.Close()
-                              BtnConfirm.Enabled = True
-                          End Sub)
+                DialogHelper.OnFormThread(Me, Sub()
+                                                  Me.DialogResult = DialogResult.OK
+                                                  Me.Close()
+                                              End Sub)
             Else
-                Me.Invoke(Sub()
-                              LblHint.Text = ValidateFeedback
-                              LblHint.ForeColor = Color.Red
-                              BtnConfirm.Enabled = True
-                          End Sub)
+                DialogHelper.OnFormThread(Me, Sub()
+                                                  LblHint.Text = ValidateFeedback
+                                                  LblHint.ForeColor = Color.Red
+                                              End Sub)
                 AppState._status.Log("Validation error: ", "frmPasswordRecord", ValidateFeedback)
             End If
+            DialogHelper.OnFormThread(Me, Sub() BtnConfirm.Enabled = True)
         End If
     End Sub
 

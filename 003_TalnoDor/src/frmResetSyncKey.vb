@@ -58,31 +58,31 @@ Public Class frmResetSyncKey
         AppState._status.Log(StringResolver.ResolveString(-1111944524), StringResolver.ResolveString(-1111917324), String.Empty)
         ' Runs on the worker thread: the controls are read and changed on the UI thread through
         ' Invoke.
-        Me.Invoke(Sub()
-                      ConfirmButton.Enabled = false
-                      HintLabel.Text = "Please wait..."
-                      DefaultSyncKeyLabel()
-                  End Sub)
-        Dim response As String = DeployedPasswordStore.BuildSyncUrl(CStr(Me.Invoke(Function() SyncKeyField.Text)))
+        DialogHelper.OnFormThread(Me, Sub()
+                                          ConfirmButton.Enabled = false
+                                          HintLabel.Text = "Please wait..."
+                                          DefaultSyncKeyLabel()
+                                      End Sub)
+        Dim response As String = DeployedPasswordStore.BuildSyncUrl(CStr(DialogHelper.OnFormThread(Me, Function() SyncKeyField.Text)))
         ' Only this exact reply counts as success. Any other text is shown to the user and logged
         ' as the error.
         If response = StringResolver.ResolveString(-1111924432) Then
-            Me.Invoke(Sub()
-                          HintLabel.Text = "You have successfully changed your sync key."
-                          HintLabel.ForeColor = Color.Green
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              HintLabel.Text = "You have successfully changed your sync key."
+                                              HintLabel.ForeColor = Color.Green
+                                          End Sub)
             AppState._status.Log(StringResolver.ResolveString(-1111944691), StringResolver.ResolveString(-1111917324), String.Empty)
             ' OK is set only here, so a ShowDialog caller can tell a changed key from a cancel.
-            Me.Invoke(Sub()
-                          Me.DialogResult = DialogResult.OK
-                          Me.Close()
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              Me.DialogResult = DialogResult.OK
+                                              Me.Close()
+                                          End Sub)
         Else
-            Me.Invoke(Sub()
-                          HintLabel.Text = response
-                          HintLabel.ForeColor = Color.Red
-                          ConfirmButton.Enabled = true
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              HintLabel.Text = response
+                                              HintLabel.ForeColor = Color.Red
+                                              ConfirmButton.Enabled = true
+                                          End Sub)
             AppState._status.Log(StringResolver.ResolveString(-1111944664), StringResolver.ResolveString(-1111917324), response)
         End If
     End Sub

@@ -115,21 +115,21 @@ Public Class frmWelcome
         ' Runs on the worker thread: the controls are read and changed on the UI thread through
         ' Invoke. Disabled during the request so another click cannot start a second registration
         ' thread.
-        Me.Invoke(Sub()
-                      btnConfirm.Enabled = False
-                      lblHint.Text = "Preparing..."
-                      UpdateCOLUMNLblStatusLocal()
-                  End Sub)
-        Dim username = "username=" & Net.WebUtility.UrlEncode(CStr(Me.Invoke(Function() txtEmail.Text)))
+        DialogHelper.OnFormThread(Me, Sub()
+                                          btnConfirm.Enabled = False
+                                          lblHint.Text = "Preparing..."
+                                          UpdateCOLUMNLblStatusLocal()
+                                      End Sub)
+        Dim username = "username=" & Net.WebUtility.UrlEncode(CStr(DialogHelper.OnFormThread(Me, Function() txtEmail.Text)))
         Dim registered As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), username, String.Empty)
 
         ' Any other reply is shown as the hint and logged, and the button is enabled again for a
         ' retry.
         If registered = StringResolver.ResolveString(-1111924432) Then
-            Me.Invoke(Sub()
-                          lblHint.Text = "Success! Check out your inbox"
-                          lblHint.ForeColor = Color.Green
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              lblHint.Text = "Success! Check out your inbox"
+                                              lblHint.ForeColor = Color.Green
+                                          End Sub)
             ' The confirmation splash goes through Invoke because this method runs on the worker
             ' thread.
             If Me.InvokeRequired Then
@@ -142,16 +142,16 @@ Public Class frmWelcome
             My.Settings.DefaultStorage = 1
             My.Settings.Save()
             AppState._status.Log("Account created!", "try", String.Empty)
-            Me.Invoke(Sub()
-                          DialogResult = DialogResult.Yes
-                          Close()
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              DialogResult = DialogResult.Yes
+                                              Close()
+                                          End Sub)
         Else
-            Me.Invoke(Sub()
-                          lblHint.Text = registered
-                          lblHint.ForeColor = Color.Red
-                          btnConfirm.Enabled = True
-                      End Sub)
+            DialogHelper.OnFormThread(Me, Sub()
+                                              lblHint.Text = registered
+                                              lblHint.ForeColor = Color.Red
+                                              btnConfirm.Enabled = True
+                                          End Sub)
             AppState._status.Log("Account creation failed!", "try", registered)
         End If
     End Sub
