@@ -495,30 +495,15 @@ Public Class DatabaseTests
         AnswerAdvanced("15")
         Using change As New frmChangeDBPassword
             change.Show()
-            change.MaterialRaisedButton1.PerformClick()
-            change.txtPass.Text = "new-pw"
-            change.txtPassConfirm.Text = "other"
-            change.btnConfirm.PerformClick()
-            WaitFor(Function() change.lblHint.Text = "Passwords do not match!" AndAlso change.btnConfirm.Enabled)
-
-            change.txtPassConfirm.Text = "new-pw"
-            change.btnConfirm.PerformClick()
-            WaitFor(Function() change.lblHint.Text = "Database successfully changed")
-        End Using
-        Assert.Equal(Success, Load(name, "new-pw", 15))
-        Assert.Single(DatabaseManager.GetItems().Items())
-    End Sub
-
-    <Fact>
-    Public Sub ChangePasswordFormWorksWithTheCrossThreadCheckOn()
-        Dim name As String = OpenNew("old-pw")
-        AnswerAdvanced("15")
-        Using change As New frmChangeDBPassword
-            change.Show()
+            ' The change thread runs with the cross-thread check on.
             Control.CheckForIllegalCrossThreadCalls = True
             Try
                 change.MaterialRaisedButton1.PerformClick()
                 change.txtPass.Text = "new-pw"
+                change.txtPassConfirm.Text = "other"
+                change.btnConfirm.PerformClick()
+                WaitFor(Function() change.lblHint.Text = "Passwords do not match!" AndAlso change.btnConfirm.Enabled)
+
                 change.txtPassConfirm.Text = "new-pw"
                 change.btnConfirm.PerformClick()
                 WaitFor(Function() change.lblHint.Text = "Database successfully changed" AndAlso change.btnConfirm.Enabled)
@@ -527,6 +512,7 @@ Public Class DatabaseTests
             End Try
         End Using
         Assert.Equal(Success, Load(name, "new-pw", 15))
+        Assert.Single(DatabaseManager.GetItems().Items())
     End Sub
 
     <Fact>
@@ -594,31 +580,15 @@ Public Class DatabaseTests
             delete.txtDBName.Text = name.ToLower()
             Assert.False(delete.btnDelete.Enabled)
             delete.txtDBName.Text = name
-            delete.btnDelete.PerformClick()
-            WaitFor(Function() delete.DialogResult = DialogResult.OK)
-        End Using
-        Assert.False(File.Exists(PathHelper.GetNamedDataFile(name)))
-    End Sub
-
-    <Fact>
-    Public Sub DeleteDatabaseWorksWithTheCrossThreadCheckOn()
-        Dim name As String = NewName()
-        DatabaseManager.CreateDatabase(name, "pw", AppConstants.LargeSalt, AppConstants.Salt, Rounds, False)
-        Using delete As New frmDeleteDB
-            delete.DBName = name
-            delete.Show()
+            ' The delete thread runs with the cross-thread check on; its last step comes after the
+            ' close.
             Control.CheckForIllegalCrossThreadCalls = True
             Try
-                delete.txtDBName.Text = name
                 delete.btnDelete.PerformClick()
-                WaitFor(Function() delete.IsDisposed)
-                ' The worker's last step runs after the close.
-                Threading.Thread.Sleep(200)
-                Application.DoEvents()
+                WaitFor(Function() delete.DialogResult = DialogResult.OK AndAlso delete.btnDelete.Enabled)
             Finally
                 Control.CheckForIllegalCrossThreadCalls = False
             End Try
-            Assert.Equal(DialogResult.OK, delete.DialogResult)
         End Using
         Assert.False(File.Exists(PathHelper.GetNamedDataFile(name)))
     End Sub

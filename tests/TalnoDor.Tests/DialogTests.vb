@@ -134,25 +134,16 @@ Public Class DialogTests
     Public Sub UpdateShowsTheUpdaterError()
         Using update As New frmUpdate
             update.Show()
-            update.btnUpdate.PerformClick()
-            WaitFor(Function() update.lblHint.ForeColor = Color.Red AndAlso update.btnUpdate.Enabled)
-            Assert.Equal(AppUpdater.GetLastError(), update.lblHint.Text)
-            Assert.StartsWith(StringResolver.ResolveString(-1111889769), update.lblHint.Text)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub UpdateWorkerLeavesTheControlsToTheWindowThread()
-        Using update As New frmUpdate
-            update.Show()
+            ' The update thread runs with the cross-thread check on.
             Control.CheckForIllegalCrossThreadCalls = True
             Try
                 update.btnUpdate.PerformClick()
                 WaitFor(Function() update.lblHint.ForeColor = Color.Red AndAlso update.btnUpdate.Enabled)
-                Assert.Equal(AppUpdater.GetLastError(), update.lblHint.Text)
             Finally
                 Control.CheckForIllegalCrossThreadCalls = False
             End Try
+            Assert.Equal(AppUpdater.GetLastError(), update.lblHint.Text)
+            Assert.StartsWith(StringResolver.ResolveString(-1111889769), update.lblHint.Text)
         End Using
     End Sub
 
@@ -179,26 +170,16 @@ Public Class DialogTests
         Using plugin As New frmImportPlugin
             plugin.Show()
             plugin.ImportCheckBox.Checked = True
-            plugin.ConfirmButton.PerformClick()
-            WaitFor(Function() plugin.HintLabel.ForeColor = Color.Red)
-            Assert.Equal("Plugin File is missing", plugin.HintLabel.Text)
-            Assert.False(File.Exists(PathHelper.GetDataFilePath()))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub PluginDownloadLeavesTheControlsToTheWindowThread()
-        Using plugin As New frmImportPlugin
-            plugin.Show()
-            plugin.ImportCheckBox.Checked = True
+            ' The download thread runs with the cross-thread check on.
             Control.CheckForIllegalCrossThreadCalls = True
             Try
                 plugin.ConfirmButton.PerformClick()
                 WaitFor(Function() plugin.HintLabel.ForeColor = Color.Red)
-                Assert.Equal("Plugin File is missing", plugin.HintLabel.Text)
             Finally
                 Control.CheckForIllegalCrossThreadCalls = False
             End Try
+            Assert.Equal("Plugin File is missing", plugin.HintLabel.Text)
+            Assert.False(File.Exists(PathHelper.GetDataFilePath()))
         End Using
     End Sub
 

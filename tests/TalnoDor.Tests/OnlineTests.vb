@@ -42,18 +42,7 @@ Public Class OnlineTests
         Settings.Default.OnlineSyncKey = String.Empty
         Using form As New frmEnterApiKey
             form.Show()
-            form.ApiKeyTextBox.Text = "A1b2-C3d4"
-            form.btnConfirm.PerformClick()
-            WaitFor(Function() form.DialogResult = DialogResult.OK)
-        End Using
-        Assert.Equal("A1b2-C3d4", Settings.Default.OnlineSyncKey)
-    End Sub
-
-    <Fact>
-    Public Sub ApiKeyIsSavedWithTheCrossThreadCheckOn()
-        Settings.Default.OnlineSyncKey = String.Empty
-        Using form As New frmEnterApiKey
-            form.Show()
+            ' The key check thread runs with the cross-thread check on.
             Control.CheckForIllegalCrossThreadCalls = True
             Try
                 form.ApiKeyTextBox.Text = "A1b2-C3d4"
@@ -162,21 +151,8 @@ Public Class OnlineTests
     Public Sub DeploymentAccountIsDeleted()
         Settings.Default.OnlineSyncKey = "delete-key"
         Directory.CreateDirectory(StandIn.UserFolder("delete-key"))
-        Dialogs.Answer(Sub(box) box.DialogResult = DialogResult.OK)
-        Using form As New frmDeploymentControl
-            form.Show()
-            form.SyncButton.PerformClick()
-            WaitFor(Function() form.lblResetHint.ForeColor = Drawing.Color.Green OrElse form.lblResetHint.ForeColor = Drawing.Color.Red)
-            Assert.Equal("Your local account data has been successfully erased from our servers...", form.lblResetHint.Text)
-        End Using
-        Assert.False(Directory.Exists(StandIn.UserFolder("delete-key")))
-    End Sub
-
-    <Fact>
-    Public Sub DeploymentAccountIsDeletedWithTheCrossThreadCheckOn()
-        Settings.Default.OnlineSyncKey = "delete-key-2"
-        Directory.CreateDirectory(StandIn.UserFolder("delete-key-2"))
-        ' The message box turns the check off as it loads, so it is turned on as the box is answered.
+        ' The message box turns the cross-thread check off as it loads, so it is turned on as the
+        ' box is answered and the delete thread runs with it.
         Dialogs.Answer(Sub(box)
                            Control.CheckForIllegalCrossThreadCalls = True
                            box.DialogResult = DialogResult.OK
@@ -186,12 +162,12 @@ Public Class OnlineTests
             Try
                 form.SyncButton.PerformClick()
                 WaitFor(Function() form.lblResetHint.ForeColor = Drawing.Color.Green OrElse form.lblResetHint.ForeColor = Drawing.Color.Red)
-                Assert.Equal("Your local account data has been successfully erased from our servers...", form.lblResetHint.Text)
             Finally
                 Control.CheckForIllegalCrossThreadCalls = False
             End Try
+            Assert.Equal("Your local account data has been successfully erased from our servers...", form.lblResetHint.Text)
         End Using
-        Assert.False(Directory.Exists(StandIn.UserFolder("delete-key-2")))
+        Assert.False(Directory.Exists(StandIn.UserFolder("delete-key")))
     End Sub
 
     <Fact>
@@ -210,17 +186,7 @@ Public Class OnlineTests
     Public Sub TrialIsRefused()
         Using form As New frmPremiumBuyPersonal
             form.Show()
-            form.ConfirmButton.PerformClick()
-            WaitFor(Function() form.HintLabel.ForeColor = Drawing.Color.Red)
-            Assert.Equal("The trial cannot be activated: no licence can be issued.", form.HintLabel.Text)
-            Assert.False(form.blnTrialActivated)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub TrialIsRefusedWithTheCrossThreadCheckOn()
-        Using form As New frmPremiumBuyPersonal
-            form.Show()
+            ' The trial thread runs with the cross-thread check on.
             Control.CheckForIllegalCrossThreadCalls = True
             Try
                 form.ConfirmButton.PerformClick()
