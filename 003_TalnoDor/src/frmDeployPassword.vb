@@ -87,7 +87,7 @@ Public Class frmDeployPassword
 
         AppState._status.Log(My.Resources.Validating, My.Resources.Dev, String.Empty)
 
-        Dim validOry As String = DeployedPasswordStore.BuildSyncUrl(CStr(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text)))
+        Dim validOry As String = DeployedPasswordStore.BuildSyncUrl(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text))
 
         ' Only a result starting with the Lock resource counts as valid. Any other text is treated
         ' as an error message and shown to the user.
@@ -197,7 +197,7 @@ Public Class frmDeployPassword
                                       End Sub)
 
         'Attempt to deploy to the server
-        Dim deployVerf As String = DeployedPasswordStore.UploadPassword(CStr(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text)), pwBase64, ItemTemp)
+        Dim deployVerf As String = DeployedPasswordStore.UploadPassword(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text), pwBase64, ItemTemp)
 
         ' Only an exact match with DeloySuccess is a success. Any other returned string is shown
         ' as the error.

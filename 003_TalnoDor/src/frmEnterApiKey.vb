@@ -129,7 +129,7 @@ Public Class frmEnterApiKey
     End Sub
 
     Private Function TestAPIKey() As String
-        Dim url As String = "https://api.sync.example/sync/apicheck?apiKey=" & CStr(DialogHelper.OnFormThread(Me, Function() ApiKeyTextBox.Text))
+        Dim url As String = "https://api.sync.example/sync/apicheck?apiKey=" & DialogHelper.OnFormThread(Me, Function() ApiKeyTextBox.Text)
         Dim res As String = CryptoService.GetRequest(url, String.Empty)
 
         ' Only a response starting with {"Success counts as valid; any other text, an error

@@ -111,12 +111,12 @@ Public Class frmMigrateToCloud
                                           SetThemeColors()
                                       End Sub)
 
-        If CInt(DialogHelper.OnFormThread(Me, Function() Me.DatabasesComboBox.SelectedIndex)) >= 0 Then
+        If DialogHelper.OnFormThread(Me, Function() Me.DatabasesComboBox.SelectedIndex) >= 0 Then
 
-            Dim dbName As String = CStr(DialogHelper.OnFormThread(Me, Function() Me.NameField.Text))
+            Dim dbName As String = DialogHelper.OnFormThread(Me, Function() Me.NameField.Text)
             If dbName <> String.Empty Then
 
-                Dim dbFile As String = CStr(DialogHelper.OnFormThread(Me, Function() Me.DatabasesComboBox.Items(Me.DatabasesComboBox.SelectedIndex)))
+                Dim dbFile As String = DialogHelper.OnFormThread(Me, Function() Me.DatabasesComboBox.Items(Me.DatabasesComboBox.SelectedIndex))
                 Dim dbFullPath As String = PathHelper.GetNamedDataFile(dbFile)
 
                 ' A file that cannot be read is shown as the error, as a failed upload is.

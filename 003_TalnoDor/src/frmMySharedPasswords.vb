@@ -132,14 +132,14 @@ Public Class frmMySharedPasswords
         ' The selection may have changed between starting this thread and running it, so it is
         ' checked again. The worker threads read and change the controls on the UI thread through
         ' Invoke.
-        If CInt(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Count)) <= 0 Then
+        If DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Count) <= 0 Then
             Exit Sub
         End If
 
         ' The list row index is used as the store index, so this relies on lv1 rows being in the
         ' same order as DeployedPasswordStore._deployedPasswords, which is how UpdateDisplay
         ' builds them.
-        Dim _tempPassword As PasswordItem = DeployedPasswordStore.GetDeployedPassword(CInt(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Item(0).Index)))
+        Dim _tempPassword As PasswordItem = DeployedPasswordStore.GetDeployedPassword(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Item(0).Index))
         ' An empty store entry has nothing to show; the imports skip such entries too.
         If _tempPassword Is Nothing Then
             Exit Sub
@@ -282,7 +282,7 @@ Public Class frmMySharedPasswords
         DialogHelper.OnFormThread(Me, Sub() txtNotes.Text = "STANDBY....")
         Dim _row As ListViewItem
         Dim _qty_imported As Integer = 0
-        For Each _row In CType(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
+        For Each _row In DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList())
 
             Dim _tPass As PasswordItem = DeployedPasswordStore.GetDeployedPassword(_row.Index)
             If Not _tPass Is Nothing Then
@@ -351,7 +351,7 @@ Public Class frmMySharedPasswords
 
             Dim id As Integer
             Dim temp_status As String
-            For Each lvi As ListViewItem In CType(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
+            For Each lvi As ListViewItem In DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList())
 
                 ' Relies on the list text being a whole number; other text throws when converted
                 ' to Integer.
@@ -373,7 +373,7 @@ Public Class frmMySharedPasswords
             AppState._status.Log("Deleting ALL online password(s).", "Sync Manager", String.Empty)
 
             Dim temp_status As String
-            For Each lvi As ListViewItem In CType(DialogHelper.OnFormThread(Me, Function() lv1.Items.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
+            For Each lvi As ListViewItem In DialogHelper.OnFormThread(Me, Function() lv1.Items.Cast(Of ListViewItem)().ToList())
 
                 Dim id As Integer = lvi.Text
                 Dim _params As String = "password_id=" & My.Settings.OnlineSyncKey & "&to_delete=" & id
@@ -398,7 +398,7 @@ Public Class frmMySharedPasswords
                                       End Sub)
 
         ' The text just shown to the user is logged as the details of this entry.
-        AppState._status.Log("Delete process complete.", "Sync Manager", CStr(DialogHelper.OnFormThread(Me, Function() txtNotes.Text)))
+        AppState._status.Log("Delete process complete.", "Sync Manager", DialogHelper.OnFormThread(Me, Function() txtNotes.Text))
 
         DialogHelper.OnFormThread(Me, Sub()
                                           IsSyncing = False

@@ -50,7 +50,7 @@ Public Class frmPasswordRecord
         AppState._status.Log("Click confirm", "frmPasswordRecord", String.Empty)
         ' Runs on the worker thread: the fields are read, and the controls changed, on the UI
         ' thread through Invoke.
-        Dim fields As String() = CType(DialogHelper.OnFormThread(Me, Function() New String() {TxtId.Text, TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text}), String())
+        Dim fields As String() = DialogHelper.OnFormThread(Me, Function() New String() {TxtId.Text, TxtUrl.Text, TxtUsername.Text, txtPassword.Text, TxtEmail.Text, TxtDescription.Text, TxtNotes.Text})
         ' The ID box holds "auto" for a new record (its designer default), "none" when nothing
         ' needs saving, and otherwise the ID of the record to update.
         If fields(0) = "auto" Then

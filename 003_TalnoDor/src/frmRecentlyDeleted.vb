@@ -111,7 +111,7 @@ Public Class frmRecentlyDeleted
 
         Dim x As String
 
-        For Each i As ListViewItem In CType(DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList()), List(Of ListViewItem))
+        For Each i As ListViewItem In DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList())
             x = CStr(i.Tag)
             DatabaseManager.RestoreItem(x)
             mRestoredCount = mRestoredCount + 1

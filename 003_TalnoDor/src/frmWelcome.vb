@@ -120,7 +120,7 @@ Public Class frmWelcome
                                           lblHint.Text = "Preparing..."
                                           UpdateCOLUMNLblStatusLocal()
                                       End Sub)
-        Dim username = "username=" & Net.WebUtility.UrlEncode(CStr(DialogHelper.OnFormThread(Me, Function() txtEmail.Text)))
+        Dim username = "username=" & Net.WebUtility.UrlEncode(DialogHelper.OnFormThread(Me, Function() txtEmail.Text))
         Dim registered As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), username, String.Empty)
 
         ' Any other reply is shown as the hint and logged, and the button is enabled again for a
