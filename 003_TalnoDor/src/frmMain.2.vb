@@ -119,8 +119,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ShowStatusMessage(status As String)
-        ' The sync worker raises this; BeginInvoke hands it to the UI thread without waiting on it.
-        If InvokeRequired Then
+        ' The sync worker raises this; BeginInvoke hands it to the UI thread without waiting on it,
+        ' while the window is there to take it.
+        If IsHandleCreated AndAlso InvokeRequired Then
             BeginInvoke(New DatabaseManager.StatusHandler(AddressOf ShowStatusMessage), status)
             Return
         End If
