@@ -122,7 +122,7 @@ Public Class frmDeployPassword
             ' SetTempValidationState takes no arguments because it runs through MethodInvoker, so
             ' the error text is handed over in this field.
             pwStringValue = validOry
-            If Me.InvokeRequired Then
+            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 Me.Invoke(New MethodInvoker(AddressOf SetTempValidationState))
             Else
                 SetTempValidationState()
@@ -211,7 +211,7 @@ Public Class frmDeployPassword
         Else
             'Set error message
             pwStringValue = deployVerf
-            If Me.InvokeRequired Then
+            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 Me.Invoke(New MethodInvoker(AddressOf SetDeployState))
             Else
                 SetDeployState()

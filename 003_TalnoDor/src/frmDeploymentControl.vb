@@ -100,7 +100,7 @@ Public Class frmDeploymentControl
         Else
             'Set fail label.
             AccountDeletionErrMessage = Response
-            If Me.InvokeRequired Then
+            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 ' Invoke blocks until the error dialog is closed, so the button is re-enabled and
                 ' the red label shown only after the user dismisses it.
                 Me.Invoke(New MethodInvoker(AddressOf DeleteButtonClickActionAsyncFail))

@@ -80,7 +80,7 @@ Public Class frmEnterApiKey
 
             ' Saving the key and closing the dialog run on the UI thread, so the result is passed
             ' back with Invoke.
-            If Me.InvokeRequired Then
+            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 Me.Invoke(New UiCallback(AddressOf KeyWorked))
             Else
                 KeyWorked()
@@ -88,7 +88,7 @@ Public Class frmEnterApiKey
 
             AppState._status.Log("Enter Api Key {VK} Key Test Passed", "frmEnterApiKey", String.Empty)
         Else
-            If Me.InvokeRequired Then
+            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 Me.Invoke(New UiCallback(AddressOf KeyFailed))
             Else
                 KeyFailed()

@@ -180,7 +180,7 @@ Public Class frmImportPasswords
         ' Saved once, after all items are added.
         DatabaseManager.SaveDatabase(False)
 
-        If Me.InvokeRequired Then
+        If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
             ' ProcessImport runs on a worker thread. Invoke waits for the summary to return before
             ' the form closes.
             Me.Invoke(New ShowSummaryDelegate(AddressOf ShowConfirmationDialog))

@@ -407,7 +407,7 @@ Public Class frmMySharedPasswords
 
         ' This runs on the worker thread, so the list rebuild is sent to the UI thread, and Invoke
         ' waits for it to finish.
-        If Me.InvokeRequired Then
+        If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
             Me.Invoke(New MethodInvoker(AddressOf UpdateDisplay))
         Else
             UpdateDisplay()

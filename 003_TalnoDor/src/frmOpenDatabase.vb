@@ -281,13 +281,13 @@ Public Class frmOpenDatabase
                 If OnlineRadioButton.Checked Then
                     Me.HintLabel.Text = "List is being downloaded.."
                     dbList = DatabaseManager.FetchRemoteDatabases(String.Empty)
-                    If Me.InvokeRequired Then
+                    If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                         Me.Invoke(New MethodInvoker(AddressOf loadDBListOnline))
                     Else
                         loadDBListOnline()
                     End If
                 Else
-                    If Me.InvokeRequired Then
+                    If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                         Me.Invoke(New MethodInvoker(AddressOf loadDBList))
                     Else
                         loadDBList()
@@ -329,7 +329,7 @@ Public Class frmOpenDatabase
         Me.loadingOnline = False
 
         If LocalRadioButton.Checked Then 'Show local database list
-            If Me.InvokeRequired Then
+            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 Me.Invoke(New MethodInvoker(AddressOf loadDBList))
             Else
                 loadDBList()
@@ -349,7 +349,7 @@ Public Class frmOpenDatabase
                 AppState._status.Log("Parsed existing API key", "openDB", String.Empty)
             End If
 
-            If Me.InvokeRequired Then
+            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 Me.Invoke(New MethodInvoker(AddressOf loadDBListOnline))
             Else
                 loadDBListOnline()

@@ -120,7 +120,7 @@ Public Class frmRecentlyDeleted
         ' The vault is saved before PopulateLV rereads the items.
         DatabaseManager.SaveDatabase(False)
 
-        If InvokeRequired Then
+        If IsHandleCreated AndAlso InvokeRequired Then
             ' Invoke blocks until each call finishes on the UI thread, so the splash shows before
             ' the list is refreshed.
             Invoke(New UpdateDelegate(AddressOf ShowRestoredSplash))

@@ -132,7 +132,7 @@ Public Class frmWelcome
                                           End Sub)
             ' The confirmation splash goes through Invoke because this method runs on the worker
             ' thread.
-            If Me.InvokeRequired Then
+            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 Me.Invoke(New ShowMessageDelegate(AddressOf enabledbutton))
             Else
                 enabledbutton()
