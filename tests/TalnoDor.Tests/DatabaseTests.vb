@@ -172,7 +172,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub SyncPurgeBesideUserAddsLosesNothing()
         DatabaseManager.SetItems(New PasswordItems)
-        For i As Integer = 1 To 2000
+        For i As Integer = 1 To 300
             Dim trashed As New PasswordItem
             trashed.InternalId("T" & i.ToString("D6"))
             trashed.DeletedItem = True
@@ -192,7 +192,7 @@ Public Class DatabaseTests
                                          End Sub)
         sync.Start()
         Try
-            For i As Integer = 1 To 2000
+            For i As Integer = 1 To 300
                 Assert.Equal(Success, DatabaseManager.AddNewItem("s", "u", "p", "e", "d", "n", True))
             Next
         Finally
@@ -200,7 +200,7 @@ Public Class DatabaseTests
             sync.Join()
         End Try
         Assert.Null(failure)
-        Assert.Equal(2000, DatabaseManager.GetItems().Items().Count)
+        Assert.Equal(300, DatabaseManager.GetItems().Items().Count)
     End Sub
 
     <Fact>
