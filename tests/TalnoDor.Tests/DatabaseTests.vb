@@ -181,16 +181,19 @@ Public Class DatabaseTests
         Next
         Dim adding As Boolean = True
         Dim failure As Exception = Nothing
+        Dim running As New Threading.ManualResetEvent(False)
         Dim sync As New Threading.Thread(Sub()
                                              Try
-                                                 Do While adding
+                                                 running.Set()
+                                                 Do
                                                      DatabaseManager.PurgeDeletedItems()
-                                                 Loop
+                                                 Loop While adding
                                              Catch ex As Exception
                                                  failure = ex
                                              End Try
                                          End Sub)
         sync.Start()
+        running.WaitOne()
         Try
             For i As Integer = 1 To 300
                 Assert.Equal(Success, DatabaseManager.AddNewItem("s", "u", "p", "e", "d", "n", True))
