@@ -16,8 +16,7 @@ Public Class Theme
 
     Public Function LoadTheme(fl As FileInfo) As Boolean
         If fl.Exists Then
-            Dim Theme As String = File.ReadAllText(fl.FullName)
-            Return LoadTheme(Theme)
+            Return LoadTheme(File.ReadAllText(fl.FullName))
         Else
             Return False
         End If
