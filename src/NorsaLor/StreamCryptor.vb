@@ -123,8 +123,7 @@ Public Class StreamCryptor
                     If bytesRead = chunk_size Then
                         src.Plaintext = input_data
                     Else
-                        Dim idx As Integer = bytesRead - 1
-                        ReDim src.Plaintext(idx)
+                        ReDim src.Plaintext(bytesRead - 1)
                         Array.Copy(input_data, src.Plaintext, bytesRead)
                     End If
 
@@ -182,8 +181,7 @@ Public Class StreamCryptor
                     If bytesRead = chunk_size Then
                         src.Plaintext = input_data
                     Else
-                        Dim idx As Integer = bytesRead - 1
-                        ReDim src.Plaintext(idx)
+                        ReDim src.Plaintext(bytesRead - 1)
                         Array.Copy(input_data, src.Plaintext, bytesRead)
                     End If
 
