@@ -1,6 +1,6 @@
 Public Class ByteCryptor
 
-    Private src As BlockCipher
+    Private cipher As BlockCipher
 
 
     Private InitVector As Byte()
@@ -15,8 +15,8 @@ Public Class ByteCryptor
     ''' <param name="iterations">The iteration count to use for password generation</param>
     Sub New(password As String, salt As String, init_vector As String, iterations As Integer)
 
-        src = New BlockCipher
-        src.Initialize(password, salt, iterations)
+        cipher = New BlockCipher
+        cipher.Initialize(password, salt, iterations)
 
         'Derive an Initialization Vector using the provided salt and init_vector
         InitVector = KeyDeriver.String2InitVector(16, init_vector, salt, iterations)
@@ -39,12 +39,12 @@ Public Class ByteCryptor
 
 
         'Initialize the Encryption Instance
-        src.Plaintext = plaintext
-        src.PlaintextLength = plaintext.Length
-        src.Initial_Vector = InitVector
-        src.Encrypt()
+        cipher.Plaintext = plaintext
+        cipher.PlaintextLength = plaintext.Length
+        cipher.Initial_Vector = InitVector
+        cipher.Encrypt()
 
-        Return src.Ciphertext.ToArray
+        Return cipher.Ciphertext.ToArray
 
     End Function
 
@@ -62,12 +62,12 @@ Public Class ByteCryptor
         End If
 
         'Initialize the Decryption Instance
-        src.Plaintext = ciphertext
-        src.PlaintextLength = ciphertext.Length
-        src.Initial_Vector = InitVector
-        src.Decrypt()
+        cipher.Plaintext = ciphertext
+        cipher.PlaintextLength = ciphertext.Length
+        cipher.Initial_Vector = InitVector
+        cipher.Decrypt()
 
-        Return src.Ciphertext.ToArray
+        Return cipher.Ciphertext.ToArray
     End Function
 
 End Class

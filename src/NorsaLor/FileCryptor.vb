@@ -4,7 +4,7 @@ Imports System.Threading
 Public Class FileCryptor
 
     Private thrdCrypt As Thread
-    Private src As BlockCipher
+    Private cipher As BlockCipher
     Private InitVector As Byte()
 
     ''' <summary>
@@ -37,8 +37,8 @@ Public Class FileCryptor
     ''' <param name="iterations">The iteration count to use for password generation</param>
     Sub New(password As String, salt As String, init_vector As String, iterations As Integer)
 
-        src = New BlockCipher
-        src.Initialize(password, salt, iterations)
+        cipher = New BlockCipher
+        cipher.Initialize(password, salt, iterations)
 
         'Derive an Initialization Vector using the provided salt and init_vector
         InitVector = KeyDeriver.String2InitVector(16, init_vector, salt, iterations)
@@ -99,8 +99,8 @@ Public Class FileCryptor
     Private Sub EncryptFile()
 
         'Initialize the Encryption Instance
-        src.Plaintext = Nothing
-        src.Initial_Vector = InitVector
+        cipher.Plaintext = Nothing
+        cipher.Initial_Vector = InitVector
 
         Dim chunk_size As Integer = 16
         Dim input_data As Byte()
@@ -124,17 +124,17 @@ Public Class FileCryptor
                 Do While bytesRead > 0
                     totalBytes += bytesRead
 
-                    'Copy to src.Plaintext
+                    'Copy to cipher.Plaintext
                     If bytesRead = chunk_size Then
-                        src.Plaintext = input_data
+                        cipher.Plaintext = input_data
                     Else
-                        ReDim src.Plaintext(bytesRead - 1)
-                        Array.Copy(input_data, src.Plaintext, bytesRead)
+                        ReDim cipher.Plaintext(bytesRead - 1)
+                        Array.Copy(input_data, cipher.Plaintext, bytesRead)
                     End If
 
-                    src.PlaintextLength = bytesRead
-                    src.Encrypt()
-                    outStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
+                    cipher.PlaintextLength = bytesRead
+                    cipher.Encrypt()
+                    outStream.Write(cipher.Ciphertext.ToArray, 0, cipher.Ciphertext.Count)
 
                     'Fire the Progress Event
                     RaiseEvent Progress(CalculatePercentComplete(totalBytes, fileLength))
@@ -162,8 +162,8 @@ Public Class FileCryptor
     Private Sub DecryptFile()
 
         'Initialize the Decryption Instance
-        src.Plaintext = Nothing
-        src.Initial_Vector = InitVector
+        cipher.Plaintext = Nothing
+        cipher.Initial_Vector = InitVector
 
         Dim chunk_size As Integer = 16
         Dim input_data As Byte()
@@ -187,17 +187,17 @@ Public Class FileCryptor
                 Do While bytesRead > 0
                     totalBytes += bytesRead
 
-                    'Copy to src.Plaintext
+                    'Copy to cipher.Plaintext
                     If bytesRead = chunk_size Then
-                        src.Plaintext = input_data
+                        cipher.Plaintext = input_data
                     Else
-                        ReDim src.Plaintext(bytesRead - 1)
-                        Array.Copy(input_data, src.Plaintext, bytesRead)
+                        ReDim cipher.Plaintext(bytesRead - 1)
+                        Array.Copy(input_data, cipher.Plaintext, bytesRead)
                     End If
 
-                    src.PlaintextLength = bytesRead
-                    src.Decrypt()
-                    outStream.Write(src.Ciphertext.ToArray, 0, src.Ciphertext.Count)
+                    cipher.PlaintextLength = bytesRead
+                    cipher.Decrypt()
+                    outStream.Write(cipher.Ciphertext.ToArray, 0, cipher.Ciphertext.Count)
 
                     'Fire the Progress Event
                     RaiseEvent Progress(CalculatePercentComplete(totalBytes, fileLength))

@@ -1,6 +1,6 @@
 Public Class StringCryptor
 
-    Private src As BlockCipher
+    Private cipher As BlockCipher
     Private InitVector As Byte()
 
 
@@ -13,8 +13,8 @@ Public Class StringCryptor
     ''' <param name="iterations">The iteration count to use for password generation</param>
     Sub New(password As String, salt As String, init_vector As String, iterations As Integer)
 
-        src = New BlockCipher
-        src.Initialize(password, salt, iterations)
+        cipher = New BlockCipher
+        cipher.Initialize(password, salt, iterations)
 
         'Derive an Initialization Vector using the provided salt and init_vector
         InitVector = KeyDeriver.String2InitVector(16, init_vector, salt, iterations)
@@ -35,9 +35,9 @@ Public Class StringCryptor
         End If
 
         'Set the Initial Vector
-        src.Initial_Vector = InitVector
+        cipher.Initial_Vector = InitVector
 
-        Return src.Encrypt(plaintext)
+        Return cipher.Encrypt(plaintext)
 
     End Function
 
@@ -55,9 +55,9 @@ Public Class StringCryptor
         End If
 
         'Set the Initial Vector
-        src.Initial_Vector = InitVector
+        cipher.Initial_Vector = InitVector
 
-        Return src.Decrypt(ciphertext)
+        Return cipher.Decrypt(ciphertext)
     End Function
 
 
