@@ -7,9 +7,9 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Starts the shared-password sync in the background only for a signed-in, authenticated user.
-    ''' Otherwise the click does nothing and shows no message.
+    ''' Otherwise the tick does nothing and shows no message.
     ''' </summary>
-    Private Shared Sub OnLaunchThreadClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrDeploymentRefresh.Tick
+    Private Shared Sub OnDeploymentRefreshTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrDeploymentRefresh.Tick
         If AppState._currentUser IsNot Nothing Then
             If AppState._currentUser.IsAuthenticated() Then
 
@@ -49,7 +49,7 @@ Partial Public Class frmMain
                         EditMySharedPasswords.Owner = Me
                         EditMySharedPasswords.ShowDialog()
                         ' ShowDialog blocks, so the sync starts only after the editor has closed.
-                        RunInStaThread()
+                        StartDeployedPasswordSync()
                         Exit Do
                     End If
 
@@ -91,10 +91,10 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Same background sync as the launch handler. It is not joined, so this returns at once and
+    ''' Same background sync as the refresh tick. It is not joined, so this returns at once and
     ''' the caller never waits for the sync.
     ''' </summary>
-    Private Sub RunInStaThread()
+    Private Sub StartDeployedPasswordSync()
         Dim ThreadUpdate As New Threading.Thread(AddressOf DeployedPasswordStore.SyncDeployedPasswords)
         ThreadUpdate.TrySetApartmentState(System.Threading.ApartmentState.STA)
         ThreadUpdate.Start()
@@ -104,15 +104,15 @@ Partial Public Class frmMain
         OpenSharedPasswords()
     End Sub
 
-    Private Sub OnEditPasswordClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
-        EditSelectedPassword()
+    Private Sub OnShareSelectedClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
+        ShareSelectedPassword()
     End Sub
 
     ''' <summary>
     ''' Fills the deploy form from the selected entry and shows it modally. It has the same user and
     ''' authentication checks as OpenSharedPasswords.
     ''' </summary>
-    Private Sub EditSelectedPassword()
+    Private Sub ShareSelectedPassword()
         AppState._status.Log(StringResolver.ResolveString(-1111938758), StringResolver.ResolveString(-1111938079), String.Empty)
 
         If AppState._currentUser IsNot Nothing Then
@@ -203,7 +203,7 @@ Partial Public Class frmMain
     ''' Starts over: closes the database when reset is True, then asks to open one again. It runs
     ''' on its own thread, so the window is reached through Invoke.
     ''' </summary>
-    Private Sub SetLockedFlag(ByVal reset As Object)
+    Private Sub CloseAndReopenDatabase(ByVal reset As Object)
         If CBool(reset) Then Invoke(New ThreadAction(AddressOf CloseDatabase))
         Invoke(New ThreadAction(AddressOf OpenDatabase))
     End Sub
@@ -221,7 +221,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Asks for the API key of the online account, then shows the sync panel to match.
     ''' </summary>
-    Private Sub StartDirtyCustomization() Handles RaisedButton1.Click
+    Private Sub AskApiKey() Handles RaisedButton1.Click
         Dim EnterApiKey As New frmEnterApiKey
         EnterApiKey.Owner = Me
         EnterApiKey.ShowDialog()
@@ -232,7 +232,7 @@ Partial Public Class frmMain
     ''' Auto-type: gives the focus back to the window that had it, then types the user name, Tab
     ''' and the password there. It runs on its own thread.
     ''' </summary>
-    Private Sub SetSelectedItem(ByVal item As Object)
+    Private Sub AutoType(ByVal item As Object)
         Dim selectedItem As PasswordItem = CType(item, PasswordItem)
         Invoke(New ThreadAction(Sub() WindowState = FormWindowState.Minimized))
         Threading.Thread.Sleep(500)
@@ -276,9 +276,9 @@ Partial Public Class frmMain
 
     Private Sub OnListDoubleClick() Handles ListView.DoubleClick
         If My.Settings.DoubleClickAction = 0 Then
-            CopyEntryNameToClipboard()
+            CopyPasswordToClipboard()
         Else
-            EditSelectedPassword2()
+            EditSelectedPassword()
         End If
     End Sub
 
@@ -304,11 +304,11 @@ Partial Public Class frmMain
     ''' The start: the welcome on the first run (Yes means the online account), then the prompt to
     ''' open a database.
     ''' </summary>
-    Private Sub OnShown() Handles Me.Shown
+    Private Sub OnFormShown() Handles Me.Shown
         If Not My.Settings.WelcomeShown Then
             Dim Welcome As New frmWelcome
             Welcome.Owner = Me
-            If Welcome.ShowDialog() = DialogResult.Yes Then StartDirtyCustomization()
+            If Welcome.ShowDialog() = DialogResult.Yes Then AskApiKey()
         End If
         OpenDatabase()
     End Sub

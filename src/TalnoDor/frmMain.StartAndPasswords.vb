@@ -16,7 +16,7 @@ Partial Public Class frmMain
     Private Shared WithEvents DeploymentRefreshTimer As Timer
 
 
-    Private Sub OnRefreshTick(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadMainForm()
     End Sub
 
@@ -28,7 +28,7 @@ Partial Public Class frmMain
             Control.CheckForIllegalCrossThreadCalls = False
 
             ' ==== CHECKS ====
-            CheckLicense()
+            RunRequestedAutoUpdate()
             AppState._status.Log(StringResolver.ResolveString(-1111928725), "Load", String.Empty)
             If AppUpdater.HasSilentFlag Then
                 My.Settings.Upgrade()
@@ -64,7 +64,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub CheckLicense()
+    Private Sub RunRequestedAutoUpdate()
 
         If AppUpdater.HasNoUpdateFlag Then
             AppState._status.Log(StringResolver.ResolveString(-1111928573), StringResolver.ResolveString(-1111925025), StringResolver.ResolveString(-1111925039))
@@ -98,13 +98,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub RunOnStaThread(reset As Boolean)
-        Dim StartProceduresThread As New Threading.Thread(AddressOf SetLockedFlag)
+        Dim StartProceduresThread As New Threading.Thread(AddressOf CloseAndReopenDatabase)
         StartProceduresThread.TrySetApartmentState(Threading.ApartmentState.STA)
         StartProceduresThread.Start(reset)
     End Sub
 
     Private Sub RegisterCallbacks()
-        ClipboardCleaner.SetCallback(AddressOf ShowPasswordCount)
+        ClipboardCleaner.SetCallback(AddressOf ShowCurrentDatabase)
         AddHandler DatabaseManager.StatusChanged, AddressOf ShowStatusMessage
         AddHandler DatabaseManager.ProgressChanged, AddressOf OnListChanged
     End Sub
@@ -138,7 +138,7 @@ Partial Public Class frmMain
         LabelFourteen.Text = status
     End Sub
 
-    Private Sub ShowPasswordCount()
+    Private Sub ShowCurrentDatabase()
         LabelFive.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
     End Sub
 
@@ -195,7 +195,7 @@ Partial Public Class frmMain
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
     End Sub
-    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonTwo.CheckedChanged
+    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonTwo.CheckedChanged
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 
@@ -208,7 +208,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonOne.CheckedChanged
+    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonOne.CheckedChanged
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 
@@ -226,7 +226,7 @@ Partial Public Class frmMain
             RefreshListColumnWidths()
         End If
     End Sub
-    Private Sub OnListMouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseMove, ListView.MouseMove
+    Private Sub OnMouseActivity(sender As Object, e As MouseEventArgs) Handles Me.MouseMove, ListView.MouseMove
         _idleSeconds = 0
 
     End Sub
@@ -283,7 +283,7 @@ Partial Public Class frmMain
 
         ElseIf res = DialogResult.Ignore Then
             ' The user does not want to open a database.
-            StartDirtyCustomization()
+            AskApiKey()
         End If
 
     End Sub
@@ -349,7 +349,7 @@ Partial Public Class frmMain
                 Timer1.Enabled = True
             End If
         ElseIf res = DialogResult.Ignore Then
-            StartDirtyCustomization()
+            AskApiKey()
         End If
     End Sub
 
@@ -479,10 +479,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OnEditClicked(sender As Object, e As EventArgs) Handles MenuItemTwo.Click
-        EditSelectedPassword2()
+        EditSelectedPassword()
     End Sub
 
-    Private Sub EditSelectedPassword2()
+    Private Sub EditSelectedPassword()
 
         AppState._status.Log("Opening the form to modify the corresponding password item.", "Item Modification", String.Empty)
 
@@ -537,11 +537,11 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub OnCopyNameClicked(sender As Object, e As EventArgs) Handles MenuItemFour.Click
-        CopyEntryNameToClipboard()
+    Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs) Handles MenuItemFour.Click
+        CopyPasswordToClipboard()
     End Sub
 
-    Private Sub CopyEntryNameToClipboard()
+    Private Sub CopyPasswordToClipboard()
         ' Copying to clipboard the password of selection
         If ListView.SelectedItems.Count > 0 Then
             ClipboardCleaner.SetClipboardText(DatabaseManager.GetItemPassword(ListView.SelectedItems(0).Text))
@@ -560,7 +560,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs) Handles MenuItemNine.Click
+    Private Sub OnCopyEmailClicked(sender As Object, e As EventArgs) Handles MenuItemNine.Click
         If ListView.SelectedItems.Count > 0 Then
             Dim index As Integer = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
 
@@ -572,19 +572,19 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnLaunchToolClicked(sender As Object, e As EventArgs) Handles MenuItemSix.Click
-        LaunchPasswordTool()
+    Private Sub OnAutoTypeClicked(sender As Object, e As EventArgs) Handles MenuItemSix.Click
+        AutoTypeSelectedPassword()
     End Sub
 
-    Private Sub LaunchPasswordTool()
+    Private Sub AutoTypeSelectedPassword()
         If ListView.SelectedItems.Count > 0 Then
             Dim index As Integer = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
 
             Dim selectedItem As PasswordItem = DatabaseManager.GetItems().Items(index)
 
-            Dim strPasswordHider As New Threading.Thread(AddressOf SetSelectedItem)
-            strPasswordHider.TrySetApartmentState(Threading.ApartmentState.STA)
-            strPasswordHider.Start(selectedItem)
+            Dim autoTypeThread As New Threading.Thread(AddressOf AutoType)
+            autoTypeThread.TrySetApartmentState(Threading.ApartmentState.STA)
+            autoTypeThread.Start(selectedItem)
         Else
 
             If DatabaseManager.GetItems() IsNot Nothing Then
