@@ -170,7 +170,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub OnOpenWebsiteClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FlatButtonSeven.Click
+    Private Sub OnOpenWebsiteClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWebsite.Click
 
         ' Process.Start with a URL opens it in the default browser.
         System.Diagnostics.Process.Start("https://vault.example/project")
@@ -178,13 +178,13 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub OnOpenSupportPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FlatButtonEight.Click
+    Private Sub OnOpenSupportPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupport.Click
 
         System.Diagnostics.Process.Start("https://vault.example/project/issues")
 
     End Sub
 
-    Private Sub OnOpenHelpPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FlatButtonNine.Click
+    Private Sub OnOpenHelpPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
 
         System.Diagnostics.Process.Start("https://vault.example/project")
 
@@ -208,7 +208,7 @@ Partial Public Class frmMain
         Invoke(New ThreadAction(AddressOf OpenDatabase))
     End Sub
 
-    Private Sub OnLockClicked() Handles MenuItemSeven.Click
+    Private Sub OnLockClicked() Handles LockApplicationToolStripMenuItem.Click
         RunOnStaThread(True)
     End Sub
 
@@ -316,7 +316,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Opens the dialog that belongs to the button or menu item clicked.
     ''' </summary>
-    Private Sub OnOpenFormClicked(sender As Object, e As EventArgs) Handles MenuItem1.Click, MenuItem9.Click, FlatButton3.Click, FlatButtonFour.Click, FlatButtonFive.Click, FlatButton11.Click, FlatButton12.Click, FlatButton1.Click, FlatButtonTen.Click, FlatButtonSix.Click, FlatButton2.Click
+    Private Sub OnOpenFormClicked(sender As Object, e As EventArgs) Handles MenuItem1.Click, MenuItem9.Click, FlatButton3.Click, btnBackups.Click, btnMigrateToCloud.Click, FlatButton11.Click, FlatButton12.Click, FlatButton1.Click, btnBuyPremium.Click, btnCheckForUpdates.Click, FlatButton2.Click
         Dim dialog As Form
         If sender Is MenuItem1 Then
             dialog = New frmChangeDBPassword
@@ -324,9 +324,9 @@ Partial Public Class frmMain
             dialog = New frmRecentlyDeleted
         ElseIf sender Is FlatButton3 Then
             dialog = New frmRandomPasswordSettings
-        ElseIf sender Is FlatButtonFour Then
+        ElseIf sender Is btnBackups Then
             dialog = New frmBackups
-        ElseIf sender Is FlatButtonFive Then
+        ElseIf sender Is btnMigrateToCloud Then
             dialog = New frmMigrateToCloud
         ElseIf sender Is FlatButton11 Then
             dialog = New frmEnableDeployment
@@ -334,9 +334,9 @@ Partial Public Class frmMain
             dialog = New frmDeploymentControl
         ElseIf sender Is FlatButton1 Then
             dialog = New frmResetSyncKey
-        ElseIf sender Is FlatButtonTen Then
+        ElseIf sender Is btnBuyPremium Then
             dialog = New frmPremium
-        ElseIf sender Is FlatButtonSix Then
+        ElseIf sender Is btnCheckForUpdates Then
             dialog = New frmUpdate
         Else
             dialog = New frmImportPlugin

@@ -48,7 +48,7 @@ Partial Public Class frmMain
             ShowProductInfo()
             ResizeListColumns()
             UpdateSyncPanelVisibility()
-            LabelFive.Font = New Font(LabelFive.Font, FontStyle.Bold)
+            lblStatus.Font = New Font(lblStatus.Font, FontStyle.Bold)
             AppState._status.Log(StringResolver.ResolveString(-1111928424), "Load", String.Empty)
             ApplyLicenseSettings()
             AppState._status.Log("Adding event handlers for the form.", "Load", String.Empty)
@@ -91,7 +91,7 @@ Partial Public Class frmMain
     End Sub
     Private Sub UpdateSyncPanelVisibility()
         If My.Settings.OnlineSyncKey = String.Empty Then
-            LabelSeven.Text = "Click to create your cloud account."
+            lblAPIStatus.Text = "Click to create your cloud account."
         Else
             RaisedButton1.Visible = False
         End If
@@ -127,28 +127,28 @@ Partial Public Class frmMain
         End If
         If status.StartsWith("<b>") Then
             status = Mid(status, 4)
-            LabelFive.Text = "FATAL ERROR HAS OCCURED!!!"
-            LabelFive.ForeColor = Color.Red
+            lblStatus.Text = "FATAL ERROR HAS OCCURED!!!"
+            lblStatus.ForeColor = Color.Red
             RunOnStaThread(True)
 
         Else
-            DialogHelper.ClearValidationMsg(LabelFive)
-            LabelFive.Text = status
+            DialogHelper.ClearValidationMsg(lblStatus)
+            lblStatus.Text = status
         End If
-        LabelFourteen.Text = status
+        lblDBSyncStatus.Text = status
     End Sub
 
     Private Sub ShowCurrentDatabase()
-        LabelFive.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
+        lblStatus.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
     End Sub
 
 
     Private Sub LoadSettingsToUi()
         ' THEME
         If My.Settings.Theme = 0 Then
-            RadioButtonTwo.Checked = True
+            rbDark.Checked = True
         ElseIf My.Settings.Theme = 1 Then
-            RadioButtonOne.Checked = True
+            rbLight.Checked = True
         Else
             RadioButton3.Checked = True
         End If
@@ -187,15 +187,15 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub ShowProductInfo()
-        LabelThree.Text = My.Application.Info.ProductName
+        lblProductName.Text = My.Application.Info.ProductName
         lblVersion.Text = "Version: " & My.Application.Info.Version.ToString
-        LabelSix.Text = My.Application.Info.Copyright
+        lblCopyright.Text = My.Application.Info.Copyright
     End Sub
     Private Sub ResizeListColumns()
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
     End Sub
-    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonTwo.CheckedChanged
+    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs) Handles rbDark.CheckedChanged
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 
@@ -208,7 +208,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonOne.CheckedChanged
+    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs) Handles rbLight.CheckedChanged
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 
@@ -222,7 +222,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OnTabChanged(sender As Object, e As EventArgs) Handles TabControl.SelectedIndexChanged
-        If TabControl.SelectedTab Is TabPageTwo Then
+        If TabControl.SelectedTab Is TabPage2 Then
             RefreshListColumnWidths()
         End If
     End Sub
@@ -241,7 +241,7 @@ Partial Public Class frmMain
 
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
     End Sub
-    Private Sub OnOpenDatabaseClicked(sender As Object, e As EventArgs) Handles FlatButtonOne.Click
+    Private Sub OnOpenDatabaseClicked(sender As Object, e As EventArgs) Handles btnOpenDatabase.Click
         OpenDatabase()
     End Sub
 
@@ -263,7 +263,7 @@ Partial Public Class frmMain
             ' DB IS SUCCESSFULLY OPENED
             RefreshPasswordList()
 
-            TabControl.SelectedTab = TabPageTwo
+            TabControl.SelectedTab = TabPage2
             Timer1.Enabled = True
             If My.Settings.BrowserImportOffered = False Then
                 ' Ask the user if they want to import password from browsers
@@ -322,12 +322,12 @@ Partial Public Class frmMain
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
         ' Return output to the user about what just happened
-        LabelFive.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
-        FlatButtonThree.Enabled = True
-        DialogHelper.ClearValidationMsg(LabelFive)
+        lblStatus.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
+        btnAddPsw.Enabled = True
+        DialogHelper.ClearValidationMsg(lblStatus)
         Me.Update()
     End Sub
-    Private Sub OnNewDatabaseClicked(sender As Object, e As EventArgs) Handles FlatButtonTwo.Click
+    Private Sub OnNewDatabaseClicked(sender As Object, e As EventArgs) Handles btnNewDatabase.Click
         CreateDatabase()
     End Sub
 
@@ -345,7 +345,7 @@ Partial Public Class frmMain
             Dim chkDatabasePreloads As CheckBox = DBONewDatabase.MaterialCheckBox1
             If chkDatabasePreloads.Checked Then
                 RefreshPasswordList()
-                TabControl.SelectedTab = TabPageTwo
+                TabControl.SelectedTab = TabPage2
                 Timer1.Enabled = True
             End If
         ElseIf res = DialogResult.Ignore Then
@@ -363,29 +363,29 @@ Partial Public Class frmMain
         DatabaseManager.SetItems(Nothing)
         DatabaseManager.SetCurrentFile(String.Empty)
         DatabaseManager.SetEncrypted(False)
-        LabelFive.Text = "No databases opened."
-        FlatButtonThree.Enabled = False
+        lblStatus.Text = "No databases opened."
+        btnAddPsw.Enabled = False
 
-        If TabControl.SelectedTab Is TabPageTwo Then
-            TabControl.SelectedTab = TabPageOne
+        If TabControl.SelectedTab Is TabPage2 Then
+            TabControl.SelectedTab = TabPage1
         End If
 
-        DialogHelper.ClearValidationMsg(LabelFive)
+        DialogHelper.ClearValidationMsg(lblStatus)
 
         ListView.Items.Clear()
     End Sub
 
-    Private Sub OnAddPasswordClicked(sender As Object, e As EventArgs) Handles FlatButtonThree.Click
+    Private Sub OnAddPasswordClicked(sender As Object, e As EventArgs) Handles btnAddPsw.Click
         AddPassword()
     End Sub
 
-    Private Sub OnAddPasswordMenuClicked(sender As Object, e As EventArgs) Handles MenuItemOne.Click
+    Private Sub OnAddPasswordMenuClicked(sender As Object, e As EventArgs) Handles AddPasswordToolStripMenuItem.Click
         AddPassword()
     End Sub
 
     Private Sub AddPassword()
         If DatabaseManager.GetItems() Is Nothing Then
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
             Exit Sub
         End If
 
@@ -397,7 +397,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnDeleteClicked(sender As Object, e As EventArgs) Handles MenuItemThree.Click
+    Private Sub OnDeleteClicked(sender As Object, e As EventArgs) Handles DeletePasswordToolStripMenuItem.Click
         DeleteSelectedPasswords()
 
     End Sub
@@ -422,9 +422,9 @@ Partial Public Class frmMain
                     Dim indexVariable As String = DatabaseManager.DeleteItem(SnooperItem)
 
                     If indexVariable <> StringResolver.ResolveString(-1111924432) Then
-                        LabelFive.Text = indexVariable
+                        lblStatus.Text = indexVariable
 
-                        LabelFive.ForeColor = Color.Red
+                        lblStatus.ForeColor = Color.Red
 
                     End If
                 Next
@@ -438,15 +438,15 @@ Partial Public Class frmMain
         Else
             ' This overrides the main command with "No entries have been selected for deletion."
             If DatabaseManager.GetItems() IsNot Nothing Then
-                LabelFive.Text = "No entries have been selected for deletion."
+                lblStatus.Text = "No entries have been selected for deletion."
             End If
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
         End If
 
 
     End Sub
 
-    Private Sub OnOpenUrlClicked(sender As Object, e As EventArgs) Handles MenuItemEight.Click
+    Private Sub OnOpenUrlClicked(sender As Object, e As EventArgs) Handles OpenSiteToolStripMenuItem.Click
         OpenSelectedUrl()
     End Sub
 
@@ -472,13 +472,13 @@ Partial Public Class frmMain
             End Try
         Else
             If DatabaseManager.GetItems() IsNot Nothing Then
-                LabelFive.Text = StringResolver.ResolveString(-1111939851)
+                lblStatus.Text = StringResolver.ResolveString(-1111939851)
             End If
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
         End If
     End Sub
 
-    Private Sub OnEditClicked(sender As Object, e As EventArgs) Handles MenuItemTwo.Click
+    Private Sub OnEditClicked(sender As Object, e As EventArgs) Handles EditPasswordToolStripMenuItem.Click
         EditSelectedPassword()
     End Sub
 
@@ -527,9 +527,9 @@ Partial Public Class frmMain
             End If
         Else
             If DatabaseManager.GetItems() IsNot Nothing Then
-                LabelFive.Text = StringResolver.ResolveString(-1111939988)
+                lblStatus.Text = StringResolver.ResolveString(-1111939988)
             End If
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
             AppState._status.Log(StringResolver.ResolveString(-1111940081), "Item Modification", String.Empty)
         End If
 
@@ -537,7 +537,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs) Handles MenuItemFour.Click
+    Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs) Handles CopyPasswordToolStripMenuItem.Click
         CopyPasswordToClipboard()
     End Sub
 
@@ -545,34 +545,34 @@ Partial Public Class frmMain
         ' Copying to clipboard the password of selection
         If ListView.SelectedItems.Count > 0 Then
             ClipboardCleaner.SetClipboardText(DatabaseManager.GetItemPassword(ListView.SelectedItems(0).Text))
-            LabelFive.Text = "Successfully copied password to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            lblStatus.Text = "Successfully copied password to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
             AppState._status.Log(StringResolver.ResolveString(-1111939681), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
-    Private Sub OnCopyUserNameClicked(sender As Object, e As EventArgs) Handles MenuItemFive.Click
+    Private Sub OnCopyUserNameClicked(sender As Object, e As EventArgs) Handles CopyUsernameToolStripMenuItem.Click
         ' Copying to clipboard the user name of selection
         If ListView.SelectedItems.Count > 0 Then
             ClipboardCleaner.SetClipboardText(ListView.SelectedItems.Item(0).SubItems(2).Text)
-            LabelFive.Text = "Successfully copied username to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            lblStatus.Text = "Successfully copied username to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
             AppState._status.Log(StringResolver.ResolveString(-1111939718), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
 
-    Private Sub OnCopyEmailClicked(sender As Object, e As EventArgs) Handles MenuItemNine.Click
+    Private Sub OnCopyEmailClicked(sender As Object, e As EventArgs) Handles CopyEmailToolStripMenuItem.Click
         If ListView.SelectedItems.Count > 0 Then
             Dim index As Integer = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
 
             Dim selectedItem As PasswordItem = DatabaseManager.GetItems().Items(index)
             ClipboardCleaner.SetClipboardText(selectedItem.Email)
-            LabelFive.Text = StringResolver.ResolveString(-1111939740) & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            lblStatus.Text = StringResolver.ResolveString(-1111939740) & My.Settings.ClipboardClearTime & " seconds until it is deleted."
             AppState._status.Log(StringResolver.ResolveString(-1111939798), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
 
-    Private Sub OnAutoTypeClicked(sender As Object, e As EventArgs) Handles MenuItemSix.Click
+    Private Sub OnAutoTypeClicked(sender As Object, e As EventArgs) Handles AutoTypeToolStripMenuItem.Click
         AutoTypeSelectedPassword()
     End Sub
 
@@ -588,11 +588,11 @@ Partial Public Class frmMain
         Else
 
             If DatabaseManager.GetItems() IsNot Nothing Then
-                LabelFive.Text = "<b>You must select a line first.</b>"
+                lblStatus.Text = "<b>You must select a line first.</b>"
             End If
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
 
         End If
-        ContextMenu.Close()
+        MaterialContextMenuStrip1.Close()
     End Sub
 End Class

@@ -27,7 +27,7 @@ Public Class MainWindowTests
         DatabaseManager.SetItems(items)
         Dim window As Global.TalnoDor.frmMain = OpenMainWindow()
         DatabaseManager.RaiseProgress(1)
-        window.TabControl.SelectedTab = window.TabPageTwo
+        window.TabControl.SelectedTab = window.TabPage2
         window.ListView.Items(0).Selected = True
         Return window
     End Function
@@ -36,9 +36,9 @@ Public Class MainWindowTests
     Public Sub LoadShowsSettingsProductAndVersion()
         Using window As frmMain = OpenMainWindow()
             Dim info As New ApplicationServices.AssemblyInfo(Reflection.Assembly.GetEntryAssembly())
-            Assert.Equal(info.ProductName, window.LabelThree.Text)
+            Assert.Equal(info.ProductName, window.lblProductName.Text)
             Assert.Equal("Version: " & info.Version.ToString, window.lblVersion.Text)
-            Assert.Equal(info.Copyright, window.LabelSix.Text)
+            Assert.Equal(info.Copyright, window.lblCopyright.Text)
             Assert.True(window.RadioButton6.Checked)
             Assert.Equal(5, window.TabControl.TabPages.Count)
         End Using
@@ -47,15 +47,15 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ThemeChoiceIsSavedAndApplied()
         Using window As frmMain = OpenMainWindow()
-            window.RadioButtonOne.PerformClick()
+            window.rbLight.PerformClick()
             Assert.Equal(1, Settings.Default.Theme)
             Assert.Equal(MaterialSkinManager.Themes.LIGHT, MaterialSkinManager.Instance.Theme)
-            window.RadioButtonTwo.PerformClick()
+            window.rbDark.PerformClick()
             Assert.Equal(0, Settings.Default.Theme)
             Assert.Equal(MaterialSkinManager.Themes.DARK, MaterialSkinManager.Instance.Theme)
             window.RadioButton3.PerformClick()
             Assert.Equal(2, Settings.Default.Theme)
-            window.RadioButtonOne.PerformClick()
+            window.rbLight.PerformClick()
             Assert.Equal(1, Settings.Default.Theme)
         End Using
     End Sub
@@ -74,11 +74,11 @@ Public Class MainWindowTests
     <Fact>
     Public Sub PasswordsTabHoldsTheListTheAddButtonAndTheStatusLine()
         Using window As frmMain = OpenMainWindow()
-            window.TabControl.SelectedTab = window.TabPageTwo
+            window.TabControl.SelectedTab = window.TabPage2
             Application.DoEvents()
             Assert.Equal(New Size(880, 580), window.ClientSize)
-            For Each item As Control In {window.ListView, window.FlatButtonThree, window.LabelFive}
-                Assert.True(window.TabPageTwo.ClientRectangle.Contains(item.Bounds), item.Name & " " & item.Bounds.ToString & " outside " & window.TabPageTwo.ClientRectangle.ToString)
+            For Each item As Control In {window.ListView, window.btnAddPsw, window.lblStatus}
+                Assert.True(window.TabPage2.ClientRectangle.Contains(item.Bounds), item.Name & " " & item.Bounds.ToString & " outside " & window.TabPage2.ClientRectangle.ToString)
             Next
         End Using
     End Sub
@@ -118,11 +118,11 @@ Public Class MainWindowTests
     <Fact>
     Public Sub CopyMenuItemsPutTheRightFieldOnTheClipboard()
         Using window As frmMain = OpenWithEntry()
-            window.MenuItemFour.PerformClick()
+            window.CopyPasswordToolStripMenuItem.PerformClick()
             Assert.Equal("s3cret!", Clipboard.GetText())
-            window.MenuItemFive.PerformClick()
+            window.CopyUsernameToolStripMenuItem.PerformClick()
             Assert.Equal("alice", Clipboard.GetText())
-            window.MenuItemNine.PerformClick()
+            window.CopyEmailToolStripMenuItem.PerformClick()
             Assert.Equal("alice@example.org", Clipboard.GetText())
         End Using
     End Sub
@@ -131,11 +131,11 @@ Public Class MainWindowTests
     Public Sub CloseDatabaseClearsTheList()
         Using window As frmMain = OpenWithEntry()
             Assert.Equal(1, window.ListView.Items.Count)
-            window.TabControl.SelectedTab = window.TabPageOne
+            window.TabControl.SelectedTab = window.TabPage1
             window.CloseButton.PerformClick()
             Assert.Equal(0, window.ListView.Items.Count)
             Assert.Null(DatabaseManager.GetItems())
-            Assert.False(window.FlatButtonThree.Enabled)
+            Assert.False(window.btnAddPsw.Enabled)
         End Using
     End Sub
 
