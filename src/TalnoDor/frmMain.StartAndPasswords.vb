@@ -302,15 +302,15 @@ Partial Public Class frmMain
             If Not CurrentItem.DeletedItem Then
 
 
-                Dim LvLostPasswordsList As ListViewItem = ListView.Items.Add(CurrentItem.InternalId)
-                LvLostPasswordsList.SubItems.Add(CurrentItem.Description)
-                LvLostPasswordsList.SubItems.Add(CurrentItem.UserName)
-                LvLostPasswordsList.SubItems.Add("HIDDEN")
-                LvLostPasswordsList.SubItems.Add(CurrentItem.Email)
-                LvLostPasswordsList.SubItems.Add(CurrentItem.SiteName)
-                LvLostPasswordsList.SubItems.Add(CStr(CurrentItem.DateModified))
-                LvLostPasswordsList.SubItems.Add(CStr(CurrentItem.DateAdded))
-                _cachedItems.Add(LvLostPasswordsList)
+                Dim row As ListViewItem = ListView.Items.Add(CurrentItem.InternalId)
+                row.SubItems.Add(CurrentItem.Description)
+                row.SubItems.Add(CurrentItem.UserName)
+                row.SubItems.Add("HIDDEN")
+                row.SubItems.Add(CurrentItem.Email)
+                row.SubItems.Add(CurrentItem.SiteName)
+                row.SubItems.Add(CStr(CurrentItem.DateModified))
+                row.SubItems.Add(CStr(CurrentItem.DateAdded))
+                _cachedItems.Add(row)
 
             End If
         Next
@@ -342,8 +342,7 @@ Partial Public Class frmMain
         res = DBONewDatabase.ShowDialog()
 
         If res = DialogResult.OK Then
-            Dim chkDatabasePreloads As CheckBox = DBONewDatabase.MaterialCheckBox1
-            If chkDatabasePreloads.Checked Then
+            If DBONewDatabase.MaterialCheckBox1.Checked Then
                 RefreshPasswordList()
                 TabControl.SelectedTab = TabPage2
                 Timer1.Enabled = True
@@ -414,15 +413,15 @@ Partial Public Class frmMain
                 AppState._status.Log("You chose yes. Proceed with deleting selected lines. These lines total: ", "Deleting from the database", CStr(Items))
 
                 Dim CurrentItem As ListViewItem
-                Dim SnooperItem As String
+                Dim itemId As String
 
                 For Each CurrentItem In ListView.SelectedItems
 
-                    SnooperItem = CurrentItem.Text
-                    Dim indexVariable As String = DatabaseManager.DeleteItem(SnooperItem)
+                    itemId = CurrentItem.Text
+                    Dim result As String = DatabaseManager.DeleteItem(itemId)
 
-                    If indexVariable <> StringResolver.ResolveString(-1111924432) Then
-                        lblStatus.Text = indexVariable
+                    If result <> StringResolver.ResolveString(-1111924432) Then
+                        lblStatus.Text = result
 
                         lblStatus.ForeColor = Color.Red
 
