@@ -25,7 +25,7 @@ Public Class MainWindowTests
         entry.SiteName("https://example.org") : entry.Description("Mail")
         items.Items().Add(entry)
         DatabaseManager.SetItems(items)
-        Dim window As Global.TalnoDor.frmMain = OpenMainWindow()
+        Dim window As frmMain = OpenMainWindow()
         DatabaseManager.RaiseProgress(1)
         window.TabControl.SelectedTab = window.TabPage2
         window.ListView.Items(0).Selected = True
