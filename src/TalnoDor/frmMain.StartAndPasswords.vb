@@ -16,7 +16,7 @@ Partial Public Class frmMain
     Private Shared WithEvents DeploymentRefreshTimer As Timer
 
 
-    Private Sub OnRefreshTick(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadMainForm()
     End Sub
 
@@ -28,7 +28,7 @@ Partial Public Class frmMain
             Control.CheckForIllegalCrossThreadCalls = False
 
             ' ==== CHECKS ====
-            CheckLicense()
+            RunRequestedAutoUpdate()
             AppState._status.Log(StringResolver.ResolveString(-1111928725), "Load", String.Empty)
             If AppUpdater.HasSilentFlag Then
                 My.Settings.Upgrade()
@@ -48,7 +48,7 @@ Partial Public Class frmMain
             ShowProductInfo()
             ResizeListColumns()
             UpdateSyncPanelVisibility()
-            LabelFive.Font = New Font(LabelFive.Font, FontStyle.Bold)
+            lblStatus.Font = New Font(lblStatus.Font, FontStyle.Bold)
             AppState._status.Log(StringResolver.ResolveString(-1111928424), "Load", String.Empty)
             ApplyLicenseSettings()
             AppState._status.Log("Adding event handlers for the form.", "Load", String.Empty)
@@ -64,7 +64,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub CheckLicense()
+    Private Sub RunRequestedAutoUpdate()
 
         If AppUpdater.HasNoUpdateFlag Then
             AppState._status.Log(StringResolver.ResolveString(-1111928573), StringResolver.ResolveString(-1111925025), StringResolver.ResolveString(-1111925039))
@@ -91,20 +91,20 @@ Partial Public Class frmMain
     End Sub
     Private Sub UpdateSyncPanelVisibility()
         If My.Settings.OnlineSyncKey = String.Empty Then
-            LabelSeven.Text = "Click to create your cloud account."
+            lblAPIStatus.Text = "Click to create your cloud account."
         Else
             RaisedButton1.Visible = False
         End If
     End Sub
 
     Private Sub RunOnStaThread(reset As Boolean)
-        Dim StartProceduresThread As New Threading.Thread(AddressOf SetLockedFlag)
+        Dim StartProceduresThread As New Threading.Thread(AddressOf CloseAndReopenDatabase)
         StartProceduresThread.TrySetApartmentState(Threading.ApartmentState.STA)
         StartProceduresThread.Start(reset)
     End Sub
 
     Private Sub RegisterCallbacks()
-        ClipboardCleaner.SetCallback(AddressOf ShowPasswordCount)
+        ClipboardCleaner.SetCallback(AddressOf ShowCurrentDatabase)
         AddHandler DatabaseManager.StatusChanged, AddressOf ShowStatusMessage
         AddHandler DatabaseManager.ProgressChanged, AddressOf OnListChanged
     End Sub
@@ -127,28 +127,28 @@ Partial Public Class frmMain
         End If
         If status.StartsWith("<b>") Then
             status = Mid(status, 4)
-            LabelFive.Text = "FATAL ERROR HAS OCCURED!!!"
-            LabelFive.ForeColor = Color.Red
+            lblStatus.Text = "FATAL ERROR HAS OCCURED!!!"
+            lblStatus.ForeColor = Color.Red
             RunOnStaThread(True)
 
         Else
-            DialogHelper.ClearValidationMsg(LabelFive)
-            LabelFive.Text = status
+            DialogHelper.ClearValidationMsg(lblStatus)
+            lblStatus.Text = status
         End If
-        LabelFourteen.Text = status
+        lblDBSyncStatus.Text = status
     End Sub
 
-    Private Sub ShowPasswordCount()
-        LabelFive.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
+    Private Sub ShowCurrentDatabase()
+        lblStatus.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
     End Sub
 
 
     Private Sub LoadSettingsToUi()
         ' THEME
         If My.Settings.Theme = 0 Then
-            RadioButtonTwo.Checked = True
+            rbDark.Checked = True
         ElseIf My.Settings.Theme = 1 Then
-            RadioButtonOne.Checked = True
+            rbLight.Checked = True
         Else
             RadioButton3.Checked = True
         End If
@@ -187,15 +187,15 @@ Partial Public Class frmMain
 
     End Sub
     Private Sub ShowProductInfo()
-        LabelThree.Text = My.Application.Info.ProductName
+        lblProductName.Text = My.Application.Info.ProductName
         lblVersion.Text = "Version: " & My.Application.Info.Version.ToString
-        LabelSix.Text = My.Application.Info.Copyright
+        lblCopyright.Text = My.Application.Info.Copyright
     End Sub
     Private Sub ResizeListColumns()
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
     End Sub
-    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonTwo.CheckedChanged
+    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs) Handles rbDark.CheckedChanged
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 
@@ -208,7 +208,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnDarkThemeClicked(sender As Object, e As EventArgs) Handles RadioButtonOne.CheckedChanged
+    Private Sub OnLightThemeClicked(sender As Object, e As EventArgs) Handles rbLight.CheckedChanged
         Dim SkinManager As MaterialSkinManager = MaterialSkinManager.Instance
         SkinManager.AddFormToManage(Me)
 
@@ -222,11 +222,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OnTabChanged(sender As Object, e As EventArgs) Handles TabControl.SelectedIndexChanged
-        If TabControl.SelectedTab Is TabPageTwo Then
+        If TabControl.SelectedTab Is TabPage2 Then
             RefreshListColumnWidths()
         End If
     End Sub
-    Private Sub OnListMouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseMove, ListView.MouseMove
+    Private Sub OnMouseActivity(sender As Object, e As MouseEventArgs) Handles Me.MouseMove, ListView.MouseMove
         _idleSeconds = 0
 
     End Sub
@@ -241,7 +241,7 @@ Partial Public Class frmMain
 
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
     End Sub
-    Private Sub OnOpenDatabaseClicked(sender As Object, e As EventArgs) Handles FlatButtonOne.Click
+    Private Sub OnOpenDatabaseClicked(sender As Object, e As EventArgs) Handles btnOpenDatabase.Click
         OpenDatabase()
     End Sub
 
@@ -263,7 +263,7 @@ Partial Public Class frmMain
             ' DB IS SUCCESSFULLY OPENED
             RefreshPasswordList()
 
-            TabControl.SelectedTab = TabPageTwo
+            TabControl.SelectedTab = TabPage2
             Timer1.Enabled = True
             If My.Settings.BrowserImportOffered = False Then
                 ' Ask the user if they want to import password from browsers
@@ -283,7 +283,7 @@ Partial Public Class frmMain
 
         ElseIf res = DialogResult.Ignore Then
             ' The user does not want to open a database.
-            StartDirtyCustomization()
+            AskApiKey()
         End If
 
     End Sub
@@ -302,15 +302,15 @@ Partial Public Class frmMain
             If Not CurrentItem.DeletedItem Then
 
 
-                Dim LvLostPasswordsList As ListViewItem = ListView.Items.Add(CurrentItem.InternalId)
-                LvLostPasswordsList.SubItems.Add(CurrentItem.Description)
-                LvLostPasswordsList.SubItems.Add(CurrentItem.UserName)
-                LvLostPasswordsList.SubItems.Add("HIDDEN")
-                LvLostPasswordsList.SubItems.Add(CurrentItem.Email)
-                LvLostPasswordsList.SubItems.Add(CurrentItem.SiteName)
-                LvLostPasswordsList.SubItems.Add(CStr(CurrentItem.DateModified))
-                LvLostPasswordsList.SubItems.Add(CStr(CurrentItem.DateAdded))
-                _cachedItems.Add(LvLostPasswordsList)
+                Dim row As ListViewItem = ListView.Items.Add(CurrentItem.InternalId)
+                row.SubItems.Add(CurrentItem.Description)
+                row.SubItems.Add(CurrentItem.UserName)
+                row.SubItems.Add("HIDDEN")
+                row.SubItems.Add(CurrentItem.Email)
+                row.SubItems.Add(CurrentItem.SiteName)
+                row.SubItems.Add(CStr(CurrentItem.DateModified))
+                row.SubItems.Add(CStr(CurrentItem.DateAdded))
+                _cachedItems.Add(row)
 
             End If
         Next
@@ -322,12 +322,12 @@ Partial Public Class frmMain
         ListView.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
 
         ' Return output to the user about what just happened
-        LabelFive.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
-        FlatButtonThree.Enabled = True
-        DialogHelper.ClearValidationMsg(LabelFive)
+        lblStatus.Text = StringResolver.ResolveString(-1111926457) & DatabaseManager.GetCurrentFile()
+        btnAddPsw.Enabled = True
+        DialogHelper.ClearValidationMsg(lblStatus)
         Me.Update()
     End Sub
-    Private Sub OnNewDatabaseClicked(sender As Object, e As EventArgs) Handles FlatButtonTwo.Click
+    Private Sub OnNewDatabaseClicked(sender As Object, e As EventArgs) Handles btnNewDatabase.Click
         CreateDatabase()
     End Sub
 
@@ -342,14 +342,13 @@ Partial Public Class frmMain
         res = DBONewDatabase.ShowDialog()
 
         If res = DialogResult.OK Then
-            Dim chkDatabasePreloads As CheckBox = DBONewDatabase.MaterialCheckBox1
-            If chkDatabasePreloads.Checked Then
+            If DBONewDatabase.MaterialCheckBox1.Checked Then
                 RefreshPasswordList()
-                TabControl.SelectedTab = TabPageTwo
+                TabControl.SelectedTab = TabPage2
                 Timer1.Enabled = True
             End If
         ElseIf res = DialogResult.Ignore Then
-            StartDirtyCustomization()
+            AskApiKey()
         End If
     End Sub
 
@@ -363,29 +362,29 @@ Partial Public Class frmMain
         DatabaseManager.SetItems(Nothing)
         DatabaseManager.SetCurrentFile(String.Empty)
         DatabaseManager.SetEncrypted(False)
-        LabelFive.Text = "No databases opened."
-        FlatButtonThree.Enabled = False
+        lblStatus.Text = "No databases opened."
+        btnAddPsw.Enabled = False
 
-        If TabControl.SelectedTab Is TabPageTwo Then
-            TabControl.SelectedTab = TabPageOne
+        If TabControl.SelectedTab Is TabPage2 Then
+            TabControl.SelectedTab = TabPage1
         End If
 
-        DialogHelper.ClearValidationMsg(LabelFive)
+        DialogHelper.ClearValidationMsg(lblStatus)
 
         ListView.Items.Clear()
     End Sub
 
-    Private Sub OnAddPasswordClicked(sender As Object, e As EventArgs) Handles FlatButtonThree.Click
+    Private Sub OnAddPasswordClicked(sender As Object, e As EventArgs) Handles btnAddPsw.Click
         AddPassword()
     End Sub
 
-    Private Sub OnAddPasswordMenuClicked(sender As Object, e As EventArgs) Handles MenuItemOne.Click
+    Private Sub OnAddPasswordMenuClicked(sender As Object, e As EventArgs) Handles AddPasswordToolStripMenuItem.Click
         AddPassword()
     End Sub
 
     Private Sub AddPassword()
         If DatabaseManager.GetItems() Is Nothing Then
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
             Exit Sub
         End If
 
@@ -397,7 +396,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub OnDeleteClicked(sender As Object, e As EventArgs) Handles MenuItemThree.Click
+    Private Sub OnDeleteClicked(sender As Object, e As EventArgs) Handles DeletePasswordToolStripMenuItem.Click
         DeleteSelectedPasswords()
 
     End Sub
@@ -414,17 +413,17 @@ Partial Public Class frmMain
                 AppState._status.Log("You chose yes. Proceed with deleting selected lines. These lines total: ", "Deleting from the database", CStr(Items))
 
                 Dim CurrentItem As ListViewItem
-                Dim SnooperItem As String
+                Dim itemId As String
 
                 For Each CurrentItem In ListView.SelectedItems
 
-                    SnooperItem = CurrentItem.Text
-                    Dim indexVariable As String = DatabaseManager.DeleteItem(SnooperItem)
+                    itemId = CurrentItem.Text
+                    Dim result As String = DatabaseManager.DeleteItem(itemId)
 
-                    If indexVariable <> StringResolver.ResolveString(-1111924432) Then
-                        LabelFive.Text = indexVariable
+                    If result <> StringResolver.ResolveString(-1111924432) Then
+                        lblStatus.Text = result
 
-                        LabelFive.ForeColor = Color.Red
+                        lblStatus.ForeColor = Color.Red
 
                     End If
                 Next
@@ -438,15 +437,15 @@ Partial Public Class frmMain
         Else
             ' This overrides the main command with "No entries have been selected for deletion."
             If DatabaseManager.GetItems() IsNot Nothing Then
-                LabelFive.Text = "No entries have been selected for deletion."
+                lblStatus.Text = "No entries have been selected for deletion."
             End If
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
         End If
 
 
     End Sub
 
-    Private Sub OnOpenUrlClicked(sender As Object, e As EventArgs) Handles MenuItemEight.Click
+    Private Sub OnOpenUrlClicked(sender As Object, e As EventArgs) Handles OpenSiteToolStripMenuItem.Click
         OpenSelectedUrl()
     End Sub
 
@@ -472,17 +471,17 @@ Partial Public Class frmMain
             End Try
         Else
             If DatabaseManager.GetItems() IsNot Nothing Then
-                LabelFive.Text = StringResolver.ResolveString(-1111939851)
+                lblStatus.Text = StringResolver.ResolveString(-1111939851)
             End If
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
         End If
     End Sub
 
-    Private Sub OnEditClicked(sender As Object, e As EventArgs) Handles MenuItemTwo.Click
-        EditSelectedPassword2()
+    Private Sub OnEditClicked(sender As Object, e As EventArgs) Handles EditPasswordToolStripMenuItem.Click
+        EditSelectedPassword()
     End Sub
 
-    Private Sub EditSelectedPassword2()
+    Private Sub EditSelectedPassword()
 
         AppState._status.Log("Opening the form to modify the corresponding password item.", "Item Modification", String.Empty)
 
@@ -527,9 +526,9 @@ Partial Public Class frmMain
             End If
         Else
             If DatabaseManager.GetItems() IsNot Nothing Then
-                LabelFive.Text = StringResolver.ResolveString(-1111939988)
+                lblStatus.Text = StringResolver.ResolveString(-1111939988)
             End If
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
             AppState._status.Log(StringResolver.ResolveString(-1111940081), "Item Modification", String.Empty)
         End If
 
@@ -537,62 +536,62 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub OnCopyNameClicked(sender As Object, e As EventArgs) Handles MenuItemFour.Click
-        CopyEntryNameToClipboard()
+    Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs) Handles CopyPasswordToolStripMenuItem.Click
+        CopyPasswordToClipboard()
     End Sub
 
-    Private Sub CopyEntryNameToClipboard()
+    Private Sub CopyPasswordToClipboard()
         ' Copying to clipboard the password of selection
         If ListView.SelectedItems.Count > 0 Then
             ClipboardCleaner.SetClipboardText(DatabaseManager.GetItemPassword(ListView.SelectedItems(0).Text))
-            LabelFive.Text = "Successfully copied password to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            lblStatus.Text = "Successfully copied password to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
             AppState._status.Log(StringResolver.ResolveString(-1111939681), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
-    Private Sub OnCopyUserNameClicked(sender As Object, e As EventArgs) Handles MenuItemFive.Click
+    Private Sub OnCopyUserNameClicked(sender As Object, e As EventArgs) Handles CopyUsernameToolStripMenuItem.Click
         ' Copying to clipboard the user name of selection
         If ListView.SelectedItems.Count > 0 Then
             ClipboardCleaner.SetClipboardText(ListView.SelectedItems.Item(0).SubItems(2).Text)
-            LabelFive.Text = "Successfully copied username to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            lblStatus.Text = "Successfully copied username to clipboard. You will have " & My.Settings.ClipboardClearTime & " seconds until it is deleted."
             AppState._status.Log(StringResolver.ResolveString(-1111939718), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
 
-    Private Sub OnCopyPasswordClicked(sender As Object, e As EventArgs) Handles MenuItemNine.Click
+    Private Sub OnCopyEmailClicked(sender As Object, e As EventArgs) Handles CopyEmailToolStripMenuItem.Click
         If ListView.SelectedItems.Count > 0 Then
             Dim index As Integer = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
 
             Dim selectedItem As PasswordItem = DatabaseManager.GetItems().Items(index)
             ClipboardCleaner.SetClipboardText(selectedItem.Email)
-            LabelFive.Text = StringResolver.ResolveString(-1111939740) & My.Settings.ClipboardClearTime & " seconds until it is deleted."
+            lblStatus.Text = StringResolver.ResolveString(-1111939740) & My.Settings.ClipboardClearTime & " seconds until it is deleted."
             AppState._status.Log(StringResolver.ResolveString(-1111939798), "Clpbrd  ReadWrite", String.Empty)
         End If
 
     End Sub
 
-    Private Sub OnLaunchToolClicked(sender As Object, e As EventArgs) Handles MenuItemSix.Click
-        LaunchPasswordTool()
+    Private Sub OnAutoTypeClicked(sender As Object, e As EventArgs) Handles AutoTypeToolStripMenuItem.Click
+        AutoTypeSelectedPassword()
     End Sub
 
-    Private Sub LaunchPasswordTool()
+    Private Sub AutoTypeSelectedPassword()
         If ListView.SelectedItems.Count > 0 Then
             Dim index As Integer = DatabaseManager.FindItemIndex(ListView.SelectedItems(0).Text)
 
             Dim selectedItem As PasswordItem = DatabaseManager.GetItems().Items(index)
 
-            Dim strPasswordHider As New Threading.Thread(AddressOf SetSelectedItem)
-            strPasswordHider.TrySetApartmentState(Threading.ApartmentState.STA)
-            strPasswordHider.Start(selectedItem)
+            Dim autoTypeThread As New Threading.Thread(AddressOf AutoType)
+            autoTypeThread.TrySetApartmentState(Threading.ApartmentState.STA)
+            autoTypeThread.Start(selectedItem)
         Else
 
             If DatabaseManager.GetItems() IsNot Nothing Then
-                LabelFive.Text = "<b>You must select a line first.</b>"
+                lblStatus.Text = "<b>You must select a line first.</b>"
             End If
-            LabelFive.ForeColor = Color.Red
+            lblStatus.ForeColor = Color.Red
 
         End If
-        ContextMenu.Close()
+        MaterialContextMenuStrip1.Close()
     End Sub
 End Class
