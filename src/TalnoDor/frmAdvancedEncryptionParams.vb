@@ -35,7 +35,7 @@ Public Class frmAdvancedEncryptionParams
 
     End Sub
 
-    Private Sub MaterialFlatButton2_Click(sender As Object, e As EventArgs) Handles OkButton.Click
+    Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
 
         ' Text is compared to String.Empty exactly, so whitespace-only input counts as filled.
         If IvTextBox.Text = String.Empty Or SaltTextBox.Text = String.Empty Or IterationsTextBox.Text = String.Empty Then
