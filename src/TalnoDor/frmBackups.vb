@@ -69,7 +69,7 @@ Public Class frmBackups
                 For Each row As DatabaseListItem In ReturnValue
                     cmbDatabases.Items.Add(row.GetName())
                 Next
-                ' Selecting the first database lets CheckSync pass its SelectedIndex check without
+                ' Selecting the first database lets FetchBackups pass its SelectedIndex check without
                 ' user action.
                 cmbDatabases.SelectedIndex = 0
                 btnViewBackups.Enabled = True
@@ -83,22 +83,22 @@ Public Class frmBackups
         End If
     End Sub
 
-    Private Sub BtnCheckSync_Click(sender As Object, e As EventArgs) Handles btnViewBackups.Click
-        CheckSync()
+    Private Sub btnViewBackups_Click(sender As Object, e As EventArgs) Handles btnViewBackups.Click
+        FetchBackups()
     End Sub
 
-    Private Sub CheckSync()
+    Private Sub FetchBackups()
         If cmbDatabases.SelectedIndex >= 0 Then
-            Dim CheckSyncThread As New Threading.Thread(AddressOf CheckSyncWorker)
-            CheckSyncThread.TrySetApartmentState(Threading.ApartmentState.STA)
-            CheckSyncThread.Start()
+            Dim FetchBackupsThread As New Threading.Thread(AddressOf FetchBackupsWorker)
+            FetchBackupsThread.TrySetApartmentState(Threading.ApartmentState.STA)
+            FetchBackupsThread.Start()
         Else
             Me.lblHint.Text = "No database selected, please sync a database first..."
             lblHint.ForeColor = Color.Red
         End If
     End Sub
 
-    Private Sub CheckSyncWorker()
+    Private Sub FetchBackupsWorker()
         ResetHintColor()
         Me.lblHint.Text = "Fetching backups for entries last modified between..."
         btnViewBackups.Enabled = False
@@ -153,7 +153,7 @@ Public Class frmBackups
         StartGetDBs()
     End Sub
 
-    Private Sub HideInvisibleColumn(sender As Object, e As EventArgs) Handles lv1.Resize
+    Private Sub lv1_Resize(sender As Object, e As EventArgs) Handles lv1.Resize
         WindowHelper.AutoSizeColumns(lv1.Handle, 0, False)
     End Sub
 
@@ -169,11 +169,11 @@ Public Class frmBackups
         If lv1.SelectedItems.Count > 0 Then
             ' A non-numeric ID or unparsable date throws here, and the Try in the click handler
             ' shows it as a message.
-            Dim mynumber As Integer = lv1.SelectedItems(0).Text
-            Dim nT As String = lv1.SelectedItems(0).SubItems(1).Text
+            Dim entryId As Integer = lv1.SelectedItems(0).Text
+            Dim entryName As String = lv1.SelectedItems(0).SubItems(1).Text
             Dim S As Date = lv1.SelectedItems(0).SubItems(2).Text
 
-            Dim DefaultName As String = nT & "-" & DialogHelper.FormatDate(S, "yyyy-MM-dd-HH-mm-ss")
+            Dim DefaultName As String = entryName & "-" & DialogHelper.FormatDate(S, "yyyy-MM-dd-HH-mm-ss")
             Dim ReturnValue As DialogResult
             Dim suggestion As String = DialogHelper.ShowInputDialog(Me, "Restore Path Suggestion:", String.Empty, DefaultName, ReturnValue)
 
@@ -181,7 +181,7 @@ Public Class frmBackups
                 ' Cancelling the dialog does nothing, while OK with an empty name shows an abort
                 ' message.
                 If suggestion <> String.Empty Then
-                    Dim Vals As String = ReturnBackupValues(mynumber)
+                    Dim Vals As String = ReturnBackupValues(entryId)
                     System.IO.File.WriteAllText(PathHelper.GetNamedDataFile(suggestion), Vals)
                     DialogHelper.ShowMessage(Me, "Backup successfully downloaded to your local TPM saves folder.", String.Empty, True, Nothing)
                 Else
@@ -199,43 +199,43 @@ Public Class frmBackups
 
     Private Sub SetAsLatestVersionOnline()
         If lv1.SelectedItems.Count > 0 Then
-            Dim mynumber As Integer = lv1.SelectedItems(0).Text
-            Dim nT As String = lv1.SelectedItems(0).SubItems(1).Text
+            Dim entryId As Integer = lv1.SelectedItems(0).Text
+            Dim entryName As String = lv1.SelectedItems(0).SubItems(1).Text
             Dim S As Date = lv1.SelectedItems(0).SubItems(2).Text
 
             Dim ReturnValue As DialogResult
             ' The confirmed text, prefilled with the entry title, is passed on as the database
             ' name; an empty one is rejected in RestoreToOnline.
-            Dim doWithThisPassword As String = DialogHelper.ShowInputDialog(Me, "Please confirm you wish to restore the database.", String.Empty, nT, ReturnValue)
+            Dim databaseName As String = DialogHelper.ShowInputDialog(Me, "Please confirm you wish to restore the database.", String.Empty, entryName, ReturnValue)
 
             If ReturnValue = DialogResult.OK Then
-                restoreEntryID = mynumber
+                restoreEntryID = entryId
                 Dim BackupStarter As New Threading.Thread(AddressOf RestoreToOnline)
                 BackupStarter.TrySetApartmentState(Threading.ApartmentState.STA)
                 ' Start(Object) hands the confirmed text to RestoreToOnline's parameter.
-                BackupStarter.Start(doWithThisPassword)
+                BackupStarter.Start(databaseName)
             End If
         Else
             DialogHelper.ShowMessage(Me, "Restore to Local requires one entry to be selected before it can be performed.", String.Empty, True, Nothing)
         End If
     End Sub
 
-    Private Sub RestoreToOnline(PasswordExpected As String)
+    Private Sub RestoreToOnline(databaseName As String)
         ResetHintColor()
         Me.lblHint.Text = "Setting entry as 'Latest...'"
         Me.RestoreToLocalToolStripMenuItem.Enabled = False
         Me.SetAsLatestVersionOnlineToolStripMenuItem.Enabled = False
-        If PasswordExpected <> String.Empty Then
+        If databaseName <> String.Empty Then
             ' The entry selected when the dialog was confirmed, whatever is selected now.
             Dim EntryID As Integer = restoreEntryID
-            Dim passIWant As String = ReturnBackupValues(EntryID)
-            Dim toSend As String = "username=" & My.Settings.OnlineSyncKey & "&databasename=" & PasswordExpected & "&data=" & passIWant & "&backup=" & DialogHelper.FormatDate(Now)
+            Dim backupData As String = ReturnBackupValues(EntryID)
+            Dim toSend As String = "username=" & My.Settings.OnlineSyncKey & "&databasename=" & databaseName & "&data=" & backupData & "&backup=" & DialogHelper.FormatDate(Now)
             Dim Response As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), toSend, "Aborting sync: Error contacting the online database.")
 
             ' This reply must equal "Success" exactly, whereas the listing reply only has to start
             ' with "Success: ".
             If Response = "Success" Then
-                lblHint.Text = "Entry " & EntryID & " successfully set as latest version on your database " & PasswordExpected & "."
+                lblHint.Text = "Entry " & EntryID & " successfully set as latest version on your database " & databaseName & "."
                 Me.lblHint.ForeColor = Color.Green
             Else
                 Me.lblHint.Text = Response
@@ -252,11 +252,9 @@ Public Class frmBackups
     Private Function ReturnBackupValues(ID As Integer) As String
         For Each row As PasswordRecord In records
             If row.RecordId = ID Then
-                Dim ToReturn As String
                 ' Every space becomes '+', e.g. "ab c" gives "ab+c"; the local file and the upload
                 ' both receive this altered text.
-                ToReturn = row.PasswordData.Replace(" "c, "+"c)
-                Return ToReturn
+                Return row.PasswordData.Replace(" "c, "+"c)
             End If
         Next
         ' A missing ID returns an empty string rather than throwing.
