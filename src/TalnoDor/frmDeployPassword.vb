@@ -1,6 +1,6 @@
 Public Class frmDeployPassword
 
-    Private pwStringValue As String = String.Empty
+    Private errorMessage As String = String.Empty
     Private pwBase64 As String = String.Empty
     ''' <summary>
     ''' The record form is created once and reused, so details persist across Edit clicks and are
@@ -87,15 +87,15 @@ Public Class frmDeployPassword
 
         AppState._status.Log(My.Resources.Validating, My.Resources.Dev, String.Empty)
 
-        Dim validOry As String = DeployedPasswordStore.BuildSyncUrl(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text))
+        Dim validationResult As String = DeployedPasswordStore.BuildSyncUrl(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text))
 
         ' Only a result starting with the Lock resource counts as valid. Any other text is treated
         ' as an error message and shown to the user.
-        If validOry.StartsWith(My.Resources.Lock) Then
+        If validationResult.StartsWith(My.Resources.Lock) Then
 
             ' Drops the first three characters of the result. The rest is kept in pwBase64 and is
             ' what UploadPassword receives at deploy time.
-            pwBase64 = validOry.Substring(3)
+            pwBase64 = validationResult.Substring(3)
 
             DialogHelper.OnFormThread(Me, Sub()
                                               'Enable the edit and deploy buttons
@@ -121,14 +121,14 @@ Public Class frmDeployPassword
 
             ' SetTempValidationState takes no arguments because it runs through MethodInvoker, so
             ' the error text is handed over in this field.
-            pwStringValue = validOry
+            errorMessage = validationResult
             If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 Me.Invoke(New MethodInvoker(AddressOf SetTempValidationState))
             Else
                 SetTempValidationState()
             End If
 
-            AppState._status.Log(My.Resources.InvalidPWString, My.Resources.Dev, pwStringValue)
+            AppState._status.Log(My.Resources.InvalidPWString, My.Resources.Dev, errorMessage)
         End If
     End Sub
 
@@ -136,7 +136,7 @@ Public Class frmDeployPassword
     ''' Restores the entry state after a failed check so the user can correct the string and retry.
     ''' </summary>
     Private Sub SetTempValidationState()
-        DialogHelper.ShowMessage(Me, pwStringValue, String.Empty, True, My.Resources.AppLogo)
+        DialogHelper.ShowMessage(Me, errorMessage, String.Empty, True, My.Resources.AppLogo)
         RecipientTextBox.Visible = True
         RecipientTextBox.Enabled = True
         ValidationLabel.Text = "Password String:"
@@ -210,7 +210,7 @@ Public Class frmDeployPassword
             AppState._status.Log(My.Resources.PasswordDeployed, My.Resources.Dev, String.Empty)
         Else
             'Set error message
-            pwStringValue = deployVerf
+            errorMessage = deployVerf
             If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
                 Me.Invoke(New MethodInvoker(AddressOf SetDeployState))
             Else
@@ -221,7 +221,7 @@ Public Class frmDeployPassword
     End Sub
 
     Private Sub SetDeployState()
-        DialogHelper.ShowMessage(Me, pwStringValue, String.Empty, True, My.Resources.AppLogo)
+        DialogHelper.ShowMessage(Me, errorMessage, String.Empty, True, My.Resources.AppLogo)
         Me.DeployStatusLabel.Text = "Password deployment failed."
         Me.DeployButton.Enabled = True
         Me.EditButton.Enabled = True
