@@ -30,7 +30,7 @@ Partial Class frmDeploymentControl
         Me.HeaderLabel = New MaterialSkin.Controls.MaterialLabel()
         Me.SecondTitleLabel = New MaterialSkin.Controls.MaterialLabel()
         Me.SecondDivider = New MaterialSkin.Controls.MaterialDivider()
-        Me.SyncButton = New MaterialSkin.Controls.MaterialFlatButton()
+        Me.ResetButton = New MaterialSkin.Controls.MaterialFlatButton()
         Me.lblResetHint = New MaterialSkin.Controls.MaterialLabel()
         Me.ThirdTitleLabel = New MaterialSkin.Controls.MaterialLabel()
         Me.ThirdDivider = New MaterialSkin.Controls.MaterialDivider()
@@ -148,22 +148,22 @@ Partial Class frmDeploymentControl
         Me.SecondDivider.TabIndex = 34
         Me.SecondDivider.Text = "MaterialDivider2"
         '
-        'SyncButton
+        'ResetButton
         '
-        Me.SyncButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.SyncButton.AutoSize = True
-        Me.SyncButton.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.SyncButton.Depth = 0
-        Me.SyncButton.Icon = Nothing
-        Me.SyncButton.Location = New System.Drawing.Point(521, 299)
-        Me.SyncButton.Margin = New System.Windows.Forms.Padding(4, 6, 4, 6)
-        Me.SyncButton.MouseState = MaterialSkin.MouseState.HOVER
-        Me.SyncButton.Name = "btnReset"
-        Me.SyncButton.Primary = False
-        Me.SyncButton.Size = New System.Drawing.Size(139, 36)
-        Me.SyncButton.TabIndex = 41
-        Me.SyncButton.Text = "Reset Settings"
-        Me.SyncButton.UseVisualStyleBackColor = True
+        Me.ResetButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ResetButton.AutoSize = True
+        Me.ResetButton.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.ResetButton.Depth = 0
+        Me.ResetButton.Icon = Nothing
+        Me.ResetButton.Location = New System.Drawing.Point(521, 299)
+        Me.ResetButton.Margin = New System.Windows.Forms.Padding(4, 6, 4, 6)
+        Me.ResetButton.MouseState = MaterialSkin.MouseState.HOVER
+        Me.ResetButton.Name = "btnReset"
+        Me.ResetButton.Primary = False
+        Me.ResetButton.Size = New System.Drawing.Size(139, 36)
+        Me.ResetButton.TabIndex = 41
+        Me.ResetButton.Text = "Reset Settings"
+        Me.ResetButton.UseVisualStyleBackColor = True
         '
         'lblResetHint
         '
@@ -209,7 +209,7 @@ Partial Class frmDeploymentControl
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(674, 358)
-        Me.Controls.Add(Me.SyncButton)
+        Me.Controls.Add(Me.ResetButton)
         Me.Controls.Add(Me.lblResetHint)
         Me.Controls.Add(Me.ThirdTitleLabel)
         Me.Controls.Add(Me.ThirdDivider)
@@ -241,7 +241,7 @@ Partial Class frmDeploymentControl
     Friend WithEvents HeaderLabel As MaterialSkin.Controls.MaterialLabel
     Friend WithEvents SecondTitleLabel As MaterialSkin.Controls.MaterialLabel
     Friend WithEvents SecondDivider As MaterialSkin.Controls.MaterialDivider
-    Friend WithEvents SyncButton As MaterialSkin.Controls.MaterialFlatButton
+    Friend WithEvents ResetButton As MaterialSkin.Controls.MaterialFlatButton
     Friend WithEvents lblResetHint As MaterialSkin.Controls.MaterialLabel
     Friend WithEvents ThirdTitleLabel As MaterialSkin.Controls.MaterialLabel
     Friend WithEvents ThirdDivider As MaterialSkin.Controls.MaterialDivider

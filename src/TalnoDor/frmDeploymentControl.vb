@@ -14,7 +14,7 @@ Public Class frmDeploymentControl
         ' Show the count already held in memory now. The background resync redraws it when it
         ' finishes.
         RedrawPasswordCount()
-        RedrawByXMLFile()
+        ResyncPasswords()
         AppState._status.Log("#Deployment account manager launched", "Info", String.Empty)
     End Sub
 
@@ -32,13 +32,13 @@ Public Class frmDeploymentControl
         End If
     End Sub
 
-    Private Sub RedrawByXMLFile()
-        Dim myThread2 As New System.Threading.Thread(AddressOf RedrawByXMLFileAction)
+    Private Sub ResyncPasswords()
+        Dim myThread2 As New System.Threading.Thread(AddressOf ResyncPasswordsAction)
         myThread2.TrySetApartmentState(System.Threading.ApartmentState.STA)
         myThread2.Start()
     End Sub
 
-    Private Sub RedrawByXMLFileAction()
+    Private Sub ResyncPasswordsAction()
         'Load all deployed passwords
         AppState._status.Log("#Import Password/Config files", "Info", String.Empty)
         DeployedPasswordStore.SyncDeployedPasswords()
@@ -57,7 +57,7 @@ Public Class frmDeploymentControl
         End If
     End Sub
 
-    Private Sub SyncButton_Click(sender As Object, e As EventArgs) Handles SyncButton.Click
+    Private Sub ResetButton_Click(sender As Object, e As EventArgs) Handles ResetButton.Click
         ResetButtonClickAction()
     End Sub
 
@@ -69,7 +69,7 @@ Public Class frmDeploymentControl
 
         If Dia = System.Windows.Forms.DialogResult.OK Then
             'Disable the button just in case of multi clicks.
-            SyncButton.Enabled = False
+            ResetButton.Enabled = False
 
             DialogHelper.ClearValidationMsg(lblResetHint)
             lblResetHint.Text = "Erasing your local password data..."
@@ -111,7 +111,7 @@ Public Class frmDeploymentControl
             ' The button is re-enabled only on failure. After a successful erase it stays
             ' disabled.
             DialogHelper.OnFormThread(Me, Sub()
-                                              SyncButton.Enabled = True
+                                              ResetButton.Enabled = True
                                               lblResetHint.Text = "ERROR: Problem deleting local account data..."
                                               lblResetHint.ForeColor = Drawing.Color.Red
                                           End Sub)
@@ -125,9 +125,9 @@ Public Class frmDeploymentControl
     End Sub
 
     Private Sub DeployPasswordButton_Click(sender As Object, e As EventArgs) Handles DeployPasswordButton.Click
-        Dim Reload As New frmDeployPassword()
-        Reload.Owner = Me
-        Reload.ShowDialog()
+        Dim deployForm As New frmDeployPassword()
+        deployForm.Owner = Me
+        deployForm.ShowDialog()
     End Sub
 
     Private Sub ViewPassButton_Click(sender As Object, e As EventArgs) Handles ViewPassButton.Click
@@ -146,7 +146,7 @@ Public Class frmDeploymentControl
                 Pass.ShowDialog()
                 ' Resync after the list closes, since entries may have been added or removed
                 ' there.
-                RedrawByXMLFile()
+                ResyncPasswords()
             Else
                 'The shared passwords are locked; ask for the password first.
                 Dim Pass2 As New frmEnterPass

@@ -160,7 +160,7 @@ Public Class OnlineTests
         Using form As New frmDeploymentControl
             form.Show()
             Try
-                form.SyncButton.PerformClick()
+                form.ResetButton.PerformClick()
                 WaitFor(Function() form.lblResetHint.ForeColor = Drawing.Color.Green OrElse form.lblResetHint.ForeColor = Drawing.Color.Red)
             Finally
                 Control.CheckForIllegalCrossThreadCalls = False
