@@ -102,11 +102,11 @@ Public Class frmEnableDeployment
             CryptoSettings.FeistelRounds = 24
             ' The salts and the 50000 iterations must match whatever later decrypts the private
             ' key, or the stored key cannot be recovered.
-            Dim cryptSelfID As New StringCryptor(pass, AppConstants.Salt, AppConstants.LargeSalt, 50000)
-            strEncryptedPass = cryptSelfID.EncryptString(objKeypair.PrivateKey)
+            Dim objCryptor As New StringCryptor(pass, AppConstants.Salt, AppConstants.LargeSalt, 50000)
+            strEncryptedPass = objCryptor.EncryptString(objKeypair.PrivateKey)
         Else
-            Dim objRSA As New AesCipher
-            strEncryptedPass = objRSA.Encrypt(objKeypair.PrivateKey, pass)
+            Dim objAES As New AesCipher
+            strEncryptedPass = objAES.Encrypt(objKeypair.PrivateKey, pass)
         End If
 
         '  POST the keys over SSL to get validated
