@@ -7,7 +7,7 @@ Public Class frmEnterApiKey
     ''' Holds "OK" after a passing test, otherwise the service response, which KeyFailed shows to
     ''' the user.
     ''' </summary>
-    Private ReturnKey As String = String.Empty
+    Private TestResult As String = String.Empty
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -57,12 +57,12 @@ Public Class frmEnterApiKey
 
     Private Sub ValidateKey()
         ' The web check runs on its own thread so the dialog keeps responding while it waits.
-        Dim t As New Thread(AddressOf VK)
+        Dim t As New Thread(AddressOf ValidateKeyWorker)
         t.TrySetApartmentState(ApartmentState.STA)
         t.Start()
     End Sub
 
-    Private Sub VK()
+    Private Sub ValidateKeyWorker()
 
         AppState._status.Log("Enter Api Key {VK}", "frmEnterApiKey", String.Empty)
 
@@ -74,9 +74,9 @@ Public Class frmEnterApiKey
                                       End Sub)
 
         'Validate api key
-        ReturnKey = TestAPIKey()
+        TestResult = TestAPIKey()
 
-        If ReturnKey = "OK" Then
+        If TestResult = "OK" Then
 
             ' Saving the key and closing the dialog run on the UI thread, so the result is passed
             ' back with Invoke.
@@ -94,7 +94,7 @@ Public Class frmEnterApiKey
                 KeyFailed()
             End If
 
-            AppState._status.Log("Enter Api Key {VK} Key Test Passed:=", "frmEnterApiKey", ReturnKey)
+            AppState._status.Log("Enter Api Key {VK} Key Test Passed:=", "frmEnterApiKey", TestResult)
         End If
 
     End Sub
@@ -108,9 +108,9 @@ Public Class frmEnterApiKey
     End Sub
 
     Private Sub KeyFailed()
-        ' The controls that VK disables are only enabled again here, after the message has been
+        ' The controls that ValidateKeyWorker disables are only enabled again here, after the message has been
         ' shown.
-        DialogHelper.ShowMessage(Me, "There was a problem testing your Api Key: " & ReturnKey, "", True, Nothing)
+        DialogHelper.ShowMessage(Me, "There was a problem testing your Api Key: " & TestResult, "", True, Nothing)
 
 
         btnConfirm.Enabled = True
