@@ -46,9 +46,9 @@ Public Class frmImportPlugin
     Private Sub Accept()
         If ImportCheckBox.Checked Then
             ConfirmButton.Enabled = False
-            Dim BfThr = New Thread(AddressOf DownloadMSI)
-            BfThr.TrySetApartmentState(ApartmentState.STA)
-            BfThr.Start()
+            Dim downloadThread = New Thread(AddressOf DownloadMSI)
+            downloadThread.TrySetApartmentState(ApartmentState.STA)
+            downloadThread.Start()
         Else
             HintLabel.Text = "Please accept MSI download!"
             HintLabel.ForeColor = Color.Red
