@@ -7,7 +7,7 @@ Public Class frmMySharedPasswords
     ''' Starts out unstarted, so IsAlive is False and the Abort checks do nothing until a detail
     ''' thread has run.
     ''' </summary>
-    Dim thSyncPasswords As New Threading.Thread(AddressOf SyncPasswordsThread)
+    Dim thShowDetails As New Threading.Thread(AddressOf ShowDetailsThread)
     ''' <summary>
     ''' True from the moment an import or delete starts until its thread re-enables the buttons.
     ''' </summary>
@@ -93,7 +93,7 @@ Public Class frmMySharedPasswords
 
         ' Stops a detail thread from an earlier selection so it can't overwrite the text for the
         ' new one.
-        If thSyncPasswords.IsAlive Then thSyncPasswords.Abort()
+        If thShowDetails.IsAlive Then thShowDetails.Abort()
 
         If lv1.SelectedItems.Count = 0 Then
 
@@ -121,13 +121,13 @@ Public Class frmMySharedPasswords
         txtNotes.Text = "STANDBY..."
 
         ' A started Thread can't be started again, so each selection gets a new one.
-        thSyncPasswords = New Threading.Thread(AddressOf SyncPasswordsThread)
-        thSyncPasswords.TrySetApartmentState(Threading.ApartmentState.STA)
-        thSyncPasswords.Start()
+        thShowDetails = New Threading.Thread(AddressOf ShowDetailsThread)
+        thShowDetails.TrySetApartmentState(Threading.ApartmentState.STA)
+        thShowDetails.Start()
 
     End Sub
 
-    Private Sub SyncPasswordsThread()
+    Private Sub ShowDetailsThread()
 
         ' The selection may have changed between starting this thread and running it, so it is
         ' checked again. The worker threads read and change the controls on the UI thread through
@@ -184,7 +184,7 @@ Public Class frmMySharedPasswords
 
         ' Stops any detail thread so it can't replace the STANDBY or result text written by the
         ' import.
-        If thSyncPasswords.IsAlive Then thSyncPasswords.Abort()
+        If thShowDetails.IsAlive Then thShowDetails.Abort()
 
         ' Disable User Interface.
         IsSyncing = True
@@ -260,7 +260,7 @@ Public Class frmMySharedPasswords
 
             EnableDisableUserInterface(False)
 
-            If thSyncPasswords.IsAlive Then thSyncPasswords.Abort()
+            If thShowDetails.IsAlive Then thShowDetails.Abort()
 
             Dim _imp As New Threading.Thread(AddressOf ImportSelectedThread)
             _imp.TrySetApartmentState(Threading.ApartmentState.STA)
@@ -327,7 +327,7 @@ Public Class frmMySharedPasswords
         IsSyncing = True
         EnableDisableUserInterface(False)
 
-        If thSyncPasswords.IsAlive Then thSyncPasswords.Abort()
+        If thShowDetails.IsAlive Then thShowDetails.Abort()
         Dim _t As New Threading.Thread(AddressOf DeleteThread)
         _t.TrySetApartmentState(Threading.ApartmentState.STA)
         ' DeleteThread binds as a ParameterizedThreadStart; True deletes only the selected rows,
@@ -426,7 +426,7 @@ Public Class frmMySharedPasswords
         IsSyncing = True
         EnableDisableUserInterface(False)
 
-        If thSyncPasswords.IsAlive Then thSyncPasswords.Abort()
+        If thShowDetails.IsAlive Then thShowDetails.Abort()
 
         Dim _t As New Threading.Thread(AddressOf DeleteThread)
         _t.TrySetApartmentState(Threading.ApartmentState.STA)
