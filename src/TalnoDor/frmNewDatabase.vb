@@ -59,11 +59,11 @@ Public Class frmNewDatabase
     End Sub
 
     Private Sub btnCreate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCreate.Click
-        UpdateHint()
+        StartCreateDatabase()
     End Sub
 
 
-    Private Sub UpdateHint()
+    Private Sub StartCreateDatabase()
         ' The hint text doubles as a busy flag: while it shows the in-progress message, further
         ' Create clicks return at once, so only one creation thread runs.
         If lblHint.Text = StringResolver.ResolveString(-1111933115) Then Return
@@ -75,9 +75,9 @@ Public Class frmNewDatabase
 
         ' Creation and loading run on a separate thread so the dialog stays responsive. If STA
         ' cannot be set, TrySetApartmentState returns false and the thread still starts.
-        Dim propertyThread As New Thread(AddressOf UpdateHintThreaded)
-        propertyThread.TrySetApartmentState(ApartmentState.STA)
-        propertyThread.Start()
+        Dim createThread As New Thread(AddressOf CreateDatabaseThreaded)
+        createThread.TrySetApartmentState(ApartmentState.STA)
+        createThread.Start()
 
     End Sub
 
@@ -85,7 +85,7 @@ Public Class frmNewDatabase
     ''' Runs on the worker thread. The control values are read, and the controls changed, on the
     ''' UI thread through Invoke.
     ''' </summary>
-    Private Sub UpdateHintThreaded()
+    Private Sub CreateDatabaseThreaded()
         AppState._status.Log(StringResolver.ResolveString(-1111933080), StringResolver.ResolveString(-1111932328), String.Empty)
 
         Dim dbPath As String = String.Empty
@@ -110,10 +110,10 @@ Public Class frmNewDatabase
             ' hint.
             If result = StringResolver.ResolveString(-1111924432) Then
                 If openAfter Then
-                    Dim eHash As Boolean = False
+                    Dim offline As Boolean = False
                     ' The database is reopened with the same salt, pass phrase and iterations it
                     ' was created with.
-                    result = DatabaseManager.LoadDatabase(dbPath, dbPass, saltValue, passPhrase, iterations, isOnline, eHash)
+                    result = DatabaseManager.LoadDatabase(dbPath, dbPass, saltValue, passPhrase, iterations, isOnline, offline)
                     If result = StringResolver.ResolveString(-1111924432) Then
                         AppState._status.Log(StringResolver.ResolveString(-1111933172), StringResolver.ResolveString(-1111932328), String.Empty)
                         DialogHelper.OnFormThread(Me, Sub()
@@ -207,10 +207,9 @@ Public Class frmNewDatabase
         advEncryption.IterationsTextBox.Text = iterations
         advEncryption.IvTextBox.Text = saltValue
         advEncryption.SaltTextBox.Text = passPhrase
-        Dim dResult As DialogResult = advEncryption.ShowDialog()
 
         ' The values change only on OK. Cancel keeps the current ones.
-        If dResult = DialogResult.OK Then
+        If advEncryption.ShowDialog() = DialogResult.OK Then
             saltValue = advEncryption.IvTextBox.Text
             passPhrase = advEncryption.SaltTextBox.Text
             iterations = advEncryption.IterationsTextBox.Text
