@@ -20,11 +20,11 @@ Public Class frmOpenDatabase
     ''' Holds the master password from frmEnterPass. It is set just before the decryption thread
     ''' starts and read there by openDbThreaded.
     ''' </summary>
-    Dim tDBN As String = String.Empty
+    Dim dbPassword As String = String.Empty
     'Form loading
     Dim fLoading As Boolean = True
     ''' <summary>
-    ''' True only when ThdTimer_Start found an existing key, so loadDBListOnline shows the download
+    ''' True only when refreshListThreaded got a fetch error, so loadDBListOnline shows the download
     ''' hint instead of "Loading list..".
     ''' </summary>
     Dim loadingOnline As Boolean = False
@@ -54,7 +54,7 @@ Public Class frmOpenDatabase
             ' local list loads even if online is the default.
             If (AppState._isLoggedIn) Or (My.Settings.OnlineSyncKey <> String.Empty) Then
                 OnlineRadioButton.Checked = True
-                refreshTimer()
+                refreshList()
             Else
                 loadDBList()
             End If
@@ -96,11 +96,11 @@ Public Class frmOpenDatabase
 
     'Open button clicked
     Private Sub btnOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click
-        openDoubleClicked()
+        openSelected()
     End Sub
 
     'Open the database - Password prompt
-    Private Sub openDoubleClicked()
+    Private Sub openSelected()
         'Is the database already being decrypted?
         If (HintLabel.Text <> "Database is being decrypted, please wait..") Then
             'Reset text color
@@ -130,12 +130,12 @@ Public Class frmOpenDatabase
                 iv = frm.InitVector
                 salt = frm.salt
                 iterations = frm.iterations
-                tDBN = frm.PasswordBox.Text
+                dbPassword = frm.PasswordBox.Text
 
                 'Start decryption thread
                 Dim thdDecryptDB As New Thread(AddressOf openDbThreaded)
                 thdDecryptDB.TrySetApartmentState(ApartmentState.STA)
-                ' The thread reads iv, salt, iterations and tDBN from the fields assigned above,
+                ' The thread reads iv, salt, iterations and dbPassword from the fields assigned above,
                 ' so they must be set before Start.
                 thdDecryptDB.Start(dbName)
             Else
@@ -153,11 +153,11 @@ Public Class frmOpenDatabase
         'Log event
         AppState._status.Log("Opening database", "openDB", String.Empty)
         Me.HintLabel.Cursor = Cursors.Arrow
-        ' openDoubleClicked compares against this exact text to refuse a second open while
+        ' openSelected compares against this exact text to refuse a second open while
         ' decrypting, so both strings must match.
         Me.HintLabel.Text = "Database is being decrypted, please wait.."
         clrHintNormal()
-        Dim result As String = DatabaseManager.LoadDatabase(dbName, tDBN, iv, salt, iterations, OnlineRadioButton.Checked, False)
+        Dim result As String = DatabaseManager.LoadDatabase(dbName, dbPassword, iv, salt, iterations, OnlineRadioButton.Checked, False)
 
         'Check result
         If result = StringResolver.ResolveString(-1111924432) Then
@@ -214,9 +214,9 @@ Public Class frmOpenDatabase
         For Each dbi As DatabaseItem In dbl.GetItems()
             ' Sub-items follow column order: the modified date goes in the second column, the
             ' created date in the third.
-            Dim iii As ListViewItem = DatabaseListView.Items.Add(dbi.GetName())
-            iii.SubItems.Add(CStr(dbi.GetModifiedDate()))
-            iii.SubItems.Add(CStr(dbi.GetCreatedDate()))
+            Dim lvi As ListViewItem = DatabaseListView.Items.Add(dbi.GetName())
+            lvi.SubItems.Add(CStr(dbi.GetModifiedDate()))
+            lvi.SubItems.Add(CStr(dbi.GetCreatedDate()))
         Next
         DatabaseListView.EndUpdate()
 
@@ -235,9 +235,9 @@ Public Class frmOpenDatabase
         ' dbList is Nothing until an online fetch has run; in that case the list is only cleared.
         If dbList IsNot Nothing Then
             For Each dbi As DatabaseListItem In dbList
-                Dim iii As ListViewItem = DatabaseListView.Items.Add(dbi.GetName())
-                iii.SubItems.Add(CStr(dbi.GetModificationDate()))
-                iii.SubItems.Add(CStr(dbi.GetCreatedDate()))
+                Dim lvi As ListViewItem = DatabaseListView.Items.Add(dbi.GetName())
+                lvi.SubItems.Add(CStr(dbi.GetModificationDate()))
+                lvi.SubItems.Add(CStr(dbi.GetCreatedDate()))
             Next
         End If
         DatabaseListView.EndUpdate()
@@ -255,13 +255,13 @@ Public Class frmOpenDatabase
 
     End Sub
 
-    Private Sub lv1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DatabaseListView.DoubleClick
+    Private Sub DatabaseListView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DatabaseListView.DoubleClick
         If DatabaseListView.SelectedItems.Count > 0 Then
-            openDoubleClicked()
+            openSelected()
         End If
     End Sub
 
-    Private Sub lv1_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles DatabaseListView.ItemSelectionChanged
+    Private Sub DatabaseListView_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles DatabaseListView.ItemSelectionChanged
         If DatabaseListView.SelectedItems.Count > 0 Then
             OpenButton.Enabled = True
         Else
@@ -302,25 +302,25 @@ Public Class frmOpenDatabase
     Private Sub rbLocal_CheckedChanged(sender As Object, e As EventArgs) Handles LocalRadioButton.CheckedChanged
         ' A switch fires both handlers; only the one whose button became checked refreshes.
         If (Not fLoading) And LocalRadioButton.Checked Then
-            refreshTimer()
+            refreshList()
         End If
     End Sub
 
     Private Sub rbOnline_CheckedChanged(sender As Object, e As EventArgs) Handles OnlineRadioButton.CheckedChanged
         If (Not fLoading) And OnlineRadioButton.Checked Then
-            refreshTimer()
+            refreshList()
         End If
     End Sub
 
-    Private Sub refreshTimer()
+    Private Sub refreshList()
         ' The list loads on its own thread so a slow download does not freeze the dialog. List
         ' updates go through Invoke when called off the UI thread.
-        Dim thdTimer As New Thread(AddressOf ThdTimer_Start)
-        thdTimer.TrySetApartmentState(ApartmentState.STA)
-        thdTimer.Start()
+        Dim thdRefresh As New Thread(AddressOf refreshListThreaded)
+        thdRefresh.TrySetApartmentState(ApartmentState.STA)
+        thdRefresh.Start()
     End Sub
 
-    Private Sub ThdTimer_Start()
+    Private Sub refreshListThreaded()
         ' Prevents the radio handlers from starting another refresh while this one runs.
         fLoading = True
         LocalRadioButton.Enabled = False
@@ -338,12 +338,12 @@ Public Class frmOpenDatabase
             HintLabel.Text = "List is being downloaded.."
 
             'Load online list
-            Dim existingKey As String = String.Empty
-            dbList = DatabaseManager.FetchRemoteDatabases(existingKey)
+            Dim fetchError As String = String.Empty
+            dbList = DatabaseManager.FetchRemoteDatabases(fetchError)
 
-            ' With a non-empty key, the fetched list is replaced by ListLocalDatabases and the
+            ' After a fetch error, dbList is replaced by ListLocalDatabases and the
             ' download hint is shown.
-            If existingKey <> String.Empty Then
+            If fetchError <> String.Empty Then
                 dbList = DatabaseManager.ListLocalDatabases(String.Empty)
                 Me.loadingOnline = True
                 AppState._status.Log("Parsed existing API key", "openDB", String.Empty)
@@ -362,7 +362,7 @@ Public Class frmOpenDatabase
         fLoading = False
     End Sub
 
-    Private Sub lv1_Resize(sender As Object, e As EventArgs) Handles DatabaseListView.Resize
+    Private Sub DatabaseListView_Resize(sender As Object, e As EventArgs) Handles DatabaseListView.Resize
     End Sub
 
     Private Sub btnNewDB_Click(sender As Object, e As EventArgs) Handles NewDatabaseButton.Click
