@@ -161,11 +161,11 @@ Public Class frmPasswordRecord
         Else
             ' An empty address leaves the site dialog with its own defaults.
             If TxtUrl.Text <> String.Empty Then
-                Dim DQ_FullName As String = String.Empty
-                Dim DQ_SubDomain As String = DialogHelper.SplitCommand(TxtUrl.Text, DQ_FullName)
+                Dim appArgs As String = String.Empty
+                Dim appPath As String = DialogHelper.SplitCommand(TxtUrl.Text, appArgs)
                 fSelectSite.AppRadioButton.Checked = True
-                fSelectSite.AppPathTextField.Text = DQ_SubDomain
-                fSelectSite.AppArgsTextField.Text = DQ_FullName
+                fSelectSite.AppPathTextField.Text = appPath
+                fSelectSite.AppArgsTextField.Text = appArgs
             End If
         End If
 
