@@ -10,13 +10,13 @@ Public Class frmPremiumCodeActivation
 
     End Sub
 
-    Private Sub frmPremiumCodeActivation_Shown(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPremiumCodeActivation_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
-        frmPremiumCodeActivation_Shown()
+        SetTheme()
         AppState._status.Log("Premium code activation form launched.", "VERBOSE", String.Empty)
     End Sub
 
-    Private Sub frmPremiumCodeActivation_Shown()
+    Private Sub SetTheme()
         Me.Icon = My.Resources.AppIcon
 
         'Set the theme
