@@ -2,11 +2,11 @@ Public Class frmPremiumBuySelect
 
     Private Sub frmPremiumBuySelect_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Form.CheckForIllegalCrossThreadCalls = False
-        SetLookAndFile()
+        SetLookAndFeel()
         AppState._status.Log("USER", "frmPremBuySelect Loaded", String.Empty)
     End Sub
 
-    Private Sub SetLookAndFile()
+    Private Sub SetLookAndFeel()
         Me.Icon = My.Resources.AppIcon
 
         ' Theme values 0 and 2 both get the dark skin; every other value falls back to light.
