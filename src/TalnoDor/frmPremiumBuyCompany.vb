@@ -12,17 +12,17 @@ Public Class frmPremiumBuyCompany
     ''' France, Belgium, Netherlands), since btnConfirm_Click looks up this list by the selected
     ''' position.
     ''' </summary>
-    Private Sub badsites()
+    Private Sub AddSites()
         strSites.Add("http://www.reseller.example/webapp/wcs/stores/servlet/TopCategoriesDisplay?shopLink=HIN00035&storeId=10301&catalogId=11751&langId=-1")
         strSites.Add("http://www.reseller.example/webapp/wcs/stores/servlet/TopCategoriesDisplay?shopLink=EUS00035&storeId=10301&catalogId=11751&langId=-1")
         strSites.Add("http://www.reseller.example/webapp/wcs/stores/servlet/TopCategoriesDisplay?shopLink=FRE00035&storeId=10301&catalogId=11751&langId=-1")
         strSites.Add("http://www.reseller.example/webapp/wcs/stores/servlet/TopCategoriesDisplay?shopLink=BEL00035&storeId=10301&catalogId=11751&langId=-1")
         strSites.Add("http://www.reseller.example/webapp/wcs/stores/servlet/TopCategoriesDisplay?shopLink=DUT00035&storeId=10301&catalogId=11751&langId=-1")
     End Sub
-    Private Sub loadall(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPremiumBuyCompany_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Form.CheckForIllegalCrossThreadCalls = False
         SetTheme()
-        badsites()
+        AddSites()
         ' The DropDownList style has no blank entry, so once the first item is selected
         ' SelectedIndex is never -1 again.
         ComboBox1.SelectedIndex = 0
