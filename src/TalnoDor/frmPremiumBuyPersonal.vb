@@ -165,7 +165,7 @@ Public Class frmPremiumBuyPersonal
     ''' <summary>
     ''' If there is no current user, the button text is left unchanged.
     ''' </summary>
-    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PlanSelector.SelectedIndexChanged
+    Private Sub PlanSelector_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PlanSelector.SelectedIndexChanged
         If AppState._currentUser IsNot Nothing Then
             If AppState._currentUser.PerformFreeTrialProcess = False Then
                 If PlanSelector.SelectedIndex = 0 Then
