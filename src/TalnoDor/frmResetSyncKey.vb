@@ -45,9 +45,9 @@ Public Class frmResetSyncKey
         If SyncKeyField.Text = ConfirmKeyField.Text Then
             ' Matching is exact and case-sensitive, and two empty fields also match. The server
             ' call runs on its own thread so the form stays responsive.
-            Dim [variant] As New Threading.Thread(AddressOf ResetSyncKey)
-            [variant].TrySetApartmentState(Threading.ApartmentState.STA)
-            [variant].Start()
+            Dim resetThread As New Threading.Thread(AddressOf ResetSyncKey)
+            resetThread.TrySetApartmentState(Threading.ApartmentState.STA)
+            resetThread.Start()
         Else
             HintLabel.Text = "Password and confirmation do not match"
             HintLabel.ForeColor = Color.Red
