@@ -11,7 +11,7 @@ Public Class frmTelemetrySettings
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Control.CheckForIllegalCrossThreadCalls = False
 
-        Form_ThemeChanged()
+        SetTheme()
         FormatText()
 
         lblGUID.Text = My.Settings.InstanceID
@@ -31,7 +31,7 @@ Public Class frmTelemetrySettings
         lblInfo2.Font = New Font(lblInfo2.Font, FontStyle.Italic)
     End Sub
 
-    Private Sub Form_ThemeChanged()
+    Private Sub SetTheme()
         Me.Icon = My.Resources.AppIcon
 
         ' Theme values 0 and 2 both select the dark skin, and every other value selects light. The
@@ -49,12 +49,8 @@ Public Class frmTelemetrySettings
 
 
     Private Sub MaterialFlatButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaterialFlatButton1.Click
-        Dim test As DialogResult
-
-        test = DialogHelper.ShowMessage(Me, "Do you want to send your log to the developer?  This can be used to help with troubleshooting bugs.", "", False, My.Resources.dialog_key)
-
         ' Only OK sends; any other dialog result leaves things unchanged.
-        If test = DialogResult.OK Then
+        If DialogHelper.ShowMessage(Me, "Do you want to send your log to the developer?  This can be used to help with troubleshooting bugs.", "", False, My.Resources.dialog_key) = DialogResult.OK Then
 
             ' The report is written only when AppState.Crypto is set. Its ReadFromFile result
             ' goes in as the third WriteToLog argument.
@@ -71,16 +67,12 @@ Public Class frmTelemetrySettings
 
     End Sub
 
-    Private Sub lblInfo1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblInfo2.Click
+    Private Sub lblInfo2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblInfo2.Click
 
     End Sub
 
     Private Sub MaterialFlatButton19_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaterialFlatButton19.Click
-        Dim test As DialogResult
-
-        test = DialogHelper.ShowMessage(Me, "This action will completely change your guid to a new & unique one.  Would you like to continue?", "", False, My.Resources.dialog_key)
-
-        If test = DialogResult.OK Then
+        If DialogHelper.ShowMessage(Me, "This action will completely change your guid to a new & unique one.  Would you like to continue?", "", False, My.Resources.dialog_key) = DialogResult.OK Then
 
             ' The new value is the 36-character hyphenated form (8-4-4-4-12 hex digits). It is
             ' saved at once so the change survives a restart. The label then re-reads it from
