@@ -5,10 +5,10 @@ Public Class frmUpdate
         InitializeComponent()
     End Sub
     Private Sub FormLoad() Handles Me.Load
-        SetIcon_Click()
+        SetTheme()
         AppState._status.Log("Fereshta e update u hap", StringResolver.ResolveString(-1111925025), String.Empty)
     End Sub
-    Private Sub SetIcon_Click()
+    Private Sub SetTheme()
         Me.Icon = My.Resources.AppIcon
         ' Theme values 0 and 2 select dark; any other value selects light.
         If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
