@@ -13,12 +13,12 @@ Public Class frmWelcome
 
 #Region "Load"
     Private Sub frmWelcome_load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Load1()
+        SetTheme()
         lblPP.Font = New Font(lblPP.Font, FontStyle.Underline)
         AppState._status.Log("hint underlined", "try", String.Empty)
     End Sub
 
-    Sub Load1()
+    Sub SetTheme()
         Me.Icon = My.Resources.AppIcon
         ' Theme values 0 and 2 give the dark skin, and any other value gives light.
         If My.Settings.Theme = 0 Or My.Settings.Theme = 2 Then
@@ -60,7 +60,7 @@ Public Class frmWelcome
     End Sub
 
 #Region "Online account creation"
-    Private Sub UpdateCOLUMNLblStatusLocal()
+    Private Sub ResetHintColor()
         With MaterialSkinManager.Instance
             If .Theme = MaterialSkinManager.Themes.DARK Then
                 lblHint.ForeColor = Color.Transparent
@@ -118,7 +118,7 @@ Public Class frmWelcome
         DialogHelper.OnFormThread(Me, Sub()
                                           btnConfirm.Enabled = False
                                           lblHint.Text = "Preparing..."
-                                          UpdateCOLUMNLblStatusLocal()
+                                          ResetHintColor()
                                       End Sub)
         Dim username = "username=" & Net.WebUtility.UrlEncode(DialogHelper.OnFormThread(Me, Function() txtEmail.Text))
         Dim registered As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), username, String.Empty)
@@ -133,9 +133,9 @@ Public Class frmWelcome
             ' The confirmation splash goes through Invoke because this method runs on the worker
             ' thread.
             If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                Me.Invoke(New ShowMessageDelegate(AddressOf enabledbutton))
+                Me.Invoke(New ShowMessageDelegate(AddressOf ShowConfirmationSent))
             Else
-                enabledbutton()
+                ShowConfirmationSent()
             End If
             My.Settings.OnlineAccountRequested = True
             My.Settings.WelcomeShown = True
@@ -156,7 +156,7 @@ Public Class frmWelcome
         End If
     End Sub
 
-    Private Sub enabledbutton()
+    Private Sub ShowConfirmationSent()
         DialogHelper.ShowMessage(Me, "Confirmation email was sent to" & Chr(10) & txtEmail.Text & Chr(10) & Chr(10) &
                "Please confirm account creation by following instructions in the email.", String.Empty, True, Nothing)
     End Sub
