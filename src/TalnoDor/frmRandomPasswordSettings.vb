@@ -112,7 +112,7 @@ Public Class frmRandomPasswordSettings
     txtChars.Enabled = MaterialCheckBox5.Checked
 
     ' Unchecking drops the custom characters so a disabled box never holds text.
-    If CBool(MaterialCheckBox5.Checked) = False Then
+    If MaterialCheckBox5.Checked = False Then
       txtChars.Text = String.Empty
     End If
 
