@@ -109,11 +109,8 @@ Public Class frmRecentlyDeleted
                                           MaterialFlatButton1.Enabled = False
                                       End Sub)
 
-        Dim x As String
-
         For Each i As ListViewItem In DialogHelper.OnFormThread(Me, Function() lv1.SelectedItems.Cast(Of ListViewItem)().ToList())
-            x = CStr(i.Tag)
-            DatabaseManager.RestoreItem(x)
+            DatabaseManager.RestoreItem(CStr(i.Tag))
             mRestoredCount = mRestoredCount + 1
         Next
 
