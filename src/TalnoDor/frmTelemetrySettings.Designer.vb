@@ -25,7 +25,7 @@ Partial Class frmTelemetrySettings
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmTelemetrySettings))
         Me.lblTitle1 = New MaterialSkin.Controls.MaterialLabel()
         Me.lblGUID = New MaterialSkin.Controls.MaterialLabel()
-        Me.MaterialFlatButton19 = New MaterialSkin.Controls.MaterialFlatButton()
+        Me.ChangeGuidButton = New MaterialSkin.Controls.MaterialFlatButton()
         Me.lblInfo1 = New MaterialSkin.Controls.MaterialLabel()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.MaterialLabel2 = New MaterialSkin.Controls.MaterialLabel()
@@ -63,21 +63,21 @@ Partial Class frmTelemetrySettings
         Me.lblGUID.TabIndex = 3
         Me.lblGUID.Text = "Loading..."
         '
-        'MaterialFlatButton19
+        'ChangeGuidButton
         '
-        Me.MaterialFlatButton19.AutoSize = True
-        Me.MaterialFlatButton19.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
-        Me.MaterialFlatButton19.Depth = 0
-        Me.MaterialFlatButton19.Icon = Nothing
-        Me.MaterialFlatButton19.Location = New System.Drawing.Point(482, 275)
-        Me.MaterialFlatButton19.Margin = New System.Windows.Forms.Padding(4, 6, 4, 6)
-        Me.MaterialFlatButton19.MouseState = MaterialSkin.MouseState.HOVER
-        Me.MaterialFlatButton19.Name = "MaterialFlatButton19"
-        Me.MaterialFlatButton19.Primary = False
-        Me.MaterialFlatButton19.Size = New System.Drawing.Size(78, 36)
-        Me.MaterialFlatButton19.TabIndex = 4
-        Me.MaterialFlatButton19.Text = "Change"
-        Me.MaterialFlatButton19.UseVisualStyleBackColor = True
+        Me.ChangeGuidButton.AutoSize = True
+        Me.ChangeGuidButton.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.ChangeGuidButton.Depth = 0
+        Me.ChangeGuidButton.Icon = Nothing
+        Me.ChangeGuidButton.Location = New System.Drawing.Point(482, 275)
+        Me.ChangeGuidButton.Margin = New System.Windows.Forms.Padding(4, 6, 4, 6)
+        Me.ChangeGuidButton.MouseState = MaterialSkin.MouseState.HOVER
+        Me.ChangeGuidButton.Name = "ChangeGuidButton"
+        Me.ChangeGuidButton.Primary = False
+        Me.ChangeGuidButton.Size = New System.Drawing.Size(78, 36)
+        Me.ChangeGuidButton.TabIndex = 4
+        Me.ChangeGuidButton.Text = "Change"
+        Me.ChangeGuidButton.UseVisualStyleBackColor = True
         '
         'lblInfo1
         '
@@ -197,7 +197,7 @@ Partial Class frmTelemetrySettings
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.MaterialLabel2)
         Me.Controls.Add(Me.lblInfo1)
-        Me.Controls.Add(Me.MaterialFlatButton19)
+        Me.Controls.Add(Me.ChangeGuidButton)
         Me.Controls.Add(Me.lblGUID)
         Me.Controls.Add(Me.lblTitle1)
         Me.MaximizeBox = False
@@ -213,7 +213,7 @@ Partial Class frmTelemetrySettings
     End Sub
     Friend WithEvents lblTitle1 As MaterialSkin.Controls.MaterialLabel
     Friend WithEvents lblGUID As MaterialSkin.Controls.MaterialLabel
-    Friend WithEvents MaterialFlatButton19 As MaterialSkin.Controls.MaterialFlatButton
+    Friend WithEvents ChangeGuidButton As MaterialSkin.Controls.MaterialFlatButton
     Friend WithEvents lblInfo1 As MaterialSkin.Controls.MaterialLabel
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents MaterialLabel2 As MaterialSkin.Controls.MaterialLabel

@@ -71,7 +71,7 @@ Public Class frmTelemetrySettings
 
     End Sub
 
-    Private Sub MaterialFlatButton19_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MaterialFlatButton19.Click
+    Private Sub ChangeGuidButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChangeGuidButton.Click
         If DialogHelper.ShowMessage(Me, "This action will completely change your guid to a new & unique one.  Would you like to continue?", "", False, My.Resources.dialog_key) = DialogResult.OK Then
 
             ' The new value is the 36-character hyphenated form (8-4-4-4-12 hex digits). It is

@@ -58,7 +58,7 @@ Public Class DialogTests
         Using telemetry As New frmTelemetrySettings
             telemetry.Show()
             Assert.Equal("old", telemetry.lblGUID.Text)
-            telemetry.MaterialFlatButton19.PerformClick()
+            telemetry.ChangeGuidButton.PerformClick()
             Assert.True(Guid.TryParse(Settings.Default.InstanceID, Nothing))
             Assert.Equal(Settings.Default.InstanceID, telemetry.lblGUID.Text)
         End Using
