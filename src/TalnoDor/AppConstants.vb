@@ -1,17 +1,17 @@
 Public NotInheritable Class AppConstants
 
-    Private Shared Feistel_Key As String = "JDUK-FKAB-87CM-5GQM-XPTM"
+    Private Shared DefaultLargeSalt As String = "JDUK-FKAB-87CM-5GQM-XPTM"
 
-    Private Shared Feistel_Rounds As Integer = 60000
+    Private Shared DefaultIterations As Integer = 60000
 
-    Private Shared AES_Key As String = "thequickbrownfoxjumpsoverthelazydog"
+    Private Shared DefaultSalt As String = "thequickbrownfoxjumpsoverthelazydog"
 
     ''' <summary>
     ''' The default large salt (initialization vector) of a database
     ''' </summary>
     Public Shared ReadOnly Property LargeSalt As String
         Get
-            Return Feistel_Key
+            Return DefaultLargeSalt
         End Get
     End Property
 
@@ -20,7 +20,7 @@ Public NotInheritable Class AppConstants
     ''' </summary>
     Public Shared ReadOnly Property Salt As String
         Get
-            Return AES_Key
+            Return DefaultSalt
         End Get
     End Property
 
@@ -29,7 +29,7 @@ Public NotInheritable Class AppConstants
     ''' </summary>
     Public Shared ReadOnly Property Iterations As Integer
         Get
-            Return Feistel_Rounds
+            Return DefaultIterations
         End Get
     End Property
 
