@@ -3,41 +3,41 @@ Imports System.Security.Cryptography
 Imports System.Text
 
 Public NotInheritable Class AesCipher
-    Dim Passphrase As String = AppConstants.Salt
-    Dim SaltSizeInBytes As Integer = AppConstants.Iterations
-    Dim SaltInBytes As String = AppConstants.LargeSalt
+    Dim SaltText As String = AppConstants.Salt
+    Dim Iterations As Integer = AppConstants.Iterations
+    Dim LargeSalt As String = AppConstants.LargeSalt
     Dim Salt As Byte()
     Dim IV As Byte()
     Public Sub New()
-        Salt = Encoding.UTF8.GetBytes(Passphrase)
-        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(SaltInBytes, Salt, SaltSizeInBytes)
+        Salt = Encoding.UTF8.GetBytes(SaltText)
+        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(LargeSalt, Salt, Iterations)
         IV = DBSalt.GetBytes(16)
     End Sub
 
-    Public Sub New(ByVal myPassphrase As String, ByVal mySaltSizeInBytes As Integer, ByVal mySaltInBytes As String)
-        Passphrase = myPassphrase
-        SaltSizeInBytes = mySaltSizeInBytes
-        SaltInBytes = mySaltInBytes
+    Public Sub New(ByVal mySalt As String, ByVal myIterations As Integer, ByVal myLargeSalt As String)
+        SaltText = mySalt
+        Iterations = myIterations
+        LargeSalt = myLargeSalt
 
-        Salt = Encoding.UTF8.GetBytes(Passphrase)
-        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(SaltInBytes, Salt, SaltSizeInBytes)
+        Salt = Encoding.UTF8.GetBytes(SaltText)
+        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(LargeSalt, Salt, Iterations)
         IV = DBSalt.GetBytes(16)
     End Sub
 
     Public Function GetSalt() As String
-        Return Passphrase
+        Return SaltText
     End Function
 
     Public Function GetIterations() As Integer
-        Return SaltSizeInBytes
+        Return Iterations
     End Function
 
-    Public Function GetPassword() As String
-        Return SaltInBytes
+    Public Function GetLargeSalt() As String
+        Return LargeSalt
     End Function
 
     Public Function CreateEncryptStream(ByVal inputText As String, ByRef DBMemoryStream As Stream) As CryptoStream
-        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(inputText, Salt, SaltSizeInBytes)
+        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(inputText, Salt, Iterations)
         Dim DBKey As Byte() = DBSalt.GetBytes(32)
         Dim DBRijndaelManaged As New System.Security.Cryptography.RijndaelManaged
         DBRijndaelManaged.KeySize = 256
@@ -51,7 +51,7 @@ Public NotInheritable Class AesCipher
 
     Public Function CreateDecryptStream(ByVal inputText As String, ByRef DBMemoryStream As Stream) As CryptoStream
         'Note: Very similar to the encryption process.
-        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(inputText, Salt, SaltSizeInBytes)
+        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(inputText, Salt, Iterations)
         Dim DBKey As Byte() = DBSalt.GetBytes(32)
         Dim DBRijndaelManaged As New System.Security.Cryptography.RijndaelManaged
         DBRijndaelManaged.KeySize = 256
@@ -65,7 +65,7 @@ Public NotInheritable Class AesCipher
 
     Public Function Encrypt(ByVal inputText As String, ByVal key As String) As String
         Dim plaintext As Byte() = Encoding.UTF8.GetBytes(inputText)
-        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(key, Salt, SaltSizeInBytes)
+        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(key, Salt, Iterations)
         Dim DBKey As Byte() = DBSalt.GetBytes(32)
         Dim DBRijndaelManaged As New System.Security.Cryptography.RijndaelManaged
         DBRijndaelManaged.Mode = CipherMode.CBC
@@ -85,16 +85,16 @@ Public NotInheritable Class AesCipher
     Public Function Decrypt(ByVal inputText As String, ByVal key As String) As String
         'Note: Very similar to the encryption process.
         inputText = inputText.Replace(" "c, "+"c)
-        Dim cipherTextString As Byte() = Convert.FromBase64String(inputText)
-        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(key, Salt, SaltSizeInBytes)
+        Dim cipherTextBytes As Byte() = Convert.FromBase64String(inputText)
+        Dim DBSalt As New Security.Cryptography.Rfc2898DeriveBytes(key, Salt, Iterations)
         Dim DBKey As Byte() = DBSalt.GetBytes(32)
         Dim DBRijndaelManaged As New System.Security.Cryptography.RijndaelManaged
         DBRijndaelManaged.Mode = CipherMode.CBC
         DBRijndaelManaged.Padding = PaddingMode.PKCS7
         Dim DBRijndaelManagedCreateDecryptor As ICryptoTransform = DBRijndaelManaged.CreateDecryptor(DBKey, IV)
-        Dim DBMemoryStream As New System.IO.MemoryStream(cipherTextString)
+        Dim DBMemoryStream As New System.IO.MemoryStream(cipherTextBytes)
         Dim DBCryptoStream As New CryptoStream(DBMemoryStream, DBRijndaelManagedCreateDecryptor, CryptoStreamMode.Read)
-        Dim plaintext(cipherTextString.Length) As Byte
+        Dim plaintext(cipherTextBytes.Length) As Byte
         Dim decryptedByteCount As Integer = DBCryptoStream.Read(plaintext, 0, plaintext.Length)
         Dim readCount As Integer = decryptedByteCount
         Do While readCount > 0
