@@ -1,12 +1,12 @@
 Public NotInheritable Class ClipboardCleaner
 
-    Private Shared IntArrayCount As Integer = 0
+    Private Shared SecondsElapsed As Integer = 0
 
     Private Shared WithEvents tmrClearClipboard As New Timer
 
-    Private Shared Clipboard As String = String.Empty
+    Private Shared CopiedText As String = String.Empty
 
-    Private Shared FlipFinished As ClipboardClearCallback
+    Private Shared ClearedCallback As ClipboardClearCallback
 
     Public Delegate Sub ClipboardClearCallback()
 
@@ -14,31 +14,31 @@ Public NotInheritable Class ClipboardCleaner
     ''' Sets the method called when the clipboard has been cleared.
     ''' </summary>
     Public Shared Sub SetCallback(ByVal callback As ClipboardClearCallback)
-        FlipFinished = callback
+        ClearedCallback = callback
     End Sub
 
     ''' <summary>
     ''' Puts text on the clipboard and clears it after My.Settings.ClipboardClearTime seconds.
     ''' </summary>
     Public Shared Sub SetClipboardText(ByVal text As String)
-        Clipboard = text
+        CopiedText = text
         System.Windows.Forms.Clipboard.SetText(text)
-        IntArrayCount = 0
+        SecondsElapsed = 0
         tmrClearClipboard.Interval = 1000
         tmrClearClipboard.Start()
     End Sub
 
     Private Shared Sub tmrClearClipboard_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrClearClipboard.Tick
-        IntArrayCount += 1
-        If IntArrayCount < My.Settings.ClipboardClearTime Then Exit Sub
+        SecondsElapsed += 1
+        If SecondsElapsed < My.Settings.ClipboardClearTime Then Exit Sub
         tmrClearClipboard.Stop()
         ' Only the text put there is cleared; anything copied since stays, and so does text that can't be read.
         Try
-            If System.Windows.Forms.Clipboard.GetText() = Clipboard Then System.Windows.Forms.Clipboard.Clear()
+            If System.Windows.Forms.Clipboard.GetText() = CopiedText Then System.Windows.Forms.Clipboard.Clear()
         Catch ex As Runtime.Serialization.SerializationException
         End Try
-        Clipboard = String.Empty
-        If FlipFinished IsNot Nothing Then FlipFinished()
+        CopiedText = String.Empty
+        If ClearedCallback IsNot Nothing Then ClearedCallback()
     End Sub
 
 End Class
