@@ -17,10 +17,10 @@ Public NotInheritable Class DatabaseManager
     Private Shared _databaseName As String = String.Empty
     Private Shared _encrypted As Boolean = False
     Private Shared _syncFailed As Boolean = False
-    Private Shared _key1 As String = String.Empty
-    Private Shared _key2 As String = AppConstants.LargeSalt
-    Private Shared _key3 As String = AppConstants.Salt
-    Private Shared _key4 As Integer = AppConstants.Iterations
+    Private Shared _password As String = String.Empty
+    Private Shared _largeSalt As String = AppConstants.LargeSalt
+    Private Shared _salt As String = AppConstants.Salt
+    Private Shared _iterations As Integer = AppConstants.Iterations
     ''' <summary>
     ''' Held wherever the item list is changed or walked, by the UI thread and the sync thread
     ''' alike, and around the write of the database file.
@@ -115,7 +115,7 @@ Public NotInheritable Class DatabaseManager
             fName = PathHelper.GetSyncFilePath(GetCurrentFile())
         End If
 
-        Dim db As New EncryptionSession(_key1, _key2, _key3, _key4)
+        Dim db As New EncryptionSession(_password, _largeSalt, _salt, _iterations)
         SyncLock _itemsLock
             db.SerializeAndEncrypt(Of PasswordItems)(GetItems(), fName)
         End SyncLock
@@ -259,7 +259,7 @@ Public NotInheritable Class DatabaseManager
             ' space.
             data = data.Replace(" "c, "+"c)
 
-            Dim db As New EncryptionSession(_key1, _key2, _key3, _key4)
+            Dim db As New EncryptionSession(_password, _largeSalt, _salt, _iterations)
             Dim dbItems As PasswordItems = db.DecryptString(Of PasswordItems)(data)
 
             If dbItems IsNot Nothing Then
@@ -381,13 +381,13 @@ Public NotInheritable Class DatabaseManager
     ''' started by that save accepts a missing server copy. If the save throws, the keys are already
     ''' replaced. Returns the success marker or the exception message.
     ''' </summary>
-    Public Shared Function Configure(ByVal key1 As String, ByVal key2 As String, ByVal key3 As String, ByVal key4 As Integer) As String
+    Public Shared Function Configure(ByVal password As String, ByVal largeSalt As String, ByVal salt As String, ByVal iterations As Integer) As String
 
         Try
-            _key1 = key1
-            _key2 = key2
-            _key3 = key3
-            _key4 = key4
+            _password = password
+            _largeSalt = largeSalt
+            _salt = salt
+            _iterations = iterations
 
             If IsEncrypted() Then
                 SetNewDatabase(True)
@@ -408,7 +408,7 @@ Public NotInheritable Class DatabaseManager
     ''' encrypted database is uploaded at once, and its local file is deleted if the server rejects
     ''' it. Returns the success marker, the server reply, or the exception message.
     ''' </summary>
-    Public Shared Function CreateDatabase(ByVal dbName As String, ByVal key1 As String, ByVal key2 As String, ByVal key3 As String, ByVal key4 As Integer, ByVal encrypted As Boolean) As String
+    Public Shared Function CreateDatabase(ByVal dbName As String, ByVal password As String, ByVal largeSalt As String, ByVal salt As String, ByVal iterations As Integer, ByVal encrypted As Boolean) As String
 
         Dim db As EncryptionSession
         Dim dbItems As PasswordItems
@@ -423,7 +423,7 @@ Public NotInheritable Class DatabaseManager
                 fn = PathHelper.GetSyncFilePath(dbName)
             End If
 
-            db = New EncryptionSession(key1, key2, key3, key4)
+            db = New EncryptionSession(password, largeSalt, salt, iterations)
             db.SerializeAndEncrypt(Of PasswordItems)(dbItems, fn)
 
             If encrypted Then
@@ -452,7 +452,7 @@ Public NotInheritable Class DatabaseManager
     ''' offline, and the local file is used. Shared state changes only after the file decrypts, so
     ''' wrong keys leave the open database as it was.
     ''' </summary>
-    Public Shared Function LoadDatabase(ByVal dbName As String, ByVal key1 As String, ByVal key2 As String, ByVal key3 As String, ByVal key4 As Integer, ByVal encrypted As Boolean, ByRef offline As Boolean) As String
+    Public Shared Function LoadDatabase(ByVal dbName As String, ByVal password As String, ByVal largeSalt As String, ByVal salt As String, ByVal iterations As Integer, ByVal encrypted As Boolean, ByRef offline As Boolean) As String
 
         Try
             'What filename should we be loading?
@@ -479,16 +479,16 @@ Public NotInheritable Class DatabaseManager
             End If
 
             If File.Exists(fn) Then
-                Dim db As New EncryptionSession(key1, key2, key3, key4)
+                Dim db As New EncryptionSession(password, largeSalt, salt, iterations)
                 Dim dbItems As PasswordItems = db.DeserializeAndDecrypt(Of PasswordItems)(fn)
 
                 If dbItems IsNot Nothing Then
                     SetItems(dbItems)
 
-                    _key1 = key1
-                    _key2 = key2
-                    _key3 = key3
-                    _key4 = key4
+                    _password = password
+                    _largeSalt = largeSalt
+                    _salt = salt
+                    _iterations = iterations
 
                     SetCurrentFile(dbName)
                     SetEncrypted(encrypted)
