@@ -193,7 +193,7 @@ Public NotInheritable Class DatabaseManager
                 If Not IsNewDatabase() Then
                     RaiseEvent StatusChanged(StringResolver.ResolveString(-1111891404))
 
-                    ShowMustSyncFirst(GetCurrentFile())
+                    MarkMustSyncFirst(GetCurrentFile())
                     SetSyncFailed(True)
                     AppState._status.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111890956))
                     Exit Sub
@@ -228,7 +228,7 @@ Public NotInheritable Class DatabaseManager
                 AppState._status.Log(StringResolver.ResolveString(-1111891073), StringResolver.ResolveString(-1111891303), String.Empty)
             Else
                 RaiseEvent StatusChanged(StringResolver.ResolveString(-1111926394) & result)
-                ShowMustSyncFirst(GetCurrentFile())
+                MarkMustSyncFirst(GetCurrentFile())
                 SetSyncFailed(True)
                 AppState._status.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), result)
             End If
@@ -496,7 +496,7 @@ Public NotInheritable Class DatabaseManager
 
                     If offline Then
                         SetSyncFailed(True)
-                        ShowMustSyncFirst(dbName)
+                        MarkMustSyncFirst(dbName)
                     ElseIf GetSyncIsNecessary(dbName) Then
                         RestartSyncThread()
                     End If
@@ -842,14 +842,14 @@ Public NotInheritable Class DatabaseManager
     ''' survives a restart. It does not check for an existing entry, so a name can appear more than
     ''' once.
     ''' </summary>
-    Private Shared Sub ShowMustSyncFirst(ByVal dbName As String)
+    Private Shared Sub MarkMustSyncFirst(ByVal dbName As String)
         dbName = dbName.ToLower
         My.Settings.MustSyncFirst = My.Settings.MustSyncFirst & dbName & StringResolver.ResolveString(-1111888272)
         My.Settings.Save()
     End Sub
 
     ''' <summary>
-    ''' Removes every entry equal to the name, including repeats left by ShowMustSyncFirst, and no
+    ''' Removes every entry equal to the name, including repeats left by MarkMustSyncFirst, and no
     ''' other entry that merely ends with it.
     ''' </summary>
     Private Shared Sub ClearMustSync(ByVal dbName As String)

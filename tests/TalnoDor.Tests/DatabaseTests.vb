@@ -219,7 +219,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub SyncFlagsMatchWholeDatabaseNamesOnly()
         Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static
-        Dim flag As Reflection.MethodInfo = GetType(DatabaseManager).GetMethod("ShowMustSyncFirst", flags)
+        Dim flag As Reflection.MethodInfo = GetType(DatabaseManager).GetMethod("MarkMustSyncFirst", flags)
         Dim clear As Reflection.MethodInfo = GetType(DatabaseManager).GetMethod("ClearMustSync", flags)
         Dim necessary As Func(Of String, Boolean) = Function(name) CBool(GetType(DatabaseManager).GetMethod("GetSyncIsNecessary", flags).Invoke(Nothing, {name}))
         Settings.Default.MustSyncFirst = String.Empty
