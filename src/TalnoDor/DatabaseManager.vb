@@ -722,19 +722,19 @@ Public NotInheritable Class DatabaseManager
 
         Try
             SyncLock _itemsLock
-                Dim pwID As Integer = FindItemIndex(pID)
+                Dim index As Integer = FindItemIndex(pID)
 
                 'check id is valid, otherwise there was an error
-                If pwID < 0 Then
+                If index < 0 Then
                     Throw New Exception(StringResolver.ResolveString(-1111891927))
                 End If
 
                 'Move item to trash
                 If IsEncrypted() Then
-                    GetItems().Items(pwID).DeletedItem = True
-                    GetItems().Items(pwID).DateModified(Now)
+                    GetItems().Items(index).DeletedItem = True
+                    GetItems().Items(index).DateModified(Now)
                 Else
-                    GetItems().Items.RemoveAt(pwID)
+                    GetItems().Items.RemoveAt(index)
                 End If
             End SyncLock
 
@@ -754,16 +754,16 @@ Public NotInheritable Class DatabaseManager
 
         Try
             SyncLock _itemsLock
-                Dim pwID As Integer = FindItemIndex(pID)
+                Dim index As Integer = FindItemIndex(pID)
 
                 'check id is valid, otherwise there was an error
-                If pwID < 0 Then
+                If index < 0 Then
                     Throw New Exception(StringResolver.ResolveString(-1111891927))
                 End If
 
                 'Move item from trash
-                GetItems().Items(pwID).DeletedItem = False
-                GetItems().Items(pwID).DateModified(Now)
+                GetItems().Items(index).DeletedItem = False
+                GetItems().Items(index).DateModified(Now)
             End SyncLock
 
             Return StringResolver.ResolveString(-1111924432)
@@ -778,10 +778,10 @@ Public NotInheritable Class DatabaseManager
     ''' An unknown ID returns the same empty string as an item with an empty password.
     ''' </summary>
     Public Shared Function GetItemPassword(ByVal pID As String) As String
-        Dim pwID As Integer = FindItemIndex(pID)
+        Dim index As Integer = FindItemIndex(pID)
 
-        If pwID >= 0 Then
-            Return GetItems().Items(pwID).Password
+        If index >= 0 Then
+            Return GetItems().Items(index).Password
         End If
 
         Return String.Empty
