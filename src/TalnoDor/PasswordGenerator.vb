@@ -15,11 +15,11 @@ Public NotInheritable Class PasswordGenerator
     ''' </summary>
     Public Shared Function GeneratePassword(ByVal intLength As Integer, ByVal addSymbols As Boolean) As String
 
-        Dim a As List(Of String)
-        Dim newID As New System.Text.StringBuilder
+        Dim chars As List(Of String)
+        Dim password As New System.Text.StringBuilder
 
         'Create list of characters
-        a = (New String() {
+        chars = (New String() {
             StringResolver.ResolveString(-1111887993), StringResolver.ResolveString(-1111887937), StringResolver.ResolveString(-1111887945), StringResolver.ResolveString(-1111887953), StringResolver.ResolveString(-1111887961),
             StringResolver.ResolveString(-1111888033), StringResolver.ResolveString(-1111888041), StringResolver.ResolveString(-1111888049), StringResolver.ResolveString(-1111888057), StringResolver.ResolveString(-1111888001),
             StringResolver.ResolveString(-1111888009), StringResolver.ResolveString(-1111888017), StringResolver.ResolveString(-1111888025), StringResolver.ResolveString(-1111888097), StringResolver.ResolveString(-1111888105),
@@ -38,17 +38,17 @@ Public NotInheritable Class PasswordGenerator
         If addSymbols Then
             ' The symbol entries are added after the base set, so turning them on widens the pool
             ' for every position.
-            a.AddRange({StringResolver.ResolveString(-1111919669), StringResolver.ResolveString(-1111888409), StringResolver.ResolveString(-1111888481), StringResolver.ResolveString(-1111888489), StringResolver.ResolveString(-1111919661)})
+            chars.AddRange({StringResolver.ResolveString(-1111919669), StringResolver.ResolveString(-1111888409), StringResolver.ResolveString(-1111888481), StringResolver.ResolveString(-1111888489), StringResolver.ResolveString(-1111919661)})
         End If
 
         ' Highest valid index, inclusive. NextRandom adds the 1.
-        Dim intCharSetMaxValue As Integer = a.Count - 1
+        Dim intCharSetMaxValue As Integer = chars.Count - 1
 
         For intChar As Integer = 1 To intLength
             'Random number generated from the length of the charset
-            newID.Append(a.Item(NextRandom(0, intCharSetMaxValue)))
+            password.Append(chars.Item(NextRandom(0, intCharSetMaxValue)))
         Next
-        Return newID.ToString
+        Return password.ToString
     End Function
 
     ''' <summary>
@@ -68,10 +68,10 @@ Public NotInheritable Class PasswordGenerator
     Public Shared Function GenerateCustomPassword(ByVal length As Integer, ByVal haveUC As Boolean, ByVal haveLC As Boolean, ByVal haveNum As Boolean, ByVal haveSym As Boolean, ByVal extraChars As String) As String
 
         'Create list of characters
-        Dim a As New List(Of String)
+        Dim chars As New List(Of String)
 
         If haveUC Then
-            a.AddRange({
+            chars.AddRange({
                 StringResolver.ResolveString(-1111887993), StringResolver.ResolveString(-1111887937), StringResolver.ResolveString(-1111887945), StringResolver.ResolveString(-1111887953), StringResolver.ResolveString(-1111887961),
                 StringResolver.ResolveString(-1111888033), StringResolver.ResolveString(-1111888041), StringResolver.ResolveString(-1111888049), StringResolver.ResolveString(-1111888057), StringResolver.ResolveString(-1111888001),
                 StringResolver.ResolveString(-1111888009), StringResolver.ResolveString(-1111888017), StringResolver.ResolveString(-1111888025), StringResolver.ResolveString(-1111888097), StringResolver.ResolveString(-1111888105),
@@ -81,7 +81,7 @@ Public NotInheritable Class PasswordGenerator
         End If
 
         If haveLC Then
-            a.AddRange({
+            chars.AddRange({
                 StringResolver.ResolveString(-1111888649), StringResolver.ResolveString(-1111888657), StringResolver.ResolveString(-1111888665), StringResolver.ResolveString(-1111888737), StringResolver.ResolveString(-1111888745),
                 StringResolver.ResolveString(-1111888753), StringResolver.ResolveString(-1111888761), StringResolver.ResolveString(-1111888705), StringResolver.ResolveString(-1111888713), StringResolver.ResolveString(-1111888721),
                 StringResolver.ResolveString(-1111888729), StringResolver.ResolveString(-1111888801), StringResolver.ResolveString(-1111888809), StringResolver.ResolveString(-1111888817), StringResolver.ResolveString(-1111888825),
@@ -91,14 +91,14 @@ Public NotInheritable Class PasswordGenerator
         End If
 
         If haveNum Then
-            a.AddRange({
+            chars.AddRange({
                 StringResolver.ResolveString(-1111947548), StringResolver.ResolveString(-1111888857), StringResolver.ResolveString(-1111888417), StringResolver.ResolveString(-1111888425), StringResolver.ResolveString(-1111888433),
                 StringResolver.ResolveString(-1111888441), StringResolver.ResolveString(-1111888385), StringResolver.ResolveString(-1111888393), StringResolver.ResolveString(-1111888401), StringResolver.ResolveString(-1111943128)})
         End If
 
         'Symbols
         If haveSym Then
-            a.AddRange({
+            chars.AddRange({
                 StringResolver.ResolveString(-1111919669), StringResolver.ResolveString(-1111888409), StringResolver.ResolveString(-1111888481), StringResolver.ResolveString(-1111888489), StringResolver.ResolveString(-1111919661),
                 StringResolver.ResolveString(-1111888497), StringResolver.ResolveString(-1111888272), StringResolver.ResolveString(-1111888505), StringResolver.ResolveString(-1111888449), StringResolver.ResolveString(-1111888457),
                 StringResolver.ResolveString(-1111888280)})
@@ -110,7 +110,7 @@ Public NotInheritable Class PasswordGenerator
             Dim ca() As Char = extraChars.ToCharArray
             ' Each Char is converted to a one-character String so it matches the other entries.
             For Each c As String In ca
-                a.Add(c)
+                chars.Add(c)
             Next
 
         End If
@@ -121,11 +121,11 @@ Public NotInheritable Class PasswordGenerator
         password = New System.Text.StringBuilder
 
         ' Highest valid index, inclusive, as in GeneratePassword.
-        Dim intCharSetMaxValue As Integer = a.Count - 1
+        Dim intCharSetMaxValue As Integer = chars.Count - 1
 
         For intChar As Integer = 1 To length
             'Random number generated from the length of the charset
-            password.Append(a.Item(NextRandom(0, intCharSetMaxValue)))
+            password.Append(chars.Item(NextRandom(0, intCharSetMaxValue)))
         Next
 
         Return password.ToString
