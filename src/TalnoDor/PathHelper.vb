@@ -39,7 +39,7 @@ Public NotInheritable Class PathHelper
         Return drive.Substring(0, 3)
     End Function
 
-    Public Shared Function GetHomeDirectory()
+    Public Shared Function GetProgramFilesFolder()
         If 8 = IntPtr.Size OrElse (Not String.IsNullOrEmpty(Environment.GetEnvironmentVariable(StringResolver.ResolveString(-1111888363)))) Then
             Dim pfx64 As String = Environment.GetEnvironmentVariable(StringResolver.ResolveString(-1111888330))
             If Not pfx64.EndsWith("\") Then pfx64 = pfx64 & "\"
