@@ -48,7 +48,7 @@ Partial Public NotInheritable Class Keypair
     End Function
 
     Public Function ExportPublicKeyText() As String
-        Return Strings2.Format(StringResolver.ResolveString(-1111942734), PublicKeyData())
+        Return TextFormat.Format(StringResolver.ResolveString(-1111942734), PublicKeyData())
     End Function
 
     'Generates a public/private key pair

@@ -85,7 +85,7 @@ Public NotInheritable Class PathHelper
     End Function
 
     Public Shared Function GetSyncFolder() As String
-        Dim path As String = GetDataFolder() + StringResolver.ResolveString(-1111887889) & Strings2.Format(StringResolver.ResolveString(-1111942734), My.Settings.OnlineSyncKey) & "\"
+        Dim path As String = GetDataFolder() + StringResolver.ResolveString(-1111887889) & TextFormat.Format(StringResolver.ResolveString(-1111942734), My.Settings.OnlineSyncKey) & "\"
         If Not System.IO.Directory.Exists(path) Then
             System.IO.Directory.CreateDirectory(path)
         End If

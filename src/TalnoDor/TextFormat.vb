@@ -1,4 +1,4 @@
-Public NotInheritable Class Strings2
+Public NotInheritable Class TextFormat
 
     Private Shared DefaultText As String = StringResolver.ResolveString(-1111942676)
 
