@@ -14,22 +14,22 @@ Public NotInheritable Class EncryptionSession
 #Region "Constructors"
 
     ''' <summary>
-    ''' Creates a new encryption session using the specified password, largesalt, saltz, and rounds
+    ''' Creates a new encryption session using the specified password, large salt, salt and rounds
     ''' </summary>
     ''' <param name="Password">The master password for which to encrypt/decrypt the data</param>
     ''' <param name="Largesalt">The large salt that is not stored in the database</param>
-    ''' <param name="Saltz">The salt that the database keeps</param>
+    ''' <param name="Salt">The salt that the database keeps</param>
     ''' <param name="Rounds">The number of rounds to use in the encryption/decryption</param>
-    Public Sub New(ByVal Password As String, ByVal Largesalt As String, ByVal Saltz As String, ByVal Rounds As Integer)
+    Public Sub New(ByVal Password As String, ByVal Largesalt As String, ByVal Salt As String, ByVal Rounds As Integer)
 
         Me.Password = Password
         Me.LargeSalt = Largesalt
-        Me.Salt = Saltz
+        Me.Salt = Salt
         Me.Rounds = Rounds
 
         cipher = New AesCipher(Me.Salt, Me.Rounds, Me.LargeSalt)
         NorsaLor.CryptoSettings.FeistelRounds = 24
-        cryptor = New NorsaLor.StringCryptor(Password, Saltz, Largesalt, Rounds)
+        cryptor = New NorsaLor.StringCryptor(Password, Salt, Largesalt, Rounds)
 
     End Sub
 
