@@ -552,12 +552,9 @@ Public NotInheritable Class DatabaseManager
         Dim postData As String = StringResolver.ResolveString(-1111888204) & My.Settings.OnlineSyncKey
         Dim res As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), postData, StringResolver.ResolveString(-1111924516))
         If res.StartsWith(StringResolver.ResolveString(-1111924530)) Then
-            Dim results As List(Of DatabaseListItem)
             Dim json As String = Mid(res, 4)
             'return a list
-            results = JsonHelper.Deserialize(Of List(Of DatabaseListItem))(json)
-
-            Return results
+            Return JsonHelper.Deserialize(Of List(Of DatabaseListItem))(json)
 
         Else
             status = res

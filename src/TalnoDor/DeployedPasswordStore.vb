@@ -39,9 +39,7 @@ Public NotInheritable Class DeployedPasswordStore
     Public Shared Function BuildSyncUrl(ByVal NewSyncKey As String) As String
 
         Dim requestString As String = "ResetSync.php?APIKey=" & Uri.EscapeDataString(My.Settings.OnlineSyncKey) & "&SyncKey=" & Uri.EscapeDataString(NewSyncKey)
-        Dim requestValue As String = CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & requestString, StringResolver.ResolveString(-1111924469))
-
-        Return requestValue
+        Return CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & requestString, StringResolver.ResolveString(-1111924469))
 
     End Function
 
@@ -70,9 +68,7 @@ Public NotInheritable Class DeployedPasswordStore
 
         Dim request As String = "DeployPassword.php?APIKey=" & Uri.EscapeDataString(My.Settings.OnlineSyncKey) & "&DeployEmail=" & Uri.EscapeDataString(Email) & "&DeploySaltTarget=" & Uri.EscapeDataString(targetSaltString) & "&DeploySaltUser=" & Uri.EscapeDataString(userSaltString) & "&DeploySaltLarge=" & Uri.EscapeDataString(targetLargeSaltString) & "&DeployRandomKey=" & Uri.EscapeDataString(randomKeyString) & "&DeployPasswordItem=" & Uri.EscapeDataString(encryptedItemJson)
 
-        Dim requestValue As String = CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & request, StringResolver.ResolveString(-1111924469))
-
-        Return requestValue
+        Return CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & request, StringResolver.ResolveString(-1111924469))
 
     End Function
 
@@ -110,9 +106,7 @@ Public NotInheritable Class DeployedPasswordStore
             Dim AES As New AesCipher(lSalt, rKey, uSalt)
 
             Dim json As String = AES.Decrypt(cipher, tSalt)
-            Dim deployedPasswordItem As PasswordItem = JsonHelper.Deserialize(Of PasswordItem)(json)
-
-            Return deployedPasswordItem
+            Return JsonHelper.Deserialize(Of PasswordItem)(json)
 
         Catch ex As Exception
             Return Nothing

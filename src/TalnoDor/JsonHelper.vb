@@ -20,9 +20,7 @@ Public NotInheritable Class JsonHelper
 
         Dim DCJS As New DataContractJsonSerializer(GetType(T))
         Dim memoryStream As New MemoryStream(Encoding.UTF8.GetBytes(JSON))
-        Dim Result As T = DirectCast(DCJS.ReadObject(memoryStream), T)
-
-        Return Result
+        Return DirectCast(DCJS.ReadObject(memoryStream), T)
 
 
     End Function

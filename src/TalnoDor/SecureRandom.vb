@@ -49,8 +49,7 @@ Friend NotInheritable Class SecureRandom
     End Function
 
     Public Function NextDouble() As Double
-        Dim int As Integer = NextPositiveInt()
-        Return int / Int32.MaxValue
+        Return NextPositiveInt() / Int32.MaxValue
     End Function
 
 #End Region
