@@ -859,9 +859,9 @@ Public NotInheritable Class DatabaseManager
     ''' Case-insensitive test for a whole entry of the flag list.
     ''' </summary>
     Private Shared Function GetSyncIsNecessary(ByVal dbName As String) As Boolean
-        Dim ca As String() = My.Settings.MustSyncFirst.ToLower.Split({StringResolver.ResolveString(-1111888272)}, StringSplitOptions.None)
+        Dim entries As String() = My.Settings.MustSyncFirst.ToLower.Split({StringResolver.ResolveString(-1111888272)}, StringSplitOptions.None)
         dbName = dbName.ToLower
-        Return ca.Contains(dbName)
+        Return entries.Contains(dbName)
     End Function
 
 #End Region
