@@ -25,16 +25,16 @@ Public NotInheritable Class FileWiper
                 Dim sectors As Double = Math.Ceiling(fileInfo.Length / 512)
                 Dim dummyBuffer As Byte() = New Byte(511) {}
                 Dim cryptoRNG As New RNGCryptoServiceProvider()
-                Using inputStream As New FileStream(FilePath, FileMode.Open)
+                Using stream As New FileStream(FilePath, FileMode.Open)
                     For pass As Integer = 0 To My.Settings.FileWipePasses - 1
-                        inputStream.Position = 0
+                        stream.Position = 0
 
                         For sector As Integer = 0 To sectors - 1
                             cryptoRNG.GetBytes(dummyBuffer)
-                            inputStream.Write(dummyBuffer, 0, dummyBuffer.Length)
+                            stream.Write(dummyBuffer, 0, dummyBuffer.Length)
                         Next
                     Next
-                    inputStream.SetLength(0)
+                    stream.SetLength(0)
                 End Using
 
                 Dim dt As New DateTime(2037, 1, 1, 0, 0, 0)
