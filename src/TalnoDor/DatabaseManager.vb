@@ -17,10 +17,10 @@ Public NotInheritable Class DatabaseManager
     Private Shared _databaseName As String = String.Empty
     Private Shared _encrypted As Boolean = False
     Private Shared _syncFailed As Boolean = False
-    Private Shared _key1 As String = String.Empty
-    Private Shared _key2 As String = AppConstants.LargeSalt
-    Private Shared _key3 As String = AppConstants.Salt
-    Private Shared _key4 As Integer = AppConstants.Iterations
+    Private Shared _password As String = String.Empty
+    Private Shared _largeSalt As String = AppConstants.LargeSalt
+    Private Shared _salt As String = AppConstants.Salt
+    Private Shared _iterations As Integer = AppConstants.Iterations
     ''' <summary>
     ''' Held wherever the item list is changed or walked, by the UI thread and the sync thread
     ''' alike, and around the write of the database file.
@@ -115,7 +115,7 @@ Public NotInheritable Class DatabaseManager
             fName = PathHelper.GetSyncFilePath(GetCurrentFile())
         End If
 
-        Dim db As New EncryptionSession(_key1, _key2, _key3, _key4)
+        Dim db As New EncryptionSession(_password, _largeSalt, _salt, _iterations)
         SyncLock _itemsLock
             db.SerializeAndEncrypt(Of PasswordItems)(GetItems(), fName)
         End SyncLock
@@ -193,7 +193,7 @@ Public NotInheritable Class DatabaseManager
                 If Not IsNewDatabase() Then
                     RaiseEvent StatusChanged(StringResolver.ResolveString(-1111891404))
 
-                    ShowMustSyncFirst(GetCurrentFile())
+                    MarkMustSyncFirst(GetCurrentFile())
                     SetSyncFailed(True)
                     AppState._status.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), StringResolver.ResolveString(-1111890956))
                     Exit Sub
@@ -228,7 +228,7 @@ Public NotInheritable Class DatabaseManager
                 AppState._status.Log(StringResolver.ResolveString(-1111891073), StringResolver.ResolveString(-1111891303), String.Empty)
             Else
                 RaiseEvent StatusChanged(StringResolver.ResolveString(-1111926394) & result)
-                ShowMustSyncFirst(GetCurrentFile())
+                MarkMustSyncFirst(GetCurrentFile())
                 SetSyncFailed(True)
                 AppState._status.Log(StringResolver.ResolveString(-1111891000), StringResolver.ResolveString(-1111891303), result)
             End If
@@ -259,7 +259,7 @@ Public NotInheritable Class DatabaseManager
             ' space.
             data = data.Replace(" "c, "+"c)
 
-            Dim db As New EncryptionSession(_key1, _key2, _key3, _key4)
+            Dim db As New EncryptionSession(_password, _largeSalt, _salt, _iterations)
             Dim dbItems As PasswordItems = db.DecryptString(Of PasswordItems)(data)
 
             If dbItems IsNot Nothing Then
@@ -381,13 +381,13 @@ Public NotInheritable Class DatabaseManager
     ''' started by that save accepts a missing server copy. If the save throws, the keys are already
     ''' replaced. Returns the success marker or the exception message.
     ''' </summary>
-    Public Shared Function Configure(ByVal key1 As String, ByVal key2 As String, ByVal key3 As String, ByVal key4 As Integer) As String
+    Public Shared Function Configure(ByVal password As String, ByVal largeSalt As String, ByVal salt As String, ByVal iterations As Integer) As String
 
         Try
-            _key1 = key1
-            _key2 = key2
-            _key3 = key3
-            _key4 = key4
+            _password = password
+            _largeSalt = largeSalt
+            _salt = salt
+            _iterations = iterations
 
             If IsEncrypted() Then
                 SetNewDatabase(True)
@@ -408,7 +408,7 @@ Public NotInheritable Class DatabaseManager
     ''' encrypted database is uploaded at once, and its local file is deleted if the server rejects
     ''' it. Returns the success marker, the server reply, or the exception message.
     ''' </summary>
-    Public Shared Function CreateDatabase(ByVal dbName As String, ByVal key1 As String, ByVal key2 As String, ByVal key3 As String, ByVal key4 As Integer, ByVal encrypted As Boolean) As String
+    Public Shared Function CreateDatabase(ByVal dbName As String, ByVal password As String, ByVal largeSalt As String, ByVal salt As String, ByVal iterations As Integer, ByVal encrypted As Boolean) As String
 
         Dim db As EncryptionSession
         Dim dbItems As PasswordItems
@@ -423,7 +423,7 @@ Public NotInheritable Class DatabaseManager
                 fn = PathHelper.GetSyncFilePath(dbName)
             End If
 
-            db = New EncryptionSession(key1, key2, key3, key4)
+            db = New EncryptionSession(password, largeSalt, salt, iterations)
             db.SerializeAndEncrypt(Of PasswordItems)(dbItems, fn)
 
             If encrypted Then
@@ -452,7 +452,7 @@ Public NotInheritable Class DatabaseManager
     ''' offline, and the local file is used. Shared state changes only after the file decrypts, so
     ''' wrong keys leave the open database as it was.
     ''' </summary>
-    Public Shared Function LoadDatabase(ByVal dbName As String, ByVal key1 As String, ByVal key2 As String, ByVal key3 As String, ByVal key4 As Integer, ByVal encrypted As Boolean, ByRef offline As Boolean) As String
+    Public Shared Function LoadDatabase(ByVal dbName As String, ByVal password As String, ByVal largeSalt As String, ByVal salt As String, ByVal iterations As Integer, ByVal encrypted As Boolean, ByRef offline As Boolean) As String
 
         Try
             'What filename should we be loading?
@@ -479,16 +479,16 @@ Public NotInheritable Class DatabaseManager
             End If
 
             If File.Exists(fn) Then
-                Dim db As New EncryptionSession(key1, key2, key3, key4)
+                Dim db As New EncryptionSession(password, largeSalt, salt, iterations)
                 Dim dbItems As PasswordItems = db.DeserializeAndDecrypt(Of PasswordItems)(fn)
 
                 If dbItems IsNot Nothing Then
                     SetItems(dbItems)
 
-                    _key1 = key1
-                    _key2 = key2
-                    _key3 = key3
-                    _key4 = key4
+                    _password = password
+                    _largeSalt = largeSalt
+                    _salt = salt
+                    _iterations = iterations
 
                     SetCurrentFile(dbName)
                     SetEncrypted(encrypted)
@@ -496,7 +496,7 @@ Public NotInheritable Class DatabaseManager
 
                     If offline Then
                         SetSyncFailed(True)
-                        ShowMustSyncFirst(dbName)
+                        MarkMustSyncFirst(dbName)
                     ElseIf GetSyncIsNecessary(dbName) Then
                         RestartSyncThread()
                     End If
@@ -552,12 +552,9 @@ Public NotInheritable Class DatabaseManager
         Dim postData As String = StringResolver.ResolveString(-1111888204) & My.Settings.OnlineSyncKey
         Dim res As String = CryptoService.PostRequest(StringResolver.ResolveString(-1111923968), postData, StringResolver.ResolveString(-1111924516))
         If res.StartsWith(StringResolver.ResolveString(-1111924530)) Then
-            Dim results As List(Of DatabaseListItem)
             Dim json As String = Mid(res, 4)
             'return a list
-            results = JsonHelper.Deserialize(Of List(Of DatabaseListItem))(json)
-
-            Return results
+            Return JsonHelper.Deserialize(Of List(Of DatabaseListItem))(json)
 
         Else
             status = res
@@ -722,19 +719,19 @@ Public NotInheritable Class DatabaseManager
 
         Try
             SyncLock _itemsLock
-                Dim pwID As Integer = FindItemIndex(pID)
+                Dim index As Integer = FindItemIndex(pID)
 
                 'check id is valid, otherwise there was an error
-                If pwID < 0 Then
+                If index < 0 Then
                     Throw New Exception(StringResolver.ResolveString(-1111891927))
                 End If
 
                 'Move item to trash
                 If IsEncrypted() Then
-                    GetItems().Items(pwID).DeletedItem = True
-                    GetItems().Items(pwID).DateModified(Now)
+                    GetItems().Items(index).DeletedItem = True
+                    GetItems().Items(index).DateModified(Now)
                 Else
-                    GetItems().Items.RemoveAt(pwID)
+                    GetItems().Items.RemoveAt(index)
                 End If
             End SyncLock
 
@@ -754,16 +751,16 @@ Public NotInheritable Class DatabaseManager
 
         Try
             SyncLock _itemsLock
-                Dim pwID As Integer = FindItemIndex(pID)
+                Dim index As Integer = FindItemIndex(pID)
 
                 'check id is valid, otherwise there was an error
-                If pwID < 0 Then
+                If index < 0 Then
                     Throw New Exception(StringResolver.ResolveString(-1111891927))
                 End If
 
                 'Move item from trash
-                GetItems().Items(pwID).DeletedItem = False
-                GetItems().Items(pwID).DateModified(Now)
+                GetItems().Items(index).DeletedItem = False
+                GetItems().Items(index).DateModified(Now)
             End SyncLock
 
             Return StringResolver.ResolveString(-1111924432)
@@ -778,10 +775,10 @@ Public NotInheritable Class DatabaseManager
     ''' An unknown ID returns the same empty string as an item with an empty password.
     ''' </summary>
     Public Shared Function GetItemPassword(ByVal pID As String) As String
-        Dim pwID As Integer = FindItemIndex(pID)
+        Dim index As Integer = FindItemIndex(pID)
 
-        If pwID >= 0 Then
-            Return GetItems().Items(pwID).Password
+        If index >= 0 Then
+            Return GetItems().Items(index).Password
         End If
 
         Return String.Empty
@@ -842,14 +839,14 @@ Public NotInheritable Class DatabaseManager
     ''' survives a restart. It does not check for an existing entry, so a name can appear more than
     ''' once.
     ''' </summary>
-    Private Shared Sub ShowMustSyncFirst(ByVal dbName As String)
+    Private Shared Sub MarkMustSyncFirst(ByVal dbName As String)
         dbName = dbName.ToLower
         My.Settings.MustSyncFirst = My.Settings.MustSyncFirst & dbName & StringResolver.ResolveString(-1111888272)
         My.Settings.Save()
     End Sub
 
     ''' <summary>
-    ''' Removes every entry equal to the name, including repeats left by ShowMustSyncFirst, and no
+    ''' Removes every entry equal to the name, including repeats left by MarkMustSyncFirst, and no
     ''' other entry that merely ends with it.
     ''' </summary>
     Private Shared Sub ClearMustSync(ByVal dbName As String)
@@ -862,9 +859,9 @@ Public NotInheritable Class DatabaseManager
     ''' Case-insensitive test for a whole entry of the flag list.
     ''' </summary>
     Private Shared Function GetSyncIsNecessary(ByVal dbName As String) As Boolean
-        Dim ca As String() = My.Settings.MustSyncFirst.ToLower.Split({StringResolver.ResolveString(-1111888272)}, StringSplitOptions.None)
+        Dim entries As String() = My.Settings.MustSyncFirst.ToLower.Split({StringResolver.ResolveString(-1111888272)}, StringSplitOptions.None)
         dbName = dbName.ToLower
-        Return ca.Contains(dbName)
+        Return entries.Contains(dbName)
     End Function
 
 #End Region

@@ -39,7 +39,7 @@ Public NotInheritable Class PathHelper
         Return drive.Substring(0, 3)
     End Function
 
-    Public Shared Function GetHomeDirectory()
+    Public Shared Function GetProgramFilesFolder()
         If 8 = IntPtr.Size OrElse (Not String.IsNullOrEmpty(Environment.GetEnvironmentVariable(StringResolver.ResolveString(-1111888363)))) Then
             Dim pfx64 As String = Environment.GetEnvironmentVariable(StringResolver.ResolveString(-1111888330))
             If Not pfx64.EndsWith("\") Then pfx64 = pfx64 & "\"
@@ -85,7 +85,7 @@ Public NotInheritable Class PathHelper
     End Function
 
     Public Shared Function GetSyncFolder() As String
-        Dim path As String = GetDataFolder() + StringResolver.ResolveString(-1111887889) & Strings2.Format(StringResolver.ResolveString(-1111942734), My.Settings.OnlineSyncKey) & "\"
+        Dim path As String = GetDataFolder() + StringResolver.ResolveString(-1111887889) & TextFormat.Format(StringResolver.ResolveString(-1111942734), My.Settings.OnlineSyncKey) & "\"
         If Not System.IO.Directory.Exists(path) Then
             System.IO.Directory.CreateDirectory(path)
         End If
