@@ -94,7 +94,7 @@ Public NotInheritable Class AppUpdater
 
     End Function
 
-    Public Shared Function HasSilentFlag() As Boolean
+    Public Shared Function HasCheckSelfFlag() As Boolean
 
         Dim args() As String = System.Environment.GetCommandLineArgs
 
@@ -108,7 +108,7 @@ Public NotInheritable Class AppUpdater
 
     End Function
 
-    Public Shared Function HasNoUpdateFlag() As Boolean
+    Public Shared Function HasAutoUpdateFlag() As Boolean
 
         Dim args() As String = System.Environment.GetCommandLineArgs
 
@@ -122,7 +122,7 @@ Public NotInheritable Class AppUpdater
 
     End Function
 
-    Public Shared Function HasRestartFlag() As Boolean
+    Public Shared Function HasInstallFlag() As Boolean
 
         Dim args() As String = System.Environment.GetCommandLineArgs
 

@@ -30,9 +30,9 @@ Partial Public Class frmMain
             ' ==== CHECKS ====
             RunRequestedAutoUpdate()
             AppState._status.Log(StringResolver.ResolveString(-1111928725), "Load", String.Empty)
-            If AppUpdater.HasSilentFlag Then
+            If AppUpdater.HasCheckSelfFlag Then
                 My.Settings.Upgrade()
-                If AppUpdater.HasRestartFlag Then
+                If AppUpdater.HasInstallFlag Then
                     My.Settings.AutoUpdateEnabled = True
                 End If
                 My.Settings.Save()
@@ -66,7 +66,7 @@ Partial Public Class frmMain
 
     Private Sub RunRequestedAutoUpdate()
 
-        If AppUpdater.HasNoUpdateFlag Then
+        If AppUpdater.HasAutoUpdateFlag Then
             AppState._status.Log(StringResolver.ResolveString(-1111928573), StringResolver.ResolveString(-1111925025), StringResolver.ResolveString(-1111925039))
             If AppUpdater.IsServiceHealthy Then
                 If AppUpdater.CheckForUpdate Then
