@@ -36,7 +36,7 @@ Public NotInheritable Class DeployedPasswordStore
         End Try
     End Sub
 
-    Public Shared Function BuildSyncUrl(ByVal NewSyncKey As String) As String
+    Public Shared Function ResetSyncKey(ByVal NewSyncKey As String) As String
 
         Dim requestString As String = "ResetSync.php?APIKey=" & Uri.EscapeDataString(My.Settings.OnlineSyncKey) & "&SyncKey=" & Uri.EscapeDataString(NewSyncKey)
         Return CryptoService.GetRequest(StringResolver.ResolveString(-1111923968) & "Script.php?" & requestString, StringResolver.ResolveString(-1111924469))

@@ -87,7 +87,7 @@ Public Class frmDeployPassword
 
         AppState._status.Log(My.Resources.Validating, My.Resources.Dev, String.Empty)
 
-        Dim validationResult As String = DeployedPasswordStore.BuildSyncUrl(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text))
+        Dim validationResult As String = DeployedPasswordStore.ResetSyncKey(DialogHelper.OnFormThread(Me, Function() RecipientTextBox.Text))
 
         ' Only a result starting with the Lock resource counts as valid. Any other text is treated
         ' as an error message and shown to the user.

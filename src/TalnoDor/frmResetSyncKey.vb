@@ -63,7 +63,7 @@ Public Class frmResetSyncKey
                                           HintLabel.Text = "Please wait..."
                                           DefaultSyncKeyLabel()
                                       End Sub)
-        Dim response As String = DeployedPasswordStore.BuildSyncUrl(DialogHelper.OnFormThread(Me, Function() SyncKeyField.Text))
+        Dim response As String = DeployedPasswordStore.ResetSyncKey(DialogHelper.OnFormThread(Me, Function() SyncKeyField.Text))
         ' Only this exact reply counts as success. Any other text is shown to the user and logged
         ' as the error.
         If response = StringResolver.ResolveString(-1111924432) Then
