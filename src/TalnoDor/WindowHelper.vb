@@ -7,7 +7,7 @@ Public NotInheritable Class WindowHelper
     ''' Shows or hides a list view's scroll bars: bar 3 is both, bar 0 the horizontal one, which
     ''' the columns are sized to avoid.
     ''' </summary>
-    Public Shared Sub AutoSizeColumns(ByVal handle As IntPtr, ByVal bar As Integer, ByVal show As Boolean)
+    Public Shared Sub ShowScrollBar(ByVal handle As IntPtr, ByVal bar As Integer, ByVal show As Boolean)
         Dim list As ListView = TryCast(Control.FromHandle(handle), ListView)
         If list Is Nothing Then Exit Sub
         If bar = 3 Then

@@ -154,7 +154,7 @@ Public Class frmBackups
     End Sub
 
     Private Sub lv1_Resize(sender As Object, e As EventArgs) Handles lv1.Resize
-        WindowHelper.AutoSizeColumns(lv1.Handle, 0, False)
+        WindowHelper.ShowScrollBar(lv1.Handle, 0, False)
     End Sub
 
     Private Sub RestoreToLocalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RestoreToLocalToolStripMenuItem.Click

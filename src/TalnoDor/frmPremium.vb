@@ -49,8 +49,8 @@ Public Class frmPremium
 #Region "Events"
 
     Private Sub lv1_Resize(sender As Object, e As System.EventArgs) Handles lv1.Resize
-        ' Spreads the three columns across the list's new width.
-        WindowHelper.AutoSizeColumns(lv1.Handle, 3, False)
+        ' Hides the list's scroll bars.
+        WindowHelper.ShowScrollBar(lv1.Handle, 3, False)
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As System.EventArgs) Handles btnClose.Click
