@@ -6,7 +6,6 @@ Friend Module AppState
     Public _isLoggedIn As Boolean = False
     Public _currentUser As TalnoDor.User = Nothing
     Public _status As New Logger
-    Public Crypto As Logger = _status
     Public Mailer As New Mailer
     Public PremiumLicence As TalnoDor.User = Nothing
 

@@ -52,11 +52,11 @@ Public Class frmTelemetrySettings
         ' Only OK sends; any other dialog result leaves things unchanged.
         If DialogHelper.ShowMessage(Me, "Do you want to send your log to the developer?  This can be used to help with troubleshooting bugs.", "", False, My.Resources.dialog_key) = DialogResult.OK Then
 
-            ' The report is written only when AppState.Crypto is set. Its ReadFromFile result
-            ' goes in as the third WriteToLog argument.
-            If AppState.Crypto IsNot Nothing = True Then
+            ' The report is written only when the logger is set. Its ReadFromFile result
+            ' goes in as the third Log argument.
+            If AppState._status IsNot Nothing = True Then
 
-                AppState._status.Log("Sending Error & Usage Report", "frmTelemetrySettings", AppState.Crypto.ReadFromFile)
+                AppState._status.Log("Sending Error & Usage Report", "frmTelemetrySettings", AppState._status.ReadFromFile)
 
                 DialogHelper.ShowMessage(Me, "Sent Error & Usage Report Successfully!", "", True, Nothing)
             Else

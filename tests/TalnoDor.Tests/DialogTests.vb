@@ -67,13 +67,13 @@ Public Class DialogTests
     <Fact>
     Public Sub TelemetryReportWritesTheLogText()
         AppState._status.Log("before the report", "test", String.Empty)
-        Dim before As String = AppState.Crypto.ReadFromFile()
+        Dim before As String = AppState._status.ReadFromFile()
         Dialogs.Answer(AddressOf Confirm)
         Using telemetry As New frmTelemetrySettings
             telemetry.Show()
             telemetry.MaterialFlatButton1.PerformClick()
         End Using
-        Dim after As String = AppState.Crypto.ReadFromFile()
+        Dim after As String = AppState._status.ReadFromFile()
         Assert.Contains("Sending Error & Usage Report " & before, after)
     End Sub
 
