@@ -122,11 +122,7 @@ Public Class frmDeployPassword
             ' SetTempValidationState takes no arguments because it runs through MethodInvoker, so
             ' the error text is handed over in this field.
             errorMessage = validationResult
-            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                Me.Invoke(New MethodInvoker(AddressOf SetTempValidationState))
-            Else
-                SetTempValidationState()
-            End If
+            DialogHelper.OnFormThread(Me, AddressOf SetTempValidationState)
 
             AppState._status.Log(My.Resources.InvalidPWString, My.Resources.Dev, errorMessage)
         End If
@@ -211,11 +207,7 @@ Public Class frmDeployPassword
         Else
             'Set error message
             errorMessage = deployVerf
-            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                Me.Invoke(New MethodInvoker(AddressOf SetDeployState))
-            Else
-                SetDeployState()
-            End If
+            DialogHelper.OnFormThread(Me, AddressOf SetDeployState)
             AppState._status.Log(My.Resources.ErrorDeployingPW, My.Resources.Dev, deployVerf)
         End If
     End Sub

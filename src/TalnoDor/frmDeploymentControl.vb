@@ -100,13 +100,9 @@ Public Class frmDeploymentControl
         Else
             'Set fail label.
             AccountDeletionErrMessage = Response
-            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                ' Invoke blocks until the error dialog is closed, so the button is re-enabled and
-                ' the red label shown only after the user dismisses it.
-                Me.Invoke(New MethodInvoker(AddressOf DeleteButtonClickActionAsyncFail))
-            Else
-                Me.DeleteButtonClickActionAsyncFail()
-            End If
+            ' Invoke blocks until the error dialog is closed, so the button is re-enabled and
+            ' the red label shown only after the user dismisses it.
+            DialogHelper.OnFormThread(Me, AddressOf DeleteButtonClickActionAsyncFail)
 
             ' The button is re-enabled only on failure. After a successful erase it stays
             ' disabled.

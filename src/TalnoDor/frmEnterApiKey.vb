@@ -80,19 +80,11 @@ Public Class frmEnterApiKey
 
             ' Saving the key and closing the dialog run on the UI thread, so the result is passed
             ' back with Invoke.
-            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                Me.Invoke(New UiCallback(AddressOf KeyWorked))
-            Else
-                KeyWorked()
-            End If
+            DialogHelper.OnFormThread(Me, AddressOf KeyWorked)
 
             AppState._status.Log("Enter Api Key {VK} Key Test Passed", "frmEnterApiKey", String.Empty)
         Else
-            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                Me.Invoke(New UiCallback(AddressOf KeyFailed))
-            Else
-                KeyFailed()
-            End If
+            DialogHelper.OnFormThread(Me, AddressOf KeyFailed)
 
             AppState._status.Log("Enter Api Key {VK} Key Test Passed:=", "frmEnterApiKey", TestResult)
         End If
@@ -141,7 +133,5 @@ Public Class frmEnterApiKey
         End If
 
     End Function
-
-    Private Delegate Sub UiCallback()
 
 End Class

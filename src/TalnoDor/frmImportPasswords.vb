@@ -180,13 +180,9 @@ Public Class frmImportPasswords
         ' Saved once, after all items are added.
         DatabaseManager.SaveDatabase(False)
 
-        If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-            ' ProcessImport runs on a worker thread. Invoke waits for the summary to return before
-            ' the form closes.
-            Me.Invoke(New ShowSummaryDelegate(AddressOf ShowConfirmationDialog))
-        Else
-            ShowConfirmationDialog()
-        End If
+        ' ProcessImport runs on a worker thread. Invoke waits for the summary to return before
+        ' the form closes.
+        DialogHelper.OnFormThread(Me, AddressOf ShowConfirmationDialog)
 
         AppState._status.Log("frmImportPasswords - ProcessImport - END", "GetDataFromLifter", CStr(ImportedPasswordsCount))
 
@@ -205,5 +201,4 @@ Public Class frmImportPasswords
         End If
     End Sub
     Private Delegate Sub ImportCallback()
-    Private Delegate Sub ShowSummaryDelegate()
 End Class

@@ -407,11 +407,7 @@ Public Class frmMySharedPasswords
 
         ' This runs on the worker thread, so the list rebuild is sent to the UI thread, and Invoke
         ' waits for it to finish.
-        If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-            Me.Invoke(New MethodInvoker(AddressOf UpdateDisplay))
-        Else
-            UpdateDisplay()
-        End If
+        DialogHelper.OnFormThread(Me, AddressOf UpdateDisplay)
     End Sub
 
     Private Sub btnDeleteAll_Click(sender As Object, e As EventArgs) Handles btnDeleteAll.Click

@@ -281,17 +281,9 @@ Public Class frmOpenDatabase
                 If OnlineRadioButton.Checked Then
                     Me.HintLabel.Text = "List is being downloaded.."
                     dbList = DatabaseManager.FetchRemoteDatabases(String.Empty)
-                    If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                        Me.Invoke(New MethodInvoker(AddressOf loadDBListOnline))
-                    Else
-                        loadDBListOnline()
-                    End If
+                    DialogHelper.OnFormThread(Me, AddressOf loadDBListOnline)
                 Else
-                    If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                        Me.Invoke(New MethodInvoker(AddressOf loadDBList))
-                    Else
-                        loadDBList()
-                    End If
+                    DialogHelper.OnFormThread(Me, AddressOf loadDBList)
                 End If
                 ' Nothing is selected after the reload, so Open stays off until a new selection.
                 OpenButton.Enabled = False
@@ -329,11 +321,7 @@ Public Class frmOpenDatabase
         Me.loadingOnline = False
 
         If LocalRadioButton.Checked Then 'Show local database list
-            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                Me.Invoke(New MethodInvoker(AddressOf loadDBList))
-            Else
-                loadDBList()
-            End If
+            DialogHelper.OnFormThread(Me, AddressOf loadDBList)
         Else ' Show online list
             HintLabel.Text = "List is being downloaded.."
 
@@ -349,11 +337,7 @@ Public Class frmOpenDatabase
                 AppState._status.Log("Parsed existing API key", "openDB", String.Empty)
             End If
 
-            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                Me.Invoke(New MethodInvoker(AddressOf loadDBListOnline))
-            Else
-                loadDBListOnline()
-            End If
+            DialogHelper.OnFormThread(Me, AddressOf loadDBListOnline)
         End If
 
         LocalRadioButton.Enabled = True

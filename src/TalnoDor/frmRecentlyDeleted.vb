@@ -117,15 +117,10 @@ Public Class frmRecentlyDeleted
         ' The vault is saved before PopulateLV rereads the items.
         DatabaseManager.SaveDatabase(False)
 
-        If IsHandleCreated AndAlso InvokeRequired Then
-            ' Invoke blocks until each call finishes on the UI thread, so the splash shows before
-            ' the list is refreshed.
-            Invoke(New UpdateDelegate(AddressOf ShowRestoredSplash))
-            Invoke(New UpdateDelegate(AddressOf PopulateLV))
-        Else
-            ShowRestoredSplash()
-            PopulateLV()
-        End If
+        ' Invoke blocks until each call finishes on the UI thread, so the splash shows before
+        ' the list is refreshed.
+        DialogHelper.OnFormThread(Me, AddressOf ShowRestoredSplash)
+        DialogHelper.OnFormThread(Me, AddressOf PopulateLV)
 
         AppState._status.Log(StringResolver.ResolveString(-1111943871), StringResolver.ResolveString(-1111943999), CStr(mRestoredCount))
 
@@ -139,6 +134,4 @@ Public Class frmRecentlyDeleted
     Private Sub MaterialFlatButton1_Click(sender As Object, e As EventArgs) Handles MaterialFlatButton1.Click
         StartRestore()
     End Sub
-
-    Private Delegate Sub UpdateDelegate()
 End Class

@@ -108,8 +108,6 @@ Public Class frmWelcome
             Exit Sub
         End If
     End Sub
-
-    Private Delegate Sub ShowMessageDelegate()
     Private Sub RegisterUser()
         AppState._status.Log("running account creation", "try", String.Empty)
         ' Runs on the worker thread: the controls are read and changed on the UI thread through
@@ -132,11 +130,7 @@ Public Class frmWelcome
                                           End Sub)
             ' The confirmation splash goes through Invoke because this method runs on the worker
             ' thread.
-            If Me.IsHandleCreated AndAlso Me.InvokeRequired Then
-                Me.Invoke(New ShowMessageDelegate(AddressOf ShowConfirmationSent))
-            Else
-                ShowConfirmationSent()
-            End If
+            DialogHelper.OnFormThread(Me, AddressOf ShowConfirmationSent)
             My.Settings.OnlineAccountRequested = True
             My.Settings.WelcomeShown = True
             My.Settings.DefaultStorage = 1
